@@ -1,0 +1,6 @@
+Namespace FA367.DocServer
+Public Class BundesBankTools
+
+
+End Class
+End Namespace

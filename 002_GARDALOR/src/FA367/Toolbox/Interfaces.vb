@@ -1,0 +1,8 @@
+Namespace FA367.Toolbox
+''' <summary>
+''' Declares no members.
+''' </summary>
+Public Class Interfaces
+
+End Class
+End Namespace

@@ -1,0 +1,10 @@
+Public Class Interfaces
+
+
+    Public Interface IDatedDecimal
+#Region "Interface"
+        Property zinssatz_oder_betrag As Decimal
+#End Region
+    End Interface
+
+End Class

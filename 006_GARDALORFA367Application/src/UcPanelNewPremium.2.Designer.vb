@@ -1,0 +1,54 @@
+Partial Class UcPanelNewPremium
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents txtBoxBetrag As TextBox
+    Friend WithEvents btnZahlungseingangBuchen As Button
+    Friend WithEvents dtpZahlung As DateTimePicker
+    Friend WithEvents Label5 As Label
+    Friend WithEvents txtSummeZahlungen As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents txtSummeZinsen As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtSummeKosten As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents txtSummeForderungen As TextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents picCloseVideos As PictureBox
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents txtSummeVorliegendeForderungen As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents txtSummeVorliegendeZahlungen As TextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Label13 As Label
+    Friend WithEvents txtZahlungText As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents txtSearchSchuldner As TextBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents txtSearchGläubiger As TextBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents txtSearchAktenzeichen As TextBox
+    Friend WithEvents lblRest As Label
+    Friend WithEvents lblAZ As Label
+    Friend WithEvents lblSchuldner As Label
+    Friend WithEvents lblGläubiger As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents chkIE As CheckBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents btnClearFilter As Button
+    Friend WithEvents lblFolder As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents cmsCache As ContextMenuStrip
+    Friend WithEvents ListeNeuAufbauenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents dxGridControlFiles As DevExpress.XtraGrid.GridControl
+    Friend WithEvents dxGridViewFiles As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnPDF As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnExcel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents picCloseZahlung As PictureBox
+    Friend WithEvents picCloseSums As PictureBox
+    Friend WithEvents btnMahnschreiben As DevExpress.XtraEditors.SimpleButton
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class UcPanelNewPremium
+    Inherits System.Windows.Forms.UserControl
+
+End Class

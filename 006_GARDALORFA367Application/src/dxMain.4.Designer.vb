@@ -1,0 +1,4 @@
+Partial Class dxMain
+    Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
+
+End Class

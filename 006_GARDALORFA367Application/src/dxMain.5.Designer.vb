@@ -1,0 +1,6 @@
+Imports DevExpress.XtraGrid.Views.Base
+
+Partial Class dxMain
+    Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class dxZahlungsImport
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picClose As PictureBox
+    Friend WithEvents LizenzbedingungenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AutomatisierteÄnderungenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AutomatisierteÄnderungenImJournalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem24 As ToolStripSeparator
+    Friend WithEvents BeispielÖffnenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolTipController1 As DevExpress.Utils.ToolTipController
+    Friend WithEvents cmsHeader As ContextMenuStrip
+    Friend WithEvents cmsInfos As ContextMenuStrip
+    Friend WithEvents InfosAnzeigenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents cmsJournal As ContextMenuStrip
+    Friend WithEvents AnsichtToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents JournalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AutomatischeBuchungenZahlungsplanToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ForderungsUZinskontenZinsverjährungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ZinsverjährungHFToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ZinsverjährungKostenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AnsichtToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents KopfdatenAnzeigenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem25 As ToolStripSeparator
+    Friend WithEvents KopfdatenImFormularBearbeitenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem27 As ToolStripSeparator
+    Friend WithEvents KopfdatenAnzeigenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents InfosVorliegendeBuchungenMemoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem26 As ToolStripSeparator
+    Friend WithEvents InfosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AnsichtToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem28 As ToolStripSeparator
+    Friend WithEvents AuswählenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents XAlleToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KeineToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem29 As ToolStripSeparator
+    Friend WithEvents XÜbernehmenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LöschenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ÜbernehmenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AktuelleBuchungÜbernehmenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem30 As ToolStripSeparator
+    Friend WithEvents LöschenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents AktuelleBuchungLöschenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EmpfehlungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PerEMailToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FacebookToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NützlicheLinksImInternetToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GesetzestexteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BGBAnrechnungDerLeistungAufMehrereForderungenToolStripMenuItem As ToolStripMenuItem
+End Class

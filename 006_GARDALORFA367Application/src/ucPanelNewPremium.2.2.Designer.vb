@@ -1,0 +1,4 @@
+Partial Class ucPanelNewPremium
+    Inherits System.Windows.Forms.UserControl
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class ucViewJournal
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents PanelZusammenFassung As Panel
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents lblUeberzahlung As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents lblVollstaendigeTilgung As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents DataGridView367 As DataGridView
+    Friend WithEvents CMenuStripJournal As ContextMenuStrip
+    Friend WithEvents CMenuStripJournalEditPosting As ToolStripMenuItem
+    Friend WithEvents CMenuBuchungLöschenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CMenuBuchungDuplizierenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents InfoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents txtUeberzahlung As TextBox
+    Friend WithEvents txtRestSchuld As TextBox
+    Friend WithEvents txtLetzteBuchung As TextBox
+    Friend WithEvents txtErsteBuchung As TextBox
+    Friend WithEvents txtForderungen As TextBox
+    Friend WithEvents txtZahlungen As TextBox
+    Friend WithEvents txtZinsen As TextBox
+    Friend WithEvents txtKosten As TextBox
+    Friend WithEvents txtTituliert As TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents CMenuNeueBuchungAnlegenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SpaltenbreitenAutomatischAnpassenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents lblHfInfo As Label
+    Friend WithEvents PanelHfInfo As Panel
+    Friend WithEvents btnNew As Button
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents btnZahlung As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnForderung As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnKosten As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnZahlungHF As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAnwaltGerichtKosten As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnEdit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ToolTipController1 As DevExpress.Utils.ToolTipController
+    Friend WithEvents lblJournal As Label
+    Friend WithEvents BuchungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SpaltenbreiteInklÜberschriftenAutomatischAnpassenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents picGetilgt As PictureBox
+    Friend WithEvents lblGetilgt As Label
+    Friend WithEvents AktuelleSpaltenbreitenSpeichernToolStripMenuItem As ToolStripMenuItem
+End Class

@@ -1,0 +1,7 @@
+Imports Microsoft.Office.Interop
+Imports Microsoft.Office.Interop.Word
+Imports App = Microsoft.Office.Interop.Word.Application
+
+Public Class wordTextmarken
+
+End Class
