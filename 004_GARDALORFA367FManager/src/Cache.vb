@@ -408,7 +408,7 @@ Public Class Cache
                     deleteList.Add(CR)
                     LogMessage($"UpdateCacheWithFileInfos: zur DeleteList hinzugefügt: {CR.Fullpath}", , LogLevelEnum.Debug)
                 Catch ex As Exception
-                    LogMessage($"UpdateCacheWithFileInfos: Exception beim Hinzufügen oder Loggen: {CR.Fullpath}", , LogLevelEnum.Exceptn)
+                    LogMessage($"UpdateCacheWithFileInfos: Exception beim Hinzufügen oder Loggen: {CR.Fullpath}", , LogLevelEnum.Errors)
                 End Try
             Else
                 LogMessage(String.Format("gefunden _FileInfos CR.Fullpath = {0}", CR.Fullpath), , LogLevelEnum.Debug)
@@ -419,9 +419,9 @@ Public Class Cache
         For Each CR As CacheRecord In deleteList
             Try
                 _CacheRecordsList.Remove(CR)
-                LogMessage($"UpdateCacheWithFileInfos: Aus CacheRecordList entfernt: {CR.Fullpath}", , LogLevelEnum.Exceptn)
+                LogMessage($"UpdateCacheWithFileInfos: Aus CacheRecordList entfernt: {CR.Fullpath}", , LogLevelEnum.Errors)
             Catch ex As Exception
-                LogMessage($"UpdateCacheWithFileInfos: Exception beim Löschen oder Loggen: {CR.Fullpath}", , LogLevelEnum.Exceptn)
+                LogMessage($"UpdateCacheWithFileInfos: Exception beim Löschen oder Loggen: {CR.Fullpath}", , LogLevelEnum.Errors)
             End Try
         Next
 
@@ -741,7 +741,7 @@ Public Class Cache
     End Property
 
     Public Sub RefreshList(Optional ByVal ForceReload As Boolean = False, Optional ByVal ForceLoadFiles As Boolean = False, Optional SkipPushFirst As Boolean = False)
-        LogMessage($"RefreshList(ForceReload={ForceReload}, ForceLoadFiles={ForceLoadFiles})", , LogLevelEnum.Exceptn)
+        LogMessage($"RefreshList(ForceReload={ForceReload}, ForceLoadFiles={ForceLoadFiles})", , LogLevelEnum.Errors)
         If ForceLoadFiles Then
             UpdateCacheWithFileInfos()
         End If
@@ -768,8 +768,8 @@ Public Class Cache
     End Sub
 
     Private Async Sub AddInformation(FirstTime As Boolean)
-        LogMessage("---------------------------------------------------------------------------------------------------------------", , LogLevelEnum.Informn)
-        LogMessage("Starte AddInformation...", , LogLevelEnum.Informn)
+        LogMessage("---------------------------------------------------------------------------------------------------------------", , LogLevelEnum.Info)
+        LogMessage("Starte AddInformation...", , LogLevelEnum.Info)
         SetDataRowCounter = 0
         Dim fileCounter As Integer = 0
         ' Keeps four processors free but never goes below 2. Example: 8 processors give 4 threads,
@@ -831,7 +831,7 @@ Public Class Cache
                                      LogMessage($"--> Thread gestartet (aktive Threads: {activeThreads}) auf Prozessor {processorNumber} für {displayName}.", , LogLevelEnum.Debug)
                                      UpdateCacheRecord(dateiname)
                                  Catch ex As Exception
-                                     LogMessage($"Fehler bei der Verarbeitung von Datei {displayName}: {ex.Message}", , LogLevelEnum.Exceptn)
+                                     LogMessage($"Fehler bei der Verarbeitung von Datei {displayName}: {ex.Message}", , LogLevelEnum.Errors)
                                  Finally
                                      Dim weight As Long = If(CR.FileSize > 0, CR.FileSize, 1L)
                                      Interlocked.Increment(processedFiles)
@@ -879,7 +879,7 @@ Public Class Cache
                     End If
                 End If
             Catch ex As Exception
-                LogMessage($"AddInformation Loop II: Exception {ex.Message}", , LogLevelEnum.Exceptn)
+                LogMessage($"AddInformation Loop II: Exception {ex.Message}", , LogLevelEnum.Errors)
             End Try
             fileCounter += 1
         Next
@@ -981,28 +981,28 @@ Public Class Cache
     End Function
 
     Public Sub StartMonitorUpdate()
-        LogMessage("StartMonitorUpdate: Timer wird erstellt", , LogLevelEnum.Exceptn)
+        LogMessage("StartMonitorUpdate: Timer wird erstellt", , LogLevelEnum.Errors)
         Try
             outputTimer = New Threading.Timer(Sub(state As Object)
                                                   processDataTable()
                                               End Sub, Nothing, 0, 5000)
-            LogMessage("Timer erstellen OK.", , LogLevelEnum.Exceptn)
+            LogMessage("Timer erstellen OK.", , LogLevelEnum.Errors)
         Catch ex As Exception ' Fehler
-            LogMessage("Fehler beim Erstellen des Timers zur Aktualisierung der Ansicht", , LogLevelEnum.Exceptn)
+            LogMessage("Fehler beim Erstellen des Timers zur Aktualisierung der Ansicht", , LogLevelEnum.Errors)
         End Try
     End Sub
 
     Public Sub processDataTable()
-        LogMessage($"processDataTable", , LogLevelEnum.Exceptn)
+        LogMessage($"processDataTable", , LogLevelEnum.Errors)
         ' Berechnung des Fortschritts in Prozent
         totalTasks = CacheRecordList.Count
         Dim percentage As Integer = 100
         If totalTasks > 0 Then
             ' The quotient is rounded to Integer. Example: 1 of 3 gives 33.
             percentage = completedTasks / totalTasks * 100
-            LogMessage($"totalTasks = {totalTasks}, percentage = {percentage}", , LogLevelEnum.Exceptn)
+            LogMessage($"totalTasks = {totalTasks}, percentage = {percentage}", , LogLevelEnum.Errors)
         Else
-            LogMessage($"totalTasks = 0", , LogLevelEnum.Exceptn)
+            LogMessage($"totalTasks = 0", , LogLevelEnum.Errors)
         End If
 
         ' Hier wird die Anzeige aktualisiert, wenn sich der Fortschritt geändert hat
@@ -1193,7 +1193,7 @@ Public Class Cache
                                 End Try
 
                             Catch ex As Exception
-                                LogMessage($"Fehler beimSetzen der DataRow (letzter Abschnitt) in SetDataRow! {ex.Message}{vbCrLf}{ex.StackTrace}", , LogLevelEnum.Exceptn)
+                                LogMessage($"Fehler beimSetzen der DataRow (letzter Abschnitt) in SetDataRow! {ex.Message}{vbCrLf}{ex.StackTrace}", , LogLevelEnum.Errors)
                                 DR("ErrorMessage") = ex.Message
                             End Try
                         Finally
@@ -1206,7 +1206,7 @@ Public Class Cache
                             End If
                         End Try
                     Catch ex As Exception
-                        LogMessage($"Fehler beimSetzen der DataRow in SetDataRow! {ex.Message}{vbCrLf}{ex.StackTrace}", , LogLevelEnum.Exceptn)
+                        LogMessage($"Fehler beimSetzen der DataRow in SetDataRow! {ex.Message}{vbCrLf}{ex.StackTrace}", , LogLevelEnum.Errors)
                     End Try
                 End With
             Else
@@ -1363,12 +1363,12 @@ Public Class Cache
                     .FileSize = FI.Length
                 Else
                     .ErrorMessage = String.Format("Datei {0} Existiert nicht!", documentOrigin.Filename)
-                    LogMessage(String.Format("ReadDocumentData ... Datei {0} Existiert nicht!", documentOrigin.Filename), , LogLevelEnum.Exceptn)
+                    LogMessage(String.Format("ReadDocumentData ... Datei {0} Existiert nicht!", documentOrigin.Filename), , LogLevelEnum.Errors)
                     ' The record keeps all its older values except the error message.
                     Exit Sub
                 End If
             Catch ex As Exception
-                LogMessage(String.Format("ReadDocumentData: Exception bei {0}:  {1}", documentOrigin.Filename, ex), , LogLevelEnum.Exceptn)
+                LogMessage(String.Format("ReadDocumentData: Exception bei {0}:  {1}", documentOrigin.Filename, ex), , LogLevelEnum.Errors)
                 .ErrorMessage = String.Format("ReadDocumentData: Exception bei {0}:  {1}", documentOrigin.Filename, ex)
                 Exit Sub
             End Try
@@ -1422,7 +1422,7 @@ Public Class Cache
                         .RestKostenZinsen = postingLast.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.KostenZinsen).Balance
                         .RestVzKosten = postingLast.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.VorgerichtlicheKosten).Balance
                     Catch ex As Exception
-                        LogMessage($"Exeption beim Laden der RestDaten der FA: {documentToShow.Filename}: {ex.Message}", , LogLevelEnum.Exceptn)
+                        LogMessage($"Exeption beim Laden der RestDaten der FA: {documentToShow.Filename}: {ex.Message}", , LogLevelEnum.Errors)
                     End Try
                     Dim MonatsZahlungen As Decimal = 0
                     Dim MonatsZahlungenAktuell As Decimal = 0
@@ -1468,7 +1468,7 @@ Public Class Cache
                 .ObjektSuche = documentOrigin.Head.ObjektSuchdaten
                 .Debitor = documentOrigin.Head.Schuldner(0).Debitor
             Catch ex As Exception
-                LogMessage($"Exeption beim Laden der neuen Daten der FA: {documentToShow.Filename}: {ex.Message}", , LogLevelEnum.Exceptn)
+                LogMessage($"Exeption beim Laden der neuen Daten der FA: {documentToShow.Filename}: {ex.Message}", , LogLevelEnum.Errors)
             End Try
             If documentOrigin.Head.Gläubiger.EMail IsNot Nothing Then
                 .GläubigerEmail = documentOrigin.Head.Gläubiger.EMail
@@ -1543,7 +1543,7 @@ Public Class Cache
                     End If
                 End With
             Catch ex As Exception
-                LogMessage($"ReadDocumentData: Fehler beim Setzen von LastWriteTime oder FileSize oder Updated: {ex.Message}.", , LogLevelEnum.Exceptn)
+                LogMessage($"ReadDocumentData: Fehler beim Setzen von LastWriteTime oder FileSize oder Updated: {ex.Message}.", , LogLevelEnum.Errors)
             End Try
         End With
     End Sub
@@ -1570,11 +1570,11 @@ Public Class Cache
                         documentOrigin = Session.Open(dateiname, "", True, True)
                         ReadDocumentData(documentOrigin, Session, CR)
                     Catch ex As Exception
-                        LogMessage($"Fehler beim Öffnen oder Auslesen der Datei: {dateiname}: {ex.Message}", , LogLevelEnum.Exceptn)
+                        LogMessage($"Fehler beim Öffnen oder Auslesen der Datei: {dateiname}: {ex.Message}", , LogLevelEnum.Errors)
                     End Try
                 End With
             Else
-                LogMessage($"Fehler bei Dateiname: {dateiname}: Falsche Endung!", , LogLevelEnum.Exceptn)
+                LogMessage($"Fehler bei Dateiname: {dateiname}: Falsche Endung!", , LogLevelEnum.Errors)
                 ' ungültige Endung oder falscher Pfad
             End If
         End If
@@ -1641,7 +1641,7 @@ Public Class Cache
                 Return True
             Catch ex As Exception
                 Try
-                    LogMessage($"Cache konnte nicht geladen werden und wird neu aufgebaut: {cacheFile}: {ex.Message}", , LogLevelEnum.Exceptn)
+                    LogMessage($"Cache konnte nicht geladen werden und wird neu aufgebaut: {cacheFile}: {ex.Message}", , LogLevelEnum.Errors)
                 Catch
                 End Try
             End Try
@@ -1720,7 +1720,7 @@ Public Class Cache
 
         If Not lockAcquired Then
             Try
-                LogTools.LogMessage($"Cache-Speichern übersprungen, Datei ist gesperrt: {cacheFilePath}", , LogLevelEnum.Exceptn)
+                LogTools.LogMessage($"Cache-Speichern übersprungen, Datei ist gesperrt: {cacheFilePath}", , LogLevelEnum.Errors)
             Catch
             End Try
             ' Saving is skipped silently when the mutex is not free within 2 seconds. The caller
@@ -1763,7 +1763,7 @@ Public Class Cache
             End If
         Catch ex As Exception
             Try
-                LogTools.LogMessage($"Cache konnte nicht gespeichert werden: {cacheFilePath}: {ex.Message}", , LogLevelEnum.Exceptn)
+                LogTools.LogMessage($"Cache konnte nicht gespeichert werden: {cacheFilePath}: {ex.Message}", , LogLevelEnum.Errors)
             Catch
             End Try
         Finally

@@ -1,4 +1,4 @@
-Imports LicenseCheck
+Imports GARDALOR.Recht.Api.LicenseCheck
 Imports GARDALOR.FA367.Toolbox
 
 ''' <summary>

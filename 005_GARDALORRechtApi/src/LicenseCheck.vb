@@ -227,7 +227,7 @@ Public Class LicenseCheck
                         r = r Or LicenseMatchingErrors.ActivationPeriodExpired
                     Else
                         Try
-                            If Today > DateAdd(DateInterval.Day, -tagge, EvalDate()) Then
+                            If Today > DateAdd(DateInterval.Day, -tagge, CDate(EvalDate())) Then
                                 r = r Or LicenseMatchingErrors.ActivationRecommend
                             End If
                         Catch ex As Exception

@@ -10,9 +10,9 @@ Public Class api_PriceList
  Public Property zinssatz_oder_betrag As Decimal Implements Interfaces.IDatedDecimal.zinssatz_oder_betrag
  Public Property from_number As Integer Implements api_Interfaces.IApiPriceList.from_number
  ''' <summary>
- ''' gueltig_ab implements neither interface. edition and version stay Nothing when absent.
+ ''' gueltig_ab implements IDatedDecimal.gueltig_ab. edition and version stay Nothing when absent.
  ''' </summary>
- Public Property gueltig_ab As Date
+ Public Property gueltig_ab As Date Implements Interfaces.IDatedDecimal.gueltig_ab
  Public Property is_public As Boolean Implements api_Interfaces.IApiPriceList.is_public
 
 

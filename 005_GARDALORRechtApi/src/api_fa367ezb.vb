@@ -4,11 +4,11 @@ Public Class api_fa367ezb
 
 
  ''' <summary>
- ''' gueltig_ab is not mapped to IDatedDecimal; only zinssatz_oder_betrag is.
+ ''' gueltig_ab and zinssatz (the JSON field) are mapped to IDatedDecimal.
  ''' </summary>
- Public Property gueltig_ab As Date
+ Public Property gueltig_ab As Date Implements Interfaces.IDatedDecimal.gueltig_ab
 
 
- Public Property zinssatz_oder_betrag As Decimal Implements Interfaces.IDatedDecimal.zinssatz_oder_betrag
+ Public Property zinssatz As Decimal Implements Interfaces.IDatedDecimal.zinssatz_oder_betrag
 
 End Class

@@ -231,7 +231,7 @@ Partial Public Class UcPanelNewPremium
                     result = Filename
 
                 Catch ex As Exception
-                    LogMessage($"DoActionToCurrent: Fehler beim Ausführen der Aktion: {ex.Message}", "", LogLevelEnum.LL_ERROR)
+                    LogMessage($"DoActionToCurrent: Fehler beim Ausführen der Aktion: {ex.Message}", "", LogLevelEnum.Errors)
                     result = ""
                     Return ""
                 End Try
@@ -287,7 +287,7 @@ Partial Public Class UcPanelNewPremium
                     result = Filename
 
                 Catch ex As Exception
-                    LogMessage($"DoActionToDataRow: Fehler beim Ausführen der Aktion: {ex.Message}", "", LogLevelEnum.LL_ERROR)
+                    LogMessage($"DoActionToDataRow: Fehler beim Ausführen der Aktion: {ex.Message}", "", LogLevelEnum.Errors)
                     result = ""
                     Return ""
                 End Try
@@ -396,7 +396,7 @@ Partial Public Class UcPanelNewPremium
                 ShowList(False, True)
                 LoadFMColumns(False, "_")
             Catch ex As Exception
-                LogMessage($"Fehler bei ucPanelNewPremium.ReCreateCache: {ex.Message}", "", LogLevelEnum.LL_ERROR)
+                LogMessage($"Fehler bei ucPanelNewPremium.ReCreateCache: {ex.Message}", "", LogLevelEnum.Errors)
                 ' On error the refresh flag is released here, so later rebuilds are not blocked.
                 EndCacheRefresh("ReCreateCache")
             End Try
@@ -544,7 +544,7 @@ Partial Public Class UcPanelNewPremium
             ' DoRefresh is False. Any refresh is left to ActionDocumentSaved.
             DoActionToCurrent(AddressOf VorliegendeBuchungenUebernehmen, posting, , , False)
         Catch ex As Exception
-            LogMessage($"Fehler bei ÜbernehmenVorliegendeZahlungenToolStripMenuItem_Click: {ex.Message}", "", LogLevelEnum.LL_ERROR)
+            LogMessage($"Fehler bei ÜbernehmenVorliegendeZahlungenToolStripMenuItem_Click: {ex.Message}", "", LogLevelEnum.Errors)
         Finally
             RemoveHandler DocumentSaved, AddressOf ActionDocumentSaved
         End Try
@@ -561,7 +561,7 @@ Partial Public Class UcPanelNewPremium
             AddHandler DocumentSaved, AddressOf ActionDocumentSaved
             DoActionToCurrent(AddressOf VorliegendeBuchungenLoeschen, posting, , , False)
         Catch ex As Exception
-            LogMessage($"Fehler bei ÜbernehmenToolStripMenuItem_Click: {ex.Message}", "", LogLevelEnum.LL_ERROR)
+            LogMessage($"Fehler bei ÜbernehmenToolStripMenuItem_Click: {ex.Message}", "", LogLevelEnum.Errors)
         Finally
             RemoveHandler DocumentSaved, AddressOf ActionDocumentSaved
         End Try

@@ -98,7 +98,7 @@ Partial Public Class UcPanelNewPremium
     Private Sub BuchungZuAllenSichtbarenHinzufügenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BuchungZuAllenSichtbarenHinzufügenToolStripMenuItem.Click
         Try
             ' KORREKTUR: Variable visibleRows jetzt mit korrektem Typ deklarieren
-            Call LogMessage($"Buchung auf alle sichtbaren anwenden...", "", GlobalConfig.LogLevelEnum.Debug, GlobalConfig.LogLevelEnum.Mandatory)
+            Call LogMessage($"Buchung auf alle sichtbaren anwenden...", "", GlobalConfig.LogLevelEnum.Debug, GlobalConfig.LogLevelEnum.Debug)
             Dim visibleRows As List(Of DataRow) = GetVisibleRows(False)
             ' With nothing visible, the input dialog is never shown.
             If visibleRows.Count = 0 Then
@@ -336,7 +336,7 @@ Partial Public Class UcPanelNewPremium
                                                     ' the file check, and before the document is opened,
                                                     ' so the row just shown in the progress is left
                                                     ' untouched.
-                                                    LogMessage($"Batch-Buchung vom User abgebrochen nach {successCount} von {affectedCount} Dokumenten", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Mandatory)
+                                                    LogMessage($"Batch-Buchung vom User abgebrochen nach {successCount} von {affectedCount} Dokumenten", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Debug)
                                                     Exit For
                                                 End If
 
@@ -393,7 +393,7 @@ Partial Public Class UcPanelNewPremium
                                                 End If
                                             Catch ex As Exception
                                                 ' Einzelfehler protokollieren, aber weitermachen
-                                                LogMessage($"Fehler beim Verarbeiten von {dateiname}: {ex.Message}", "", GlobalConfig.LogLevelEnum.Error, GlobalConfig.LogLevelEnum.Mandatory)
+                                                LogMessage($"Fehler beim Verarbeiten von {dateiname}: {ex.Message}", "", GlobalConfig.LogLevelEnum.Errors, GlobalConfig.LogLevelEnum.Debug)
                                             End Try
                                         End If
                                     Next
@@ -414,7 +414,7 @@ Partial Public Class UcPanelNewPremium
                                             MsgBox($"Verarbeitung abgebrochen.{vbCrLf}{vbCrLf}" &
                                                    $"Die Buchung wurde in {successCount} von {affectedCount} Forderungsaufstellung(en) {actionText}.",
                                                    MsgBoxStyle.Information, "Abgebrochen")
-                                            LogMessage($"Batch-Operation abgebrochen - {successCount} von {affectedCount} Dokumente verarbeitet", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Mandatory)
+                                            LogMessage($"Batch-Operation abgebrochen - {successCount} von {affectedCount} Dokumente verarbeitet", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Debug)
                                         Else
                                             MsgBox("Verarbeitung abgebrochen. Es wurden keine Änderungen vorgenommen.",
                                                    MsgBoxStyle.Information, "Abgebrochen")
@@ -437,7 +437,7 @@ Partial Public Class UcPanelNewPremium
                                         End Select
 
                                         MsgBox(resultMessage, MsgBoxStyle.Information, resultTitle)
-                                        LogMessage($"Batch-Operation erfolgreich auf {successCount} Dokumente angewendet", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Mandatory)
+                                        LogMessage($"Batch-Operation erfolgreich auf {successCount} Dokumente angewendet", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Debug)
                                     Else
                                         ' Kein Erfolg
                                         Select Case batchPosting.BatchMode
@@ -447,7 +447,7 @@ Partial Public Class UcPanelNewPremium
                                                 ' exception was logged per file, so the log folder
                                                 ' is offered here. Zero hits in Remove or Search are
                                                 ' reported as an ordinary outcome.
-                                                LogMessage($"Batch-Buchung fehlgeschlagen - keine Dokumente verarbeitet", "", GlobalConfig.LogLevelEnum.Warning, GlobalConfig.LogLevelEnum.Mandatory)
+                                                LogMessage($"Batch-Buchung fehlgeschlagen - keine Dokumente verarbeitet", "", GlobalConfig.LogLevelEnum.Warnings, GlobalConfig.LogLevelEnum.Debug)
                                                 Dim openLog As MsgBoxResult = MsgBox(
                                                 "Die Buchung konnte nicht hinzugefügt werden." & vbCrLf & vbCrLf &
                                                 "Möchten Sie den Log-Ordner öffnen, um die Fehlerdetails zu sehen?",
@@ -456,10 +456,10 @@ Partial Public Class UcPanelNewPremium
                                                 If openLog = MsgBoxResult.Yes Then LogTools.OpenLogFolder()
                                             Case BatchMode.Remove
                                                 MsgBox("Es wurden keine passenden Buchungen zum Entfernen gefunden.", MsgBoxStyle.Information, "Keine Buchungen gefunden")
-                                                LogMessage("Batch-Remove: Keine passenden Buchungen gefunden", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Mandatory)
+                                                LogMessage("Batch-Remove: Keine passenden Buchungen gefunden", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Debug)
                                             Case BatchMode.Search
                                                 MsgBox("Es wurden keine passenden Buchungen gefunden.", MsgBoxStyle.Information, "Keine Buchungen gefunden")
-                                                LogMessage("Batch-Search: Keine passenden Buchungen gefunden", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Mandatory)
+                                                LogMessage("Batch-Search: Keine passenden Buchungen gefunden", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Debug)
                                         End Select
                                     End If
 
@@ -474,10 +474,10 @@ Partial Public Class UcPanelNewPremium
                                 ' there goes to the outer Catch, which also leaves the loop.
                                 showDialog = False ' Dialog-Schleife beenden
                             Case MsgBoxResult.No
-                                LogMessage($"Batch-Buchung: User wählt 'Nein' - zurück zur Eingabe", "", GlobalConfig.LogLevelEnum.Debug, GlobalConfig.LogLevelEnum.Mandatory)
+                                LogMessage($"Batch-Buchung: User wählt 'Nein' - zurück zur Eingabe", "", GlobalConfig.LogLevelEnum.Debug, GlobalConfig.LogLevelEnum.Debug)
                                 ' Dialog-Schleife fortsetzen (erneut anzeigen)
                             Case MsgBoxResult.Cancel
-                                LogMessage($"Batch-Buchung abgebrochen vom User", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Mandatory)
+                                LogMessage($"Batch-Buchung abgebrochen vom User", "", GlobalConfig.LogLevelEnum.Info, GlobalConfig.LogLevelEnum.Debug)
                                 showDialog = False ' Dialog-Schleife beenden
                         End Select
                     Else
@@ -490,7 +490,7 @@ Partial Public Class UcPanelNewPremium
         Catch ex As Exception
             ' Any exception escaping the loop ends the whole operation with this log entry and
             ' message, including one raised after some documents were already changed.
-            LogMessage($"Exception in BuchungZuAllenSichtbarenHinzufügenToolStripMenuItem_Click: {ex.Message }", "", GlobalConfig.LogLevelEnum.Error, GlobalConfig.LogLevelEnum.Mandatory)
+            LogMessage($"Exception in BuchungZuAllenSichtbarenHinzufügenToolStripMenuItem_Click: {ex.Message }", "", GlobalConfig.LogLevelEnum.Errors, GlobalConfig.LogLevelEnum.Debug)
             MsgBox($"Fehler beim Hinzufügen der Buchung: {ex.Message}", MsgBoxStyle.Critical, "Fehler")
         Finally
             ' Event-Handler immer deregistrieren

@@ -212,7 +212,7 @@ Partial Public Class UcPanelNewPremium
                                                                 ' A failure in one file is logged and the loop goes
                                                                 ' on. That file is not counted and its mark stays
                                                                 ' unchanged.
-                                                                LogTools.LogMessage($"Fehler beim Verarbeiten von {Pfad}: {ex.Message}", , GlobalConfig.LogLevelEnum.Error)
+                                                                LogTools.LogMessage($"Fehler beim Verarbeiten von {Pfad}: {ex.Message}", , GlobalConfig.LogLevelEnum.Errors)
                                                             End Try
                                                         End If
                                                     End If
@@ -242,7 +242,7 @@ Partial Public Class UcPanelNewPremium
                                                         LogTools.LogMessage($"RegularPosting erfolgreich zu {Successfull} Dokumenten hinzugefügt", , GlobalConfig.LogLevelEnum.Info)
 
                                                     Else
-                                                        LogTools.LogMessage($"RegularPosting fehlgeschlagen - keine Dokumente verarbeitet", , GlobalConfig.LogLevelEnum.Warn)
+                                                        LogTools.LogMessage($"RegularPosting fehlgeschlagen - keine Dokumente verarbeitet", , GlobalConfig.LogLevelEnum.Warnings)
                                                         MsgBox("Die regelmäßige Buchung konnte nicht hinzugefügt werden.",
                                                                    MsgBoxStyle.Exclamation,
                                                                    "Fehler")
@@ -282,7 +282,7 @@ Partial Public Class UcPanelNewPremium
         Catch ex As Exception
             ' This catches anything not handled per file, including failures in dialogs and
             ' confirmation, and reports it to the user.
-            LogTools.LogMessage($"Exception in RegelmäßigeBuchungHinzufügenentfernenZuvonAllenSichtbarenToolStripMenuItem_Click: {ex.Message}", , GlobalConfig.LogLevelEnum.Error)
+            LogTools.LogMessage($"Exception in RegelmäßigeBuchungHinzufügenentfernenZuvonAllenSichtbarenToolStripMenuItem_Click: {ex.Message}", , GlobalConfig.LogLevelEnum.Errors)
             MsgBox($"Fehler beim Hinzufügen der regelmäßigen Buchung: {ex.Message}", MsgBoxStyle.Critical, "Fehler")
         Finally
             RemoveHandler Actions.DocumentSaved, AddressOf ActionDocumentSaved

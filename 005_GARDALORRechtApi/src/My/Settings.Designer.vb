@@ -842,4 +842,17 @@ Namespace My
 End Namespace
 
 Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>
+    Friend Module MySettingsProperty
+
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>
+        Friend ReadOnly Property Settings() As Global.GARDALOR.Recht.Api.My.MySettings
+            Get
+                Return Global.GARDALOR.Recht.Api.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

@@ -6,8 +6,8 @@ Namespace EVVONEX.DocServer
         ''' Returns an entry for every PostingTypeEnum value; types without a case get an empty
         ''' list. Dated texts are built from Today, so the result shifts with the calendar.
         ''' </summary>
-        Public Shared Function getAllAutoTexts() As Dictionary(Of GARDALOR.EVVONEX.DocServer.PostingEnums.PostingTypeEnum, List(Of String))
-            Dim AutoTexts As New Dictionary(Of GARDALOR.EVVONEX.DocServer.PostingEnums.PostingTypeEnum, List(Of String))
+        Public Shared Function getAllAutoTexts() As Dictionary(Of GARDALOR.FA367.DocServer.PostingEnums.PostingTypeEnum, List(Of String))
+            Dim AutoTexts As New Dictionary(Of GARDALOR.FA367.DocServer.PostingEnums.PostingTypeEnum, List(Of String))
             Dim defaultZahlungTexts() As String = New String() {"Zahlung", "Mietzahlung", "Rate "}
             Dim defaultZahlungAufHFTexts() As String = New String() {"Zahlung auf Hauptforderung", "Zahlung auf HF", "Tilgung", "Gutschrift"}
             Dim defaultForderungTexts() As String = New String() {"Forderung", "Forderungsänderung", "Hauptforderung", "Mietforderung", "Leasingrate", "Rechnung "}

@@ -4,7 +4,7 @@ Namespace FA367.DocServer
 ''' InsertBankdaten are part of the stored format.
 ''' </summary>
 Public Class Anwalt
-    Inherits GARDALOR.FA367.DocServer.Adresse
+    Inherits GARDALOR.EVVONEX.DocServer.Adresse
 
     ''' <summary>
     ''' Deserialisiert [Anwalt] aus einem JSON string

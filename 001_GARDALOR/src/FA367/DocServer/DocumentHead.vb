@@ -5,7 +5,7 @@ Namespace FA367.DocServer
 ''' Bekannt Werte, die für die Berechnung der Gebühren erforderlich sind
 ''' </summary>
 Public Class Gebuehren
-	Implements Interfaces.ISerializable
+	Implements EVVONEX.DocServer.Interfaces.ISerializable
 
 	''' <summary>
 	''' Set only by the constructor; nothing in this class reads it.
@@ -36,14 +36,14 @@ Public Class Gebuehren
 	Public Property GkgGueltig As String = "GKG Tabelle 2014"
 	Public Property GkgBuchungGUID As String
 
-	Public Overridable Function getXmlElementName() As String Implements Interfaces.ISerializable.getXmlElementName
+	Public Overridable Function getXmlElementName() As String Implements EVVONEX.DocServer.Interfaces.ISerializable.getXmlElementName
 		Return "Gebuehren"
 	End Function
 
 	''' <summary>
 	''' Umschließt, definiert und serialisiert im Besitz befindliche Objekt mittels XML
 	''' </summary>
-	Public Sub XmlWriteElement(xmlTextWriter As System.Xml.XmlTextWriter) Implements Interfaces.ISerializable.XmlWriteElement
+	Public Sub XmlWriteElement(xmlTextWriter As System.Xml.XmlTextWriter) Implements EVVONEX.DocServer.Interfaces.ISerializable.XmlWriteElement
 
 		' All attributes are written before the RvgGebuehr child elements, because an XML writer
 		' takes attributes only ahead of child content.
@@ -89,7 +89,7 @@ Public Class Gebuehren
 End Class
 
 Public Class RvgGebuehr
-	Implements Interfaces.ISerializable
+	Implements EVVONEX.DocServer.Interfaces.ISerializable
 
 	Public Property RvgNummer As String
 	Public Property RvgBezeichnung As String
@@ -97,14 +97,14 @@ Public Class RvgGebuehr
 	Public Property RvgBasisBetrag As Decimal
 	Public Property RvgBetrag As Decimal
 
-	Public Overridable Function getXmlElementName() As String Implements Interfaces.ISerializable.getXmlElementName
+	Public Overridable Function getXmlElementName() As String Implements EVVONEX.DocServer.Interfaces.ISerializable.getXmlElementName
 		Return "RvgGebuehren"
 	End Function
 
 	''' <summary>
 	''' Umschließt, definiert und serialisiert im Besitz befindliche Objekt mittels XML
 	''' </summary>
-	Public Sub XmlWriteElement(xmlTextWriter As System.Xml.XmlTextWriter) Implements Interfaces.ISerializable.XmlWriteElement
+	Public Sub XmlWriteElement(xmlTextWriter As System.Xml.XmlTextWriter) Implements EVVONEX.DocServer.Interfaces.ISerializable.XmlWriteElement
 
 		With xmlTextWriter
 			.WriteStartElement(getXmlElementName())

@@ -166,8 +166,8 @@ Namespace FA367.DocServer
         ''' Liefert dre Referenzierten Konten zurück.
         ''' </summary>
         Friend Function ResolveReferences(AccountManager As AccountManager, Optional IgnoreMissingReferences As Boolean = False) As List(Of Account)
-            Dim loglevel = GlobalConfig.LogLevelEnum.LogEverything
-            LogTools.LogMessage("ResolveReferences: PostingType=" & _Posting.PostingType.ToString & ", PostingBaseType=" & _Posting.PostingBaseType.ToString & ", ID=" & _Posting.ID & ", Gruppen=" & _ReferenceGroups.Count, "", GlobalConfig.LogLevelEnum.LogEverything, loglevel)
+            Dim loglevel = GlobalConfig.LogLevelEnum.Debug
+            LogTools.LogMessage("ResolveReferences: PostingType=" & _Posting.PostingType.ToString & ", PostingBaseType=" & _Posting.PostingBaseType.ToString & ", ID=" & _Posting.ID & ", Gruppen=" & _ReferenceGroups.Count, "", GlobalConfig.LogLevelEnum.Debug, loglevel)
             Dim qTargetAccounts As New List(Of Account)
             ' With no groups, a default group is stored in this cluster for three posting types.
             ' It has no references, so its Mode is All and the whole group is expanded below. The
@@ -208,7 +208,7 @@ Namespace FA367.DocServer
                                                             ", PostingID=" & _Posting.ID & _
                                                             ", Datum=" & Format(_Posting.Date, "yyyy-MM-dd") & _
                                                             ", Betrag=" & _Posting.Amount.ToString("0.00") & _
-                                                            ", AnzahlGruppen=" & AccountManager.GetAccountGroups.Count, "", GlobalConfig.LogLevelEnum.LogWarnings, loglevel)
+                                                            ", AnzahlGruppen=" & AccountManager.GetAccountGroups.Count, "", GlobalConfig.LogLevelEnum.Warnings, loglevel)
                                         ' The reference is marked unresolved so that later calls
                                         ' skip it at the Resolved check. With
                                         ' IgnoreMissingReferences the account is left out and the
@@ -254,7 +254,7 @@ Namespace FA367.DocServer
     End Class
 
     Public Class ReferenceGroup
-        Implements Interfaces.ISerializable
+        Implements EVVONEX.DocServer.Interfaces.ISerializable
 
         Private _group As AccountGroup.AccountGroupEnum
         Private _references As List(Of Reference)
@@ -400,10 +400,10 @@ Namespace FA367.DocServer
             Next
         End Sub
 
-        Public Function getXmlElementName() As String Implements Interfaces.ISerializable.getXmlElementName
+        Public Function getXmlElementName() As String Implements EVVONEX.DocServer.Interfaces.ISerializable.getXmlElementName
             Return "ReferenzGruppe"
         End Function
-        Public Overridable Sub XmlWriteElement(xmlTextWriter As XmlTextWriter) Implements Interfaces.ISerializable.XmlWriteElement
+        Public Overridable Sub XmlWriteElement(xmlTextWriter As XmlTextWriter) Implements EVVONEX.DocServer.Interfaces.ISerializable.XmlWriteElement
             With xmlTextWriter
                 .WriteStartElement(getXmlElementName)
                 .WriteAttributeString("ID", ID)
@@ -430,7 +430,7 @@ Namespace FA367.DocServer
         End Function
 
         Public Class Reference
-            Implements Interfaces.ISerializable
+            Implements EVVONEX.DocServer.Interfaces.ISerializable
 
             Private _Amount As Decimal
             Private _AccountKey As AccountKey
@@ -438,7 +438,7 @@ Namespace FA367.DocServer
 
             Public Property Resolved As Boolean = False
 
-            Public Function getXmlElementName() As String Implements Interfaces.ISerializable.getXmlElementName
+            Public Function getXmlElementName() As String Implements EVVONEX.DocServer.Interfaces.ISerializable.getXmlElementName
                 Return "Referenz"
             End Function
 
@@ -461,7 +461,7 @@ Namespace FA367.DocServer
                 _Amount = Amount
             End Sub
 
-            Public Sub XmlWriteElement(xmlTextWriter As XmlTextWriter) Implements Interfaces.ISerializable.XmlWriteElement
+            Public Sub XmlWriteElement(xmlTextWriter As XmlTextWriter) Implements EVVONEX.DocServer.Interfaces.ISerializable.XmlWriteElement
                 'Nur Nummer!
                 xmlTextWriter.WriteStartElement(getXmlElementName)
                 ' The date is not written. Resolve sets it again from the journal entry. The

@@ -132,8 +132,8 @@ Public Class Session
         End Function
     End Class
     Public Shared Event AbortProgram(ByVal sender As Object, ByVal e As EventArgs)
-    Public Shared Event Progress(ByVal sender As Object, ByVal e As Toolbox.Import.ProgressEventargs)
-    Public Event ImportLoaded(ByVal sender As Object, ByVal e As Toolbox.Import.ImportEventargs)
+    Public Shared Event Progress(ByVal sender As Object, ByVal e As EVVONEX.DocServer.import.ProgressEventargs)
+    Public Event ImportLoaded(ByVal sender As Object, ByVal e As EVVONEX.DocServer.import.ImportEventargs)
     Public MyID As String = ""
 
     Private WithEvents _orgConnection As DDEConnector
@@ -285,7 +285,7 @@ Public Class Session
         End Get
     End Property
 
-    Public Sub Import_Loaded(sender As Object, e As Toolbox.Import.ImportEventargs)
+    Public Sub Import_Loaded(sender As Object, e As EVVONEX.DocServer.import.ImportEventargs)
         RaiseEvent ImportLoaded(sender, e)
     End Sub
 
@@ -293,7 +293,7 @@ Public Class Session
     ''' Reports progress with the session as sender. Import_Loaded, in contrast, passes the original
     ''' sender on.
     ''' </summary>
-    Public Sub HandleProgress(sender As Object, e As Toolbox.Import.ProgressEventargs)
+    Public Sub HandleProgress(sender As Object, e As EVVONEX.DocServer.import.ProgressEventargs)
         RaiseEvent Progress(Me, e)
     End Sub
 
@@ -302,7 +302,7 @@ Public Class Session
     ''' dirty check. Import errors are swallowed and the document is reloaded as far as it was
     ''' filled.
     ''' </summary>
-    Public Function ImportCSV(DocumentFile As String, Optional doc As Document = Nothing, Optional importStyle As Toolbox.Import.ImportStyleEnum = Toolbox.Import.ImportStyleEnum.Standard) As Document
+    Public Function ImportCSV(DocumentFile As String, Optional doc As Document = Nothing, Optional importStyle As EVVONEX.DocServer.import.ImportStyleEnum = EVVONEX.DocServer.import.ImportStyleEnum.Standard) As Document
         Dim cancel As Boolean = False
 
         Dim e As New SessionFileEventArgs
@@ -317,22 +317,22 @@ Public Class Session
                 doc = ActiveDocument
             End If
             Try
-                AddHandler GARDALOR.FA367.Toolbox.Import.Progress, AddressOf HandleProgress
-                AddHandler GARDALOR.FA367.Toolbox.Import.ImportLoaded, AddressOf Import_Loaded
+                AddHandler GARDALOR.EVVONEX.DocServer.import.Progress, AddressOf HandleProgress
+                AddHandler GARDALOR.EVVONEX.DocServer.import.ImportLoaded, AddressOf Import_Loaded
                 Select Case importStyle
-                    Case Toolbox.Import.ImportStyleEnum.Kirmes
-                        GARDALOR.FA367.Toolbox.Import.ImportCSVfileKirmes(doc, DocumentFile, ";")
+                    Case EVVONEX.DocServer.import.ImportStyleEnum.Kirmes
+                        GARDALOR.EVVONEX.DocServer.import.ImportCSVfileKirmes(doc, DocumentFile, ";")
                     ' The SavedConfig style imports nothing; the document is only reloaded.
-                    Case Toolbox.Import.ImportStyleEnum.SavedConfig
+                    Case EVVONEX.DocServer.import.ImportStyleEnum.SavedConfig
 
                     Case Else
-                        GARDALOR.FA367.Toolbox.Import.ImportCSVfileStandard(doc, DocumentFile, ",", False, Nothing)
+                        GARDALOR.EVVONEX.DocServer.import.ImportCSVfileStandard(doc, DocumentFile, ",", False, Nothing)
                 End Select
 
             Catch ex As Exception
             End Try
             Try
-                RemoveHandler GARDALOR.FA367.Toolbox.Import.Progress, AddressOf HandleProgress
+                RemoveHandler GARDALOR.EVVONEX.DocServer.import.Progress, AddressOf HandleProgress
             Catch ex As Exception
             End Try
             LoadDocument(doc)
@@ -590,7 +590,7 @@ Public Class Session
     ''' interest-day method follows the active document when there is one, otherwise the Document
     ''' default.
     ''' </summary>
-    Public Function NewUnmanagedDocument(import As Toolbox.importRecord, full_filename As String) As Document
+    Public Function NewUnmanagedDocument(import As importRecord, full_filename As String) As Document
         Dim neueFa367Datei As New Document
         If Me._ActiveDocument IsNot Nothing Then
             neueFa367Datei.Head.Zinstage = Me._ActiveDocument.Head.Zinstage ' Zinsberechnungsmethode gleich wie aktuelle Datei
@@ -1345,7 +1345,7 @@ Public Class Session
     ''' Adds one DateUser for each element that has at least one attribute. An element without
     ''' attributes adds nothing.
     ''' </summary>
-    Private Shared Sub ReadValuesPrintedSaved(ByVal xmlRead As System.Xml.XmlReader, ByVal infoPath As System.Collections.Generic.List(Of GARDALOR.FA367.DocServer.DateUser))
+    Private Shared Sub ReadValuesPrintedSaved(ByVal xmlRead As System.Xml.XmlReader, ByVal infoPath As System.Collections.Generic.List(Of GARDALOR.EVVONEX.DocServer.DateUser))
         With xmlRead
             If .AttributeCount > 0 Then
                 Dim n As New DateUser(False)
