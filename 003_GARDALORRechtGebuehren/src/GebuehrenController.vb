@@ -60,8 +60,8 @@ Public Class GebuehrenController
                 CheckBox.Checked = True
             Case RVG.WelcheGebuehrEnum.TerminsGebuehr
                 Select Case _InstanzController.Value
-                    Case RVG.InstanzEnum.Klage,
-                         RVG.InstanzEnum.Beschwerde,
+                    Case RVG.InstanzEnum.ErsteInstanz,
+                         RVG.InstanzEnum.ZweiteInstanz,
                          RVG.InstanzEnum.Mahnbescheid ' kein Selektor beim Mahnbescheid
                         CheckBox.Checked = True
                     Case Else
@@ -149,14 +149,16 @@ Public Class GebuehrenController
     Private _Value As Double = 0
 
     ''' <summary>
-    ''' Unchecked lines always count as 0. Anrechnung, Umsatzsteuer and AnwaltsVergütung are
-    ''' reported as negative amounts.
+    ''' Unchecked lines always count as 0. The Anrechnung lines, Umsatzsteuer and AnwaltsVergütung
+    ''' are reported as negative amounts.
     ''' </summary>
     Public ReadOnly Property Value As Double
         Get
             If CheckBox.Checked Then
                 Select Case Gebühr
-                    Case RVG.WelcheGebuehrEnum.Anrechnung,
+                    Case RVG.WelcheGebuehrEnum.AnrechnungGeschäftsgebühr,
+                         RVG.WelcheGebuehrEnum.AnrechnungVerfahrensgebühr,
+                         RVG.WelcheGebuehrEnum.AnrechnungTerminsgebühr,
                          RVG.WelcheGebuehrEnum.Umsatzsteuer,
                          RVG.WelcheGebuehrEnum.AnwaltsVergütung
                         Return -(_Value)

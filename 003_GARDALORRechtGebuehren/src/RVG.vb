@@ -60,6 +60,8 @@ Public Class RVG
         TerminsGebuehr = 2
         Auslagenpauschale = 0
         EinigungsGebühr = 11
+        AnwaltsVergütung = 12
+        Umsatzsteuer = 13
     End Enum
 
 

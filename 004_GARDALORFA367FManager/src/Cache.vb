@@ -38,7 +38,7 @@ Public Class Cache
     ''' it was set to Nothing.
     ''' </summary>
     Private WithEvents _BW As New System.ComponentModel.BackgroundWorker
-    Private progressForm As frmProgressFM
+    Private progressForm As frmProgress
 
     Private numberOfFiles As Integer = 0
     Private numberOfFilesToCalculate As Integer = 0
@@ -827,7 +827,9 @@ Public Class Cache
                     Task.Run(Sub()
                                  Try
                                      Dim activeThreads As Integer = Interlocked.Increment(activeThreadCount)
-                                     Dim processorNumber As UInteger = NativeMethods.GetCurrentProcessorNumber()
+                                     Dim processorNumber As UInteger = 0
+                                     ' kernel32 exists on Windows only; elsewhere the log line goes without the processor.
+                                     Try : processorNumber = NativeMethods.GetCurrentProcessorNumber() : Catch : End Try
                                      LogMessage($"--> Thread gestartet (aktive Threads: {activeThreads}) auf Prozessor {processorNumber} für {displayName}.", , LogLevelEnum.Debug)
                                      UpdateCacheRecord(dateiname)
                                  Catch ex As Exception
@@ -1391,7 +1393,7 @@ Public Class Cache
                         Catch ex As Exception
                         End Try
                     End With
-                    Dim ActualPaymentList = (From z In ActualPostingList Where z.PostingBaseType = DocServer.PostingEnums.PostingBaseTypeEnum.Zahlungseingang Order By z.Date)
+                    Dim ActualPaymentList = (From z In ActualPostingList Where z.PostingBaseType = DocServer.PostingEnums.PostingBaseTypeEnum.Payment Order By z.Date)
                     With CR
                         .AnzahlZahlungen = ActualPaymentList.Count
                         If .AnzahlZahlungen > 0 Then
@@ -1416,11 +1418,11 @@ Public Class Cache
                     Try
                         ' A missing account group throws. Rest values set before it are kept and
                         ' the rest are skipped.
-                        .RestHF = postingLast.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.Hauptforderung).Balance
-                        .RestHfZinsen = postingLast.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.HfZinsen).Balance
-                        .RestKosten = postingLast.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.Kosten).Balance
-                        .RestKostenZinsen = postingLast.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.KostenZinsen).Balance
-                        .RestVzKosten = postingLast.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.VorgerichtlicheKosten).Balance
+                        .RestHF = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.Hauptforderung).Balance
+                        .RestHfZinsen = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.HfZinsen).Balance
+                        .RestKosten = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.Kosten).Balance
+                        .RestKostenZinsen = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.KostenZinsen).Balance
+                        .RestVzKosten = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.VorgerichtlicheKosten).Balance
                     Catch ex As Exception
                         LogMessage($"Exeption beim Laden der RestDaten der FA: {documentToShow.Filename}: {ex.Message}", , LogLevelEnum.Errors)
                     End Try
@@ -1510,11 +1512,11 @@ Public Class Cache
                     ' Zero amounts neither count nor add.
                     If posting.Amount <> 0 Then
                         Select Case posting.PostingBaseType
-                            Case DocServer.PostingEnums.PostingBaseTypeEnum.Zahlungseingang
+                            Case DocServer.PostingEnums.PostingBaseTypeEnum.Payment
                                 p += 1
                                 CR.VorliegendeZahlungen += posting.Amount
                             ' Corrections count as open claims together with claims.
-                            Case DocServer.PostingEnums.PostingBaseTypeEnum.Forderung, DocServer.PostingEnums.PostingBaseTypeEnum.ReKorrektur
+                            Case DocServer.PostingEnums.PostingBaseTypeEnum.Debit, DocServer.PostingEnums.PostingBaseTypeEnum.Reposting
                                 f += 1
                                 CR.VorliegendeForderungen += posting.Amount
                         End Select
