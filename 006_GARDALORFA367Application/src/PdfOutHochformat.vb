@@ -6,7 +6,7 @@ Imports PdfSharp.Fonts
 Imports PdfSharp.Pdf
 Imports GARDALOR.FA367.Constants
 Imports GARDALOR.FA367.DocServer
-Imports GARDALOR.FA367.DocServer.AccountGroup
+Imports GARDALOR.EVVONEX.DocServer.AccountGroup
 Imports GARDALOR.FA367.Frontend
 Imports GARDALOR.FA367.Application.PdfOut
 Imports GARDALOR.Recht.Api

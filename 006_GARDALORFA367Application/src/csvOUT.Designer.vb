@@ -1,7 +1,7 @@
 #Region "Imports"
 
 Imports GARDALOR.FA367.Toolbox.Messaging
-Imports GARDALOR.FA367.DocServer.Display
+Imports GARDALOR.EVVONEX.DocServer.Display
 Imports GARDALOR.FA367.DocServer
 #End Region
 

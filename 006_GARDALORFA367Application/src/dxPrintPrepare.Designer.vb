@@ -2441,7 +2441,7 @@ Partial Class dxPrintPrepare
         '
         'DocumentLinkBindingSource
         '
-        Me.DocumentLinkBindingSource.DataSource = GetType(Global.GARDALOR.FA367.DocServer.DocumentLink)
+        Me.DocumentLinkBindingSource.DataSource = GetType(Global.GARDALOR.EVVONEX.DocServer.DocumentLink)
         '
         'dxPrintPrepare
         '

@@ -1,4 +1,5 @@
-Partial Class frmPrintPrepare
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class frmPrintPrepare
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -1369,7 +1370,7 @@ Partial Class frmPrintPrepare
         '
         'DocumentLinkBindingSource
         '
-        Me.DocumentLinkBindingSource.DataSource = GetType(Global.GARDALOR.FA367.DocServer.DocumentLink)
+        Me.DocumentLinkBindingSource.DataSource = GetType(Global.GARDALOR.EVVONEX.DocServer.DocumentLink)
         '
         'GridViewDocuments
         '
@@ -1628,4 +1629,68 @@ Partial Class frmPrintPrepare
         Me.ResumeLayout(False)
 
     End Sub
+
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents txtTitel As System.Windows.Forms.TextBox
+    Friend WithEvents LinkAnwaltsdaten As System.Windows.Forms.LinkLabel
+    Friend WithEvents chkIBAN_RA As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIBAN_Glaeubiger As System.Windows.Forms.CheckBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkStand As System.Windows.Forms.CheckBox
+    Friend WithEvents txtZusatztext As System.Windows.Forms.TextBox
+    Friend WithEvents chkZusatztext As System.Windows.Forms.CheckBox
+    Friend WithEvents txtWeitererText As System.Windows.Forms.TextBox
+    Friend WithEvents chkWeitererText As System.Windows.Forms.CheckBox
+    Friend WithEvents chkZuZahlenderBetrag As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDelayedPayment As System.Windows.Forms.CheckBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents chkSums As System.Windows.Forms.CheckBox
+    Friend WithEvents dtpInterestDay As System.Windows.Forms.DateTimePicker
+    Friend WithEvents chkInterestUntilToday As System.Windows.Forms.CheckBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblBeispielTabelle As System.Windows.Forms.Label
+    Friend WithEvents lblBeispielUeberschrift As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cboFontHeader As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents cboFontTable As System.Windows.Forms.ComboBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents TabNavPageDocuments As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents SplitContainerControl3 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents SplitContainerControl4 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents GridControlDocuments As DevExpress.XtraGrid.GridControl
+    Friend WithEvents DocumentLinkBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents GridViewDocuments As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCreated As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colSelected As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTyp As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDruckenMitPDF As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colWiedervorlage As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colWVL_shown As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colBeschreibung As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colMemo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPdfText As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPath As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDateiname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colFileDateTime As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colFileSize As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colFileSizeText As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colFileHash As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colHinzugefügtAm As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colHinzugefügtVon As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ToolTipController1 As DevExpress.Utils.ToolTipController
+    Friend WithEvents lblError As DevExpress.XtraEditors.LabelControl
 End Class

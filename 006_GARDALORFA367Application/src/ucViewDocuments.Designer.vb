@@ -340,7 +340,7 @@ Partial Class ucViewDocuments
         '
         'DocumentLinkBindingSource
         '
-        Me.DocumentLinkBindingSource.DataSource = GetType(GARDALOR.FA367.DocServer.DocumentLink)
+        Me.DocumentLinkBindingSource.DataSource = GetType(GARDALOR.EVVONEX.DocServer.DocumentLink)
         '
         'GridViewDocuments
         '

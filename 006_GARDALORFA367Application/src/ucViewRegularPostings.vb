@@ -36,7 +36,7 @@ Public Class ucViewRegularPostings
         Me.dvBuchungsTypen = New DataView(GARDALOR.FA367.DocServer.PostingEnums.PostingTypes(False))
         Me.cmBuchungsTypen = CType(Me.BindingContext(Me.dvBuchungsTypen), CurrencyManager)
 
-        Me.dvTimeUnits = New DataView(GARDALOR.FA367.DocServer.TimeUnits.DataTable)
+        Me.dvTimeUnits = New DataView(GARDALOR.EVVONEX.DocServer.TimeUnits.DataTable)
         Me.cmTimeUnits = CType(Me.BindingContext(Me.dvTimeUnits), CurrencyManager)
 
         Dim buchungsTyp As DataGridViewComboBoxColumn

@@ -35,6 +35,7 @@ Namespace EVVONEX.DocServer
             InterestedCosts
             MainDebitInterest
             MainDebit
+            Undefined
         End Enum
 
         Private Const AccG_CostInterest As String = "Zinsen auf Kosten"

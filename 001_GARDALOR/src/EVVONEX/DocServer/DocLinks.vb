@@ -255,7 +255,7 @@ Public Class DocumentLink
   Sub OpenFile()
     ' A missing or empty path, or a file that no longer exists, is skipped without an error.
     If Path IsNot Nothing AndAlso Path <> "" AndAlso IO.File.Exists(Path) Then
-      GARDALOR.EVVONEX.Toolbox.Tools.OpenFile(Path)
+      GARDALOR.FA367.Toolbox.Tools.OpenFile(Path)
     End If
   End Sub
 

@@ -101,7 +101,7 @@ Namespace EVVONEX.DocServer
       If _Cycle = DateInterval.Month Or _
          _Cycle = DateInterval.Quarter Or _
          _Cycle = DateInterval.Year Then
-        If Toolbox.Tools.IsEndOfMonth(NextDate) Then
+        If FA367.Toolbox.Tools.IsEndOfMonth(NextDate) Then
           IsEndOfMonth = True
         End If
       End If
@@ -111,8 +111,8 @@ Namespace EVVONEX.DocServer
       ' This restores month ends that DateAdd lost. Starting from 28 Feb, which is a month end,
       ' DateAdd yields 28 Mar, and that is moved to 31 Mar. Without the flag the day would stay at
       ' 28 from then on.
-      If IsEndOfMonth And Not Toolbox.Tools.IsEndOfMonth(NextDate) Then
-        NextDate = Toolbox.Tools.EndOfMonth(NextDate)
+      If IsEndOfMonth And Not FA367.Toolbox.Tools.IsEndOfMonth(NextDate) Then
+        NextDate = FA367.Toolbox.Tools.EndOfMonth(NextDate)
       End If
     End Sub
 
@@ -192,6 +192,7 @@ Namespace EVVONEX.DocServer
       Property PostingType() As PostingEnums.PostingTypeEnum
       ' delegate to inform, that the debit amount has changed
       Delegate Sub AmountChangedEventHandler(ByVal sender As Object, ByVal e As PostingEventArgs.PostingChangedEventArgs(Of Decimal))
+      Event AmountChanged As AmountChangedEventHandler
       Property Text As String
       ReadOnly Property TextOriginal As String
       ReadOnly Property PostingBaseType() As PostingEnums.PostingBaseTypeEnum
@@ -202,6 +203,7 @@ Namespace EVVONEX.DocServer
       Property [Date] As DateTime
       Property DateOriginal As DateTime
       Delegate Sub DateChangedEventHandler(ByVal sender As Object, ByVal e As PostingEventArgs.PostingChangedEventArgs(Of DateTime))
+      Event DateChanged As DateChangedEventHandler
       Property IsTemporary As Boolean
 
       Function GetReferenceCluster() As ReferenceCluster

@@ -270,7 +270,7 @@ Public Class AccountManager
             Dim zins2 As Date = DateAdd(DateInterval.Day, 1D, zins1)
             ' Under 30/360 a 31st is not an interest day. From the 30th of a 31-day month, the
             ' next day counted is the 1st of the following month.
-            If Day(zins1) = 30 And Day(zins2) = 31 And _doc367.Head.Zinstage = Kopfdaten.Zinsmethode.kfm_30_360 Then
+            If DateAndTime.Day(zins1) = 30 And DateAndTime.Day(zins2) = 31 And _doc367.Head.Zinstage = Kopfdaten.Zinsmethode.kfm_30_360 Then
                 'Sonderbehandlung für 30-360 Zinsen
                 zins2 = DateAdd(DateInterval.Day, 2D, zins1)
             End If
@@ -637,7 +637,7 @@ Public Class AccountManager
         Dim ReferenceCluster As ReferenceCluster = PaymentPost.GetReferenceCluster
         If ReferenceCluster IsNot Nothing Then
             For Each ReferenceGroup As ReferenceGroup In ReferenceCluster.GetReferenceGroups()
-                If ReferenceGroup.Group <> AccountGroup.AccountGroupEnum.All AndAlso ReferenceGroup.Group <> AccountGroup.AccountGroupEnum.Default AndAlso ReferenceGroup.Mode = ReferenceGroup.ReferenceMode.Several Then
+                If ReferenceGroup.Group <> AccountGroup.AccountGroupEnum.All AndAlso ReferenceGroup.Group <> AccountGroup.AccountGroupEnum.General AndAlso ReferenceGroup.Mode = ReferenceGroup.ReferenceMode.Several Then
                     Try
                         For Each r As ReferenceGroup.Reference In ReferenceGroup.References
                             If r.AccountKey.AccountID = DebitPost.ID Then

@@ -58,9 +58,10 @@ Public Class Calculation
     Public Shared Function days365(ByVal date1 As Date, ByVal date2 As Date) As Long
         Dim res As Long
 
-        ' Counts actual calendar days and is negative when date2 is earlier. The week arguments
-        ' have no effect on the Day interval.
-        res = DateDiff(DateInterval.Day, date1, date2, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+        ' Counts actual calendar days and is negative when date2 is earlier. The time of day is
+        ' dropped, so a posting shown at 18:00 or 23:59:59 still counts its whole day. The week
+        ' arguments have no effect on the Day interval.
+        res = DateDiff(DateInterval.Day, date1.Date, date2.Date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
         Return res
 
@@ -84,7 +85,7 @@ Public Class Calculation
 
         Dim dy, dm, ddiff As Integer
 
-        dy = yy(nd2) - Year(nd1)
+        dy = yy(nd2) - DateAndTime.Year(nd1)
         dm = mm(nd2) - mm(nd1)
         ddiff = dd(nd2) - dd(nd1)
 
@@ -94,15 +95,15 @@ Public Class Calculation
     End Function
 
     Private Shared Function yy(ByVal pDate As Date) As Integer
-        yy = Year(pDate)
+        yy = DateAndTime.Year(pDate)
     End Function
 
     Private Shared Function mm(ByVal pDate As Date) As Integer
-        mm = Month(pDate)
+        mm = DateAndTime.Month(pDate)
     End Function
 
     Private Shared Function dd(ByVal pDate As Date) As Integer
-        dd = Day(pDate)
+        dd = DateAndTime.Day(pDate)
     End Function
 
     Private Shared Function isLastFebruaryDay(pDate As Date) As Boolean

@@ -143,19 +143,19 @@ Public Class importRecord
 						End If
 						If UBound(record) >= 3 Then
 							Dim fv As String = record(3)
-							Me.Amount = Tools.XVal(fv)
+							Me.Amount = Toolbox.Tools.XVal(fv)
 							' A missing or non-numeric rate column falls through to the Else
 							' branch, which copies interest from the document's Hauptforderung.
 							If UBound(record) >= 4 AndAlso IsNumeric(record(4)) Then
 								Dim val As String = record(4)
-								Me.InterestRateValue = Tools.XVal(val)
+								Me.InterestRateValue = Toolbox.Tools.XVal(val)
 
 								If UBound(record) >= 5 Then
 									' If column 5 is missing or not numeric, InterestType keeps
 									' its default even though a rate was read.
 									If IsNumeric(record(5)) Then
 										fv = record(5)
-										Dim zinsart = Tools.XVal(fv)
+										Dim zinsart = Toolbox.Tools.XVal(fv)
 										' Kind 0 with rate 0 gives None, kind 0 with a rate gives
 										' Fixed, and any other kind gives EZB.
 										If zinsart = 0 And Me.InterestRateValue = 0 Then

@@ -334,10 +334,10 @@ Public Class Kopfdaten
     End Property
 
     ''' <summary>
-    ''' Default member: kopf(1) is the second debtor and kopf() the first. An index outside the list
+    ''' Default member: kopf(1) is the second debtor and kopf(0) the first. An index outside the list
     ''' throws ArgumentOutOfRangeException.
     ''' </summary>
-    Default Public ReadOnly Property Schuldner(Optional ByVal index As Integer = 0) As Adresse
+    Default Public ReadOnly Property Schuldner(ByVal index As Integer) As Adresse
         Get
             Return _schuldnerListe.Item(index)
         End Get

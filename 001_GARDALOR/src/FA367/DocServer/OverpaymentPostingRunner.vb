@@ -33,7 +33,7 @@ Public Class OverpaymentPostingRunner
         Dim abzubuchen As AccountPostingAmounts
 
         'angepasst per 12.5.24 für die Fehlinterpretation der 3 Gruppen
-        If group._Group = AccountGroup.AccountGroupEnum.Kosten Then
+        If group._Group = AccountGroup.AccountGroupEnum.General Then
             abzubuchen = New AccountPostingAmounts(0, -Tools.Min(-BalanceAmount.Balance, Posting.ConsumptionValue))
         Else
             abzubuchen = New AccountPostingAmounts(0, Tools.Min(BalanceAmount.Balance, Posting.RestValue.Credit))

@@ -111,14 +111,14 @@ Namespace FA367.DocServer
           End If
         End If
       Else
-        PostingProposed.SetDefaultValues(Nothing)
+        PostingProposed.SetDefaultValues(betrag:=Nothing)
       End If
 
       Return PostingProposed
     End Function
 
     Public Shared Function CreateEmptyRegularPosting(ByVal Doc367 As Document) As RegularPosting
-      Dim Post As New RegularPosting(doc367:=Doc367)
+      Dim Post As New RegularPosting(doc:=Doc367)
       Return Post
     End Function
 

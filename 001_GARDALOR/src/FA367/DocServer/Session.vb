@@ -1325,7 +1325,7 @@ Public Class Session
                                 Case "vorsteuerabzug"
                                     ' Any value that XVal turns into more than zero sets the flag;
                                     ' everything else clears it.
-                                    If Tools.XVal(.Value) > 0 Then
+                                    If Toolbox.Tools.XVal(.Value) > 0 Then
                                         adresse.VorsteuerAbzug = True
                                     Else
                                         adresse.VorsteuerAbzug = False
@@ -1636,10 +1636,11 @@ Public Class Session
                         If Not IsNothing(.Value) AndAlso .Value <> "" Then
                             Select Case LCase(.Name)
                                 Case "zinstage"
-                                    ' Only 360 selects the 30/360 method. Any other number gives
-                                    ' act_act, and text that is not a number throws.
-                                    If CType(.Value, Integer) = 360 Then
-                                        Data.Zinstage = Kopfdaten.Zinsmethode.kfm_30_360
+                                    ' XmlWrite stores the method's number (360, 361, 362, 365),
+                                    ' which is taken back as it is. Any other number gives act_act,
+                                    ' and text that is not a number throws.
+                                    If [Enum].IsDefined(GetType(Kopfdaten.Zinsmethode), CType(.Value, Integer)) Then
+                                        Data.Zinstage = CType(CType(.Value, Integer), Kopfdaten.Zinsmethode)
                                     Else
                                         Data.Zinstage = Kopfdaten.Zinsmethode.act_act
                                     End If

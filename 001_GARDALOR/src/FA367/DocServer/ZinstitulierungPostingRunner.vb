@@ -29,7 +29,7 @@ Public Class ZinstitulierungPostingRunner
         Else
             ' The credit never exceeds what is left on the journal posting. For example, balance
             ' 300 with rest credit 120 gives a credit of 120.
-            newPostingAmount = New AccountPostingAmounts(0, Min(BalanceAmount.Balance, Posting.RestValue.Credit))
+            newPostingAmount = New AccountPostingAmounts(0, Tools.Min(BalanceAmount.Balance, Posting.RestValue.Credit))
         End If
         ' The text always shows the amount without sign.
         Dim newPostingText As String = GetAccountPostingText(Math.Abs(newPostingAmount.Credit))

@@ -16,7 +16,7 @@ Public Class ZinsverjährungPostingRunner
     Public Function Consume(BalanceAmount As AccountPostingAmounts, group As AccountGroup, AccInterest As AccountInterestedAmount) As AccountPosting
         ' The rest debit is held negative and flipped for the comparison. For example, balance
         ' debit 200 with rest debit -50 gives Min(200, 50) = 50, booked as debit -50.
-        Dim newPostingAmount As New AccountPostingAmounts(-1 * Min(BalanceAmount.Debit, -1 * Posting.RestValue.Debit), 0)
+        Dim newPostingAmount As New AccountPostingAmounts(-1 * Tools.Min(BalanceAmount.Debit, -1 * Posting.RestValue.Debit), 0)
         ' The text gets the positive amount.
         Dim newPostingText As String = GetAccountPostingText(-newPostingAmount.Debit)
         Dim retV As New AccountPosting(Posting, newPostingAmount.Debit, 0, Posting.Date, newPostingText, AccInterest)

@@ -5,6 +5,11 @@ Namespace FA367.Toolbox
 Public Module Messaging
 
     ''' <summary>
+    ''' Bitte an die Sitzungen, das Programm zu beenden (Session leitet es als Session.AbortProgram weiter).
+    ''' </summary>
+    Public Event AbortProgram(ByVal sender As Object, ByVal e As EventArgs)
+
+    ''' <summary>
     ''' Zeigt einen Fehler im eigenen Fehler-Formular (mit Stack-Trace und Senden-Knopf).
     ''' </summary>
     Public Sub ShowError(ByVal Message As String, ByVal Title As String, ByVal ex As Exception, ByVal LizenzTyp As String)
