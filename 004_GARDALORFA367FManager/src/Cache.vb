@@ -1418,11 +1418,11 @@ Public Class Cache
                     Try
                         ' A missing account group throws. Rest values set before it are kept and
                         ' the rest are skipped.
-                        .RestHF = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.Hauptforderung).Balance
-                        .RestHfZinsen = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.HfZinsen).Balance
-                        .RestKosten = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.Kosten).Balance
-                        .RestKostenZinsen = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.KostenZinsen).Balance
-                        .RestVzKosten = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.VorgerichtlicheKosten).Balance
+                        .RestHF = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.MainDebit).Balance
+                        .RestHfZinsen = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.MainDebitInterest).Balance
+                        .RestKosten = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.Costs).Balance
+                        .RestKostenZinsen = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.CostInterest).Balance
+                        .RestVzKosten = postingLast.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.InterestedCosts).Balance
                     Catch ex As Exception
                         LogMessage($"Exeption beim Laden der RestDaten der FA: {documentToShow.Filename}: {ex.Message}", , LogLevelEnum.Errors)
                     End Try

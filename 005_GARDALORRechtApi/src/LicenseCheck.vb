@@ -414,6 +414,9 @@ Public Class LicenseCheck
         [Private] = 2
         Evaluation = 8
         Professional = 16
+        ' Editions the program asks for but GetLicenseVersion never returns, so no key reaches them.
+        RVG = 32
+        Abo2023 = 64
     End Enum
 
     Public Enum LicenseTypeEnum
@@ -427,6 +430,12 @@ Public Class LicenseCheck
         SKFI367 = 32
 
         bniceCUSTOM = 4096
+
+        ' Types the program asks for but GetLicenseType never returns, so no key reaches them.
+        QUALALIA = 64
+        Advanced = 128
+        Professional = 256
+        Special = 512
     End Enum
 
     Public Shared Function DashSegment(SegmentedText As String, number As Integer, Optional UntilNumber As Integer = 0) As String

@@ -213,6 +213,7 @@ Namespace DevExpress.XtraBars.Navigation
     Public Class TabNavigationPage
         Inherits NavigationPageBase
         Public ReadOnly Property Appearance As New AppearanceObject(Me)
+        Public Property PageVisible As Boolean = True
     End Class
     Public Class TransitionAnimationProperties
         Public Property FrameInterval As Integer
