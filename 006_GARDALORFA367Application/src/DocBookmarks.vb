@@ -207,7 +207,7 @@ Friend Class DocBookmarks
         ' Any of these markers makes the rate variable. "ÜB" also matches "über". Otherwise
         ' InterestValue keeps its default mode.
         If InStr(UCase(text), "ÜB") > 0 Or InStr(UCase(text), "EZB") > 0 Or InStr(LCase(text), "basiszins") > 0 Then
-            interest.InterestType = InterestValue.InterestModeEnum.Variable
+            interest.InterestType = InterestValue.InterestModeEnum.EZB
         End If
         Try
             p = CDec(numberText)

@@ -28,7 +28,7 @@ Partial Friend Class DocVars
         ' Any positive DiskontOffset means the rate follows a base rate. Zero or negative means
         ' Fixed.
         If CDec(ReadVariable(Doc, "DiskontOffset")) > Decimal.Zero Then
-            Return InterestValue.InterestModeEnum.Variable
+            Return InterestValue.InterestModeEnum.EZB
         End If
         Return InterestValue.InterestModeEnum.Fixed
     End Function
@@ -56,7 +56,7 @@ Partial Friend Class DocVars
     Private Shared Function Zpo104EZBZins(ByVal Doc As Microsoft.Office.Interop.Word.Document) As InterestValue.InterestModeEnum
         ' This applies the same test as ZpoZinssatz.
         If CDec(ReadVariable(Doc, "ZPOOffset")) > Decimal.Zero Then
-            Return InterestValue.InterestModeEnum.Variable
+            Return InterestValue.InterestModeEnum.EZB
         End If
         Return InterestValue.InterestModeEnum.Fixed
     End Function
@@ -97,5 +97,16 @@ Partial Friend Class DocVars
         End If
         ' The cast requires Zinsmethode to have a member with value 360.
         Return CType(DefaultZinstage, Kopfdaten.Zinsmethode)
+    End Function
+
+    ''' <summary>
+    ''' Value of the document variable Name; "" when the document has no such variable.
+    ''' </summary>
+    Private Shared Function ReadVariable(ByVal Doc As Microsoft.Office.Interop.Word.Document, ByVal Name As String) As String
+        Try
+            Return Doc.Variables(Name).Value
+        Catch ex As Exception
+            Return ""
+        End Try
     End Function
 End Class

@@ -44,8 +44,8 @@ Public Class ImportPaymentDefinition
         Public Property Filter_1 As String
         Public Property Filter_2 As String
 
-        Public Property PostingType As DocServer.PostingEnums.PostingTypeEnum = DocServer.PostingEnums.PostingTypeEnum.Sammelbuchung
-        Public Property AccountGroup As DocServer.AccountGroup.AccountGroupEnum = DocServer.AccountGroup.AccountGroupEnum.Auto
+        Public Property PostingType As DocServer.PostingEnums.PostingTypeEnum = DocServer.PostingEnums.PostingTypeEnum.Zahlung
+        Public Property AccountGroup As EVVONEX.DocServer.AccountGroup.AccountGroupEnum = EVVONEX.DocServer.AccountGroup.AccountGroupEnum.General
         Public BetragMin As Decimal?
         Public BetragMax As Decimal?
     End Class

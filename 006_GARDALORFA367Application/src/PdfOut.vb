@@ -438,7 +438,7 @@ Public MustInherit Class PdfOut
             If Amount.Debit <> 0 Then
                 Dim org As Integer = LinePosition
                 LinePosition = LinePosition + (YOffset * LineDistance)
-                OutPut(Display.FormatDec(Amount.Debit, False, False, Display.ShowWhatIfPositive.PlusSign), AlignEnum.Right, Brush, fontNumbers)
+                OutPut(Display.FormatDec(Amount.Debit, False, False, Display.ShowWhatIfPositive.Plus), AlignEnum.Right, Brush, fontNumbers)
                 LinePosition = org
                 YOffset += 1
                 Return True
@@ -449,7 +449,7 @@ Public MustInherit Class PdfOut
             If Amount.Credit <> 0 Then
                 Dim org As Integer = LinePosition
                 LinePosition = LinePosition + (YOffset * LineDistance)
-                OutPut(Display.FormatDec(-Amount.Credit, False, False, Display.ShowWhatIfPositive.PlusSign), AlignEnum.Right, Brush, fontNumbers)
+                OutPut(Display.FormatDec(-Amount.Credit, False, False, Display.ShowWhatIfPositive.Plus), AlignEnum.Right, Brush, fontNumbers)
                 LinePosition = org
                 YOffset += 1
                 Return True

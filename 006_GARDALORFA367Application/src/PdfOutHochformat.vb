@@ -276,7 +276,7 @@ Public Class PdfOutHochformat
             Else
                 ' This posting type shows the interest days but no amounts. Its type, text and
                 ' booking columns stay empty.
-                If .PostingType = PostingEnums.PostingTypeEnum.LitigationNextDegree Then
+                If .PostingType = PostingEnums.PostingTypeEnum.ZinsenBisHeute Then
                     OutPut(0, "neue Zinsen bis heute", PdfOut.AlignEnum.Left, LineBrush, FontInterestRelative)
                     OutPut(0, .InterestDays & " Tag(e)", PdfOut.AlignEnum.Left, LineBrush, FontInterestRelative)
                 Else
@@ -288,7 +288,7 @@ Public Class PdfOutHochformat
             End If
 
 
-            If .PostingType <> PostingEnums.PostingTypeEnum.LitigationNextDegree Then
+            If .PostingType <> PostingEnums.PostingTypeEnum.ZinsenBisHeute Then
 
                 ' Rewinds to the Buchungstyp column. With new interests the posting's own text
                 ' goes into the second row, below the interest label.
@@ -298,7 +298,7 @@ Public Class PdfOutHochformat
                 OutPut(CInt(IIf(HasNewInterests, 1, 0)), .PostingTypeDisplay, PdfOut.AlignEnum.Left, LineBrush, FontDateText)
                 OutPut(CInt(IIf(HasNewInterests, 1, 0)), .Text, PdfOut.AlignEnum.Left, LineBrush, FontDateText)
 
-                If .IsInterested Or .PostingBaseType = PostingEnums.PostingBaseTypeEnum.VerrechnungForderung Then
+                If .IsInterested Or .PostingBaseType = PostingEnums.PostingBaseTypeEnum.InterestChange Then
 
                     If DisplayInterestRateAbsolute Then
                         OutPut(CInt(IIf(HasNewInterests, 1, 0)), .InterestRateDisplayAbsolute(Buchung, True), PdfOut.AlignEnum.Left, LineBrush, FontInterestAbsolute)
@@ -342,42 +342,42 @@ Public Class PdfOutHochformat
 
             End If
 
-            If .PostingType <> PostingEnums.PostingTypeEnum.LitigationNextDegree Then
+            If .PostingType <> PostingEnums.PostingTypeEnum.ZinsenBisHeute Then
 
                 _colnum = colNum
                 _Left = tmpleft
 
-                OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.kosten), LineBrush, FontNumbers, True)
+                OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.Costs), LineBrush, FontNumbers, True)
                 ' Cost-interest consumption is shown only when there are no new cost interests or
                 ' its debit is negative. Otherwise the cell stays blank.
-                If Buchung.NewInterests.SumCostInterests() = 0 OrElse Buchung.ConsumptionList.Value(AccountGroupEnum.costInterests).Debit < 0 Then 'Kosten-Zinsen und verzinsl. Kosten
-                    OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.costInterests), LineBrush, FontNumbers, True)
+                If Buchung.NewInterests.SumCostInterests() = 0 OrElse Buchung.ConsumptionList.Value(AccountGroupEnum.CostInterest).Debit < 0 Then 'Kosten-Zinsen und verzinsl. Kosten
+                    OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.CostInterest), LineBrush, FontNumbers, True)
 
 
                 Else
                     OutPut(CInt(IIf(HasNewInterests, 1, 0)), "", PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
                 End If
 
-                OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.forderungZins), LineBrush, FontNumbers, True)
+                OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.InterestedCosts), LineBrush, FontNumbers, True)
                 ' The same rule applies to claim interests.
-                If Buchung.NewInterests.SumMainDebitInterests() = 0 OrElse Buchung.ConsumptionList.Value(AccountGroupEnum.forderungigeZinsen).Debit < 0 Then 'Zinsen für Forderung und verzinsl. Forderung
-                    OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.forderungigeZinsen), LineBrush, FontNumbers, True)
+                If Buchung.NewInterests.SumMainDebitInterests() = 0 OrElse Buchung.ConsumptionList.Value(AccountGroupEnum.MainDebitInterest).Debit < 0 Then 'Zinsen für Forderung und verzinsl. Forderung
+                    OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.MainDebitInterest), LineBrush, FontNumbers, True)
                 Else
                     OutPut(CInt(IIf(HasNewInterests, 1, 0)), "", PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
                 End If
 
-                OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.forderung), LineBrush, FontNumbers, True)
+                OutPut(CInt(IIf(HasNewInterests, 1, 0)), Buchung.ConsumptionList.Value(AccountGroupEnum.MainDebit), LineBrush, FontNumbers, True)
 
                 ' A third pass writes the offsets over the same five cells as the consumptions.
                 _colnum = colNum
                 _Left = tmpleft
 
                 'Verrechnungen (fett in der Spalte)
-                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.kosten, False, False), LineBrush, FontNumbers)
-                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.costInterests, False, False), LineBrush, FontNumbers)
-                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.forderungZins, False, False), LineBrush, FontNumbers)
-                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.forderungigeZinsen, False, False), LineBrush, FontNumbers)
-                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.forderung, False, False), LineBrush, FontNumbers)
+                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.Costs, False, False), LineBrush, FontNumbers)
+                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.CostInterest, False, False), LineBrush, FontNumbers)
+                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.InterestedCosts, False, False), LineBrush, FontNumbers)
+                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.MainDebitInterest, False, False), LineBrush, FontNumbers)
+                OutPut(CInt(IIf(HasNewInterests, 1, 0)), ac.Verrechnungen(AccountGroupEnum.MainDebit, False, False), LineBrush, FontNumbers)
 
                 ' Wrapped cells may have run past the current line. The row continues below the
                 ' lowest one.
@@ -461,11 +461,11 @@ Public Class PdfOutHochformat
                 LinePosition = MaxLinePosition
             End If
 
-            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.kosten).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
-            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.costInterests).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
-            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.forderungZins).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
-            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.forderungigeZinsen).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
-            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.forderung).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
+            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.Costs).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
+            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.CostInterest).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
+            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.InterestedCosts).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
+            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.MainDebitInterest).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
+            OutPut(Display.FormatDec(.RestList.Value(AccountGroupEnum.MainDebit).Balance, True, False, Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, LineBrush, FontNumbers)
 
             If .RestValue.Balance > 0 Then
                 OutPut(".RestValue.Balance > 0!", PdfOut.AlignEnum.Right, Nothing, Nothing)

@@ -135,7 +135,7 @@ Public Class PdfOutQuerformat
         End If
 
         'eigene Adresse ausgeben
-        If My.Application.License.LicenseVersion = (GARDALOR.Recht.Api.LicenseCheck.LicenseVersionEnum.Anwalt) Then
+        If My.Application.License.LicenseVersion = (GARDALOR.Recht.Api.LicenseCheck.LicenseVersionEnum.Demo) Then
             ' The lawyer licence prints the program title and link right-aligned; all other
             ' licences print the lawyer's name and address line.
             gfx.DrawString("Forderungsaufstellung 367", FontTitle, XBrushes.Black, New XRect(MarginLeft, MarginTop + LinePosition, Page.Width.Point - MarginRight - MarginLeft, MarginTop + LinePosition + LineDistance), FormatRight)
@@ -249,7 +249,7 @@ Public Class PdfOutQuerformat
 
             OutPut(.Text, AlignEnum.Left, FontBrush, FontDateText) 'Beschreibung
 
-            If .IsInterested Or .PostingBaseType = PostingEnums.PostingBaseTypeEnum.Zinsen Then
+            If .IsInterested Or .PostingBaseType = PostingEnums.PostingBaseTypeEnum.InterestChange Then
                 If DisplayInterestRateAbsolute Then
                     OutPut(.InterestRateDisplayAbsolute(Buchung, True), AlignEnum.Left, FontBrush, FontInterestAbsolute)
                 Else
@@ -280,20 +280,20 @@ Public Class PdfOutQuerformat
                 Dim StartLeftZinsen As Integer = _Left
                 If NewInterestNonZero Then
                     OutPut(0, "", AlignEnum.Right, FontBrush, FontNumbers)
-                    OutPut(0, Display.FormatDec(.NewInterests.SumCostInterests, False, False, Display.ShowWhatIfPositive.PlusSign), AlignEnum.Right, FontBrush, FontNumbers) ' neue Kosten-Zinsen
+                    OutPut(0, Display.FormatDec(.NewInterests.SumCostInterests, False, False, Display.ShowWhatIfPositive.Plus), AlignEnum.Right, FontBrush, FontNumbers) ' neue Kosten-Zinsen
                     OutPut(0, "", AlignEnum.Right, FontBrush, FontNumbers)
-                    OutPut(0, Display.FormatDec(.NewInterests.SumMainDebitInterests, False, False, Display.ShowWhatIfPositive.PlusSign), AlignEnum.Right, FontBrush, FontNumbers) ' neue Zinsen Forderung
+                    OutPut(0, Display.FormatDec(.NewInterests.SumMainDebitInterests, False, False, Display.ShowWhatIfPositive.Plus), AlignEnum.Right, FontBrush, FontNumbers) ' neue Zinsen Forderung
                     OutPut(0, "", AlignEnum.Right, FontBrush, FontNumbers)
                 End If
                 ' Interest-adjustment postings get five empty cells from the same start column.
                 ' This moves the cursor to the rest columns without drawing allocations.
-                If .PostingType <> PostingEnums.PostingTypeEnum.Zinsenanpassung Then
+                If .PostingType <> PostingEnums.PostingTypeEnum.Zinsänderung Then
                     _colnum = StartcolnumZinsen
                     _Left = StartLeftZinsen
                     Select Case .PostingType
                         Case Else
                             Dim int As Integer = 0
-                            OutPut(int, p2w.Verrechnungen(AccountGroup.AccountGroupEnum.Cost, False, False), FontBrush, FontNumbers)
+                            OutPut(int, p2w.Verrechnungen(AccountGroup.AccountGroupEnum.Costs, False, False), FontBrush, FontNumbers)
                             Dim v As Decimal = Buchung.ConsumptionList.Value(AccountGroup.AccountGroupEnum.CostInterest).Debit
                             Dim c2 As Integer = IIf(.NewInterests.SumCostInterests <> 0, 1, 0)
                             ' A negative debit on the cost-interest consumption passes the
@@ -314,7 +314,7 @@ Public Class PdfOutQuerformat
                                 OutPut(zc, p2w.Verrechnungen(AccountGroup.AccountGroupEnum.MainDebitInterest, False, False), FontBrush, FontNumbers)
                             End If
                             int = 0
-                            OutPut(int, p2w.Verrechnungen(AccountGroup.AccountGroupEnum.RestDebit, False, False), FontBrush, FontNumbers)
+                            OutPut(int, p2w.Verrechnungen(AccountGroup.AccountGroupEnum.InterestedCosts, False, False), FontBrush, FontNumbers)
                             ' When the allocation block reached further down than the row start,
                             ' the row continues from the lowest drawn point. The end of this
                             ' method then adds one LineDistance and no wrap offset.
@@ -338,21 +338,21 @@ Public Class PdfOutQuerformat
                     OutPut(int, "", FontBrush, FontNumbers)
                 End If
             Else
-                OutPut(p2w.Verrechnungen(AccountGroup.AccountGroupEnum.Cost, False, My.Settings.ZinsVerrechnungenAusgebenImQuerformat), AlignEnum.Right) '/RaZ_kape/RaZ_kspos/RaZ_kxsum
+                OutPut(p2w.Verrechnungen(AccountGroup.AccountGroupEnum.Costs, False, My.Settings.ZinsVerrechnungenAusgebenImQuerformat), AlignEnum.Right) '/RaZ_kape/RaZ_kspos/RaZ_kxsum
                 OutPut(p2w.Verrechnungen(AccountGroup.AccountGroupEnum.CostInterest, False, My.Settings.ZinsVerrechnungenAusgebenImQuerformat), AlignEnum.Right) '/RaZ_zape/RaZ_zspos/RaZ_zxsum
                 OutPut(p2w.Verrechnungen(AccountGroup.AccountGroupEnum.MainDebit, False, My.Settings.ZinsVerrechnungenAusgebenImQuerformat), AlignEnum.Right) '/RaZ_fspos/RaZ_fxsum
                 OutPut(p2w.Verrechnungen(AccountGroup.AccountGroupEnum.MainDebitInterest, False, My.Settings.ZinsVerrechnungenAusgebenImQuerformat), AlignEnum.Right) '/RaZ_zfape/RaZ_zfspos/RaZ_zfxsum
-                OutPut(p2w.Verrechnungen(AccountGroup.AccountGroupEnum.RestDebit, False, My.Settings.ZinsVerrechnungenAusgebenImQuerformat), AlignEnum.Right) '/RaZ_ftape/RaZ_ftspos/RaZ_ftxsum
+                OutPut(p2w.Verrechnungen(AccountGroup.AccountGroupEnum.InterestedCosts, False, My.Settings.ZinsVerrechnungenAusgebenImQuerformat), AlignEnum.Right) '/RaZ_ftape/RaZ_ftspos/RaZ_ftxsum
             End If
 
             ' --------------------------------------------------------
             '       Kosten Rest
             ' --------------------------------------------------------
-            OutPut(Display.FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.Cost).Balance, False, False), AlignEnum.Right, FontBrush, FontNumbers)
+            OutPut(Display.FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.Costs).Balance, False, False), AlignEnum.Right, FontBrush, FontNumbers)
             OutPut(Display.FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.CostInterest).Balance, False, False), AlignEnum.Right, FontBrush, FontNumbers)  'Kosten-Rest
             OutPut(Display.FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.MainDebit).Balance, False, False), AlignEnum.Right, FontBrush, FontNumbers) 'Hauptforderung Rest
             OutPut(Display.FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.MainDebitInterest).Balance, False, False), AlignEnum.Right, FontBrush, FontNumbers) 'Zinsen Forderung Rest
-            OutPut(Display.FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.RestDebit).Balance, False, False), AlignEnum.Right, FontBrush, FontNumbers) 'sonstige Forderung Rest
+            OutPut(Display.FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.InterestedCosts).Balance, False, False), AlignEnum.Right, FontBrush, FontNumbers) 'sonstige Forderung Rest
             ' A positive RestValue balance, or a negative one while the rest sum is above zero,
             ' prints a marker text instead of the total amount.
             If .RestValue.Balance > 0 Then

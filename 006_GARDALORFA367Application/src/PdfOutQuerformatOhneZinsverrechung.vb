@@ -30,7 +30,7 @@ Public Class PdfOutQuerformatOhneZinsverrechung
             OutPut(.Text, PdfOut.AlignEnum.Left, PrintBrush, FontDateText)
 
             ' Zinssatz, OutPut  ******
-            If .IsInterested Or .PostingBaseType = DocServer.PostingEnums.PostingBaseTypeEnum.ReductionInterestRate Then
+            If .IsInterested Or .PostingBaseType = DocServer.PostingEnums.PostingBaseTypeEnum.InterestChange Then
                 ' A rate is shown for interest-bearing bookings and for rate reductions. The
                 ' absolute and relative forms use different fonts.
                 If DisplayInterestRateAbsolute Then
@@ -61,28 +61,28 @@ Public Class PdfOutQuerformatOhneZinsverrechung
             OutPut(sum, PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             ' KVT OutPut  ******
-            OutPut(DocServer.Display.FormatDec(.ConsumptionList.Value(DocServer.AccountGroup.AccountGroupEnum.Cost).Credit * -1, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(DocServer.Display.FormatDec(.ConsumptionList.Value(DocServer.AccountGroup.AccountGroupEnum.Costs).Credit * -1, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             ' verrechnet Z-KVT  ******
             OutPut(DocServer.Display.VerrechnungKostenZinsenDisplay(Buchung, True), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             '      Verzugszinsen
-            OutPut(DocServer.Display.FormatDec(.ConsumptionList.Value(DocServer.AccountGroup.AccountGroupEnum.InterestCost).Credit * -1, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(DocServer.Display.FormatDec(.ConsumptionList.Value(DocServer.AccountGroup.AccountGroupEnum.InterestedCosts).Credit * -1, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
             OutPut(DocServer.Display.VerrechnungHFZinsenDisplay(Buchung, True), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             '      Eigene Verzugszinsen
-            OutPut(DocServer.Display.FormatDec(.ConsumptionList.Value(DocServer.AccountGroup.AccountGroupEnum.InterestAccruedCost).Credit * -1, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(DocServer.Display.FormatDec(.ConsumptionList.Value(DocServer.AccountGroup.AccountGroupEnum.MainDebit).Credit * -1, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             ' Forderung offen, Rest KVT, Rest Z-KVT ... OutPut  ******
-            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.Cost).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.Costs).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
             OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.CostInterest).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             '        Verzugszinsen
-            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.InterestCost).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
-            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.Principal).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.InterestedCosts).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.MainDebitInterest).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             '        Eigene Verzugszinsen
-            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.InterestAccruedCost).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.MainDebit).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             ' Rest Forderung OutPut  ******
             If .RestValue.Balance > 0 Then

@@ -10,7 +10,7 @@ Public Class PostingData
 	''' Property initializers run on construction, so every new posting starts with this interest
 	''' mode.
 	''' </summary>
-	Public Property InterestType As InterestValue.InterestModeEnum = InterestValue.InterestModeEnum.Calculate5Percent
+	Public Property InterestType As InterestValue.InterestModeEnum = InterestValue.InterestModeEnum.EZB
 	Public Property InterestRateValue As Decimal = 0D
 	Public Property BatchMode As BatchMode = BatchMode.Add
 	Public Property MarkingMode As MarkingMode = MarkingMode.NoChange
@@ -38,3 +38,15 @@ Public Class RegularPostingData
 	Public Property CycleUnits As Integer = 1
 
 End Class
+
+Public Enum BatchMode
+	Add
+	Remove
+	Search
+End Enum
+
+Public Enum MarkingMode
+	NoChange
+	Mark
+	Unmark
+End Enum

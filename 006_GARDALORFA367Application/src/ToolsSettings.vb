@@ -143,8 +143,8 @@ Public Class ToolsSettings
             DocumentFolder = se.DocumentFolder
             ' The license keys are read from the DocServer settings, not from this
             ' application's settings.
-            LicenseKey = DocServer.My.Settings.LicenseKey
-            ActivationKey = DocServer.My.Settings.ActivationKey
+            LicenseKey = Global.GARDALOR.My.Settings.LicenseKey
+            ActivationKey = Global.GARDALOR.My.Settings.ActivationKey
         End Sub
 
         ''' <summary>
@@ -460,7 +460,7 @@ Public Class ToolsSettings
     Private Shared Function IsStoredDemoLicense() As Boolean
         ' This matches "-DEMO-" anywhere in the key, without case. A missing key counts as not
         ' demo.
-        Return If(DocServer.My.Settings.LicenseKey, "").IndexOf("-DEMO-", StringComparison.OrdinalIgnoreCase) >= 0
+        Return If(Global.GARDALOR.My.Settings.LicenseKey, "").IndexOf("-DEMO-", StringComparison.OrdinalIgnoreCase) >= 0
     End Function
 
     Private Shared Function ShowLoadSettingsQuestion(lastWriteTime As DateTime, owner As IWin32Window) As DialogResult

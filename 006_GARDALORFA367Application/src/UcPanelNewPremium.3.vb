@@ -13,7 +13,7 @@ Partial Public Class UcPanelNewPremium
     ''' the data refresh and message processing at the end are skipped.
     ''' </summary>
     Friend Sub SetColumnsVisible(Optional DoRefresh As Boolean = True)
-        LogMessage("SetColumnsVisible-Started",, LogLevelEnum.Debug3)
+        LogMessage("SetColumnsVisible-Started",, LogLevelEnum.Debug)
 
         'Für die Namensgebung der (neuen) Spalten:
         Dim dtMonatAktuell As DateTime = DateTime.Now
@@ -863,7 +863,7 @@ Partial Public Class UcPanelNewPremium
 
         End With
         ' The log lines before and after the refresh bracket its duration at Debug3 level.
-        LogMessage("SetColumnsVisible-Before-Refresh",, LogLevelEnum.Debug3)
+        LogMessage("SetColumnsVisible-Before-Refresh",, LogLevelEnum.Debug)
 
         If DoRefresh Then
             'Wichtig! Sonst hat man z.B. beim Umschalten des Scroll-Styles (durch Ändern der Einstellung) einen 'sinnvollen' Sortier-Status!: 
@@ -873,7 +873,7 @@ Partial Public Class UcPanelNewPremium
             ' ones that call back into this control.
             My.Application.DoEvents()
         End If
-        LogMessage("SetColumnsVisible-After-Refresh",, LogLevelEnum.Debug3)
+        LogMessage("SetColumnsVisible-After-Refresh",, LogLevelEnum.Debug)
 
 
     End Sub

@@ -13,6 +13,9 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports GARDALOR.FA367.DocServer
 Imports GARDALOR.FA367.FManager
 Imports GARDALOR.FA367.Toolbox
+Imports GARDALOR.FA367.Toolbox.LogTools
+Imports GARDALOR.FA367.Toolbox.GlobalConfig
+Imports GARDALOR.FA367.Application.Actions
 Imports GARDALOR.Recht.Api.BusinessLogic
 
 Partial Public Class UcPanelNewPremium
@@ -20,6 +23,12 @@ Partial Public Class UcPanelNewPremium
     Inherits UserControl
 
     Private WithEvents _Cache As FManager.Cache
+
+    Public ReadOnly Property Cache As FManager.Cache
+        Get
+            Return _Cache
+        End Get
+    End Property
 
     Private Sub DeleteFA(Filename As String)
 
@@ -84,7 +93,7 @@ Partial Public Class UcPanelNewPremium
     End Sub
 
     Private Sub SendCurrentMailTo(GlaeubigerSchuldner As EmpfaengerEnum)
-        ShowPrereleaseInfo(Nothing, False, True)
+        ShowPrereleaseInfo(Nothing)
     End Sub
 
     ''' <summary>
@@ -117,7 +126,7 @@ Partial Public Class UcPanelNewPremium
     End Sub
 
     Private Sub MahnschreibenErstellenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MahnschreibenErstellenToolStripMenuItem.Click
-        SendMahnschreibenTo(EmpfaengerEnum.Schuldner, True)
+        SendMahnschreibenTo(EmpfaengerEnum.Schuldner)
     End Sub
 
     Private Sub DruckenPDFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DruckenPDFToolStripMenuItem.Click
@@ -381,20 +390,21 @@ Partial Public Class UcPanelNewPremium
             Try
                 ' The column layout is saved before the data source is cleared and restored after
                 ' ShowList, so the grid layout survives the rebuild.
-                SaveFMColumns(False, "_")
+                SaveFMColumns(False)
                 If DeleteCache Then
-                    ClearFiles()
+                    CacheTools.ClearFiles()
                     Cache.DeleteCacheFile()
                 Else
-                    ClearFiles()
+                    CacheTools.ClearFiles()
 
                 End If
                 _Cache = Nothing
                 Me.dxGridControlFiles.DataSource = Nothing
                 ' Lets the grid process the detached data source before the list is rebuilt.
                 My.Application.DoEvents()
-                ShowList(False, True)
-                LoadFMColumns(False, "_")
+                ShowList()
+                LoadFMColumns(False)
+                EndCacheRefresh("ReCreateCache")
             Catch ex As Exception
                 LogMessage($"Fehler bei ucPanelNewPremium.ReCreateCache: {ex.Message}", "", LogLevelEnum.Errors)
                 ' On error the refresh flag is released here, so later rebuilds are not blocked.
@@ -410,6 +420,19 @@ Partial Public Class UcPanelNewPremium
 
     End Sub
 
+    ''' <summary>
+    ''' True when no other cache refresh is running; the caller then ends it with EndCacheRefresh.
+    ''' </summary>
+    Private Function TryBeginCacheRefresh(caller As String) As Boolean
+        Dim started As Boolean = Threading.Interlocked.CompareExchange(_cacheRefreshInProgress, 1, 0) = 0
+        If Not started Then LogMessage($"{caller}: Cache-Aktualisierung läuft bereits", "", LogLevelEnum.Debug)
+        Return started
+    End Function
+
+    Private Sub EndCacheRefresh(caller As String)
+        Threading.Interlocked.Exchange(_cacheRefreshInProgress, 0)
+    End Sub
+
 
 
     Public Sub CheckCache(newFolder As String)
@@ -417,7 +440,7 @@ Partial Public Class UcPanelNewPremium
         If newFolder Is Nothing OrElse newFolder.Trim = "" Then Return
         ' Without a cache folder there is nothing to save or switch, so the list is only shown.
         If _Cache Is Nothing OrElse _Cache.Folder Is Nothing OrElse _Cache.Folder = "" Then
-            ShowList(True, False)
+            ShowList()
             Return
         End If
 
@@ -536,7 +559,7 @@ Partial Public Class UcPanelNewPremium
         If CurrentRow() Is Nothing Then Exit Sub
 
         Dim posting As New PostingData
-        posting.PostingType = DocServer.PostingEnums.PostingTypeEnum.Bearbeitung1_Mahnsatz_mit_Datum
+        posting.PostingType = DocServer.PostingEnums.PostingTypeEnum.Zahlung
         Try
             ' The save handler is attached only for this action. Finally removes it, so repeated
             ' clicks do not add it twice.
@@ -555,7 +578,7 @@ Partial Public Class UcPanelNewPremium
         If CurrentRow() Is Nothing Then Exit Sub
 
         Dim posting As New PostingData
-        posting.PostingType = DocServer.PostingEnums.PostingTypeEnum.Bearbeitung1_Mahnsatz_mit_Datum
+        posting.PostingType = DocServer.PostingEnums.PostingTypeEnum.Zahlung
         Try
             ' Attached only for this action and removed in Finally, as in the handler above.
             AddHandler DocumentSaved, AddressOf ActionDocumentSaved

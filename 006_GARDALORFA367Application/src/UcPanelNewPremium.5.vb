@@ -5,6 +5,7 @@ Imports GARDALOR.FA367.DocServer.DokumentDaten
 Imports GARDALOR.FA367.DocServer.PostingEnums
 Imports GARDALOR.FA367.FManager
 Imports GARDALOR.FA367.Toolbox
+Imports GARDALOR.FA367.Toolbox.LogTools
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
@@ -21,12 +22,12 @@ Partial Public Class UcPanelNewPremium
         Dim oItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
 
         ' Items whose Tag is missing, not a String, empty or "Standard" do nothing. Any other
-        ' Tag text is passed to SaveFMColumns.
+        ' Tag saves the current widths; SaveFMColumns keeps one saved set, not one per view.
         If Not oItem.Tag Is Nothing AndAlso
         TypeOf oItem.Tag Is String AndAlso
         CType(oItem.Tag, String) <> "" AndAlso
         CType(oItem.Tag, String) <> "Standard" Then
-            SaveFMColumns(False, CType(oItem.Tag, String))
+            SaveFMColumns(False)
         End If
     End Sub
 
@@ -38,10 +39,12 @@ Partial Public Class UcPanelNewPremium
         SettingsHelper.SafeSave(My.Settings)
     End Sub
 
+#If False Then ' repeat: the handled copy in ucPanelNewPremium.6.2.vb is built
     Private Sub StandardbreitenSetzenToolStripMenuItem_Click(sender As Object, e As EventArgs)
         SetStandardColumnSize()
         SaveAutoWidthSettings()
     End Sub
+#End If
 
     Private Sub TechnischeInformationenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TechnischeInformationenToolStripMenuItem.Click
         Dim DRV As DataRowView = CurrentRow()
@@ -160,10 +163,10 @@ Partial Public Class UcPanelNewPremium
                             ' the per-document note. All other types leave verzinsungsInfo
                             ' empty.
                             Select Case batchPosting.PostingType
-                                Case PostingTypeEnum.Interest,
-                                     PostingTypeEnum.InterestCorrection,
-                                     PostingTypeEnum.InterestReduction,
-                                     PostingTypeEnum.InterestRemission
+                                Case PostingTypeEnum.Forderungsänderung,
+                                     PostingTypeEnum.festgesetzteKosten,
+                                     PostingTypeEnum.verzinsteKosten,
+                                     PostingTypeEnum.Zinstitulierung
                                     ' KEINE einheitliche Verzinsung - jede FA hat andere Zins-Tage
                                     verzinsungsInfo = $"{vbCrLf}Verzinsung: wie in jeweiliger FA hinterlegt"
                             End Select

@@ -17,7 +17,7 @@ Partial Public Class UcPanelNewPremium
 #Region "Click - Events"
 
 
-    Private Sub RegelmäßigeBuchungHinzufügenentfernenZuvonAllenSichtbarenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RegelmäßigeBuchungHinzufügenentfernenZuvonAllenSichtbarenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RegelmäßigeBuchungHinzufügenentfernenZuvonAllenSichtbarenToolStripMenuItem.Click
         Try
             LogTools.LogMessage("Regelmäßige Buchung auf alle sichtbaren anwenden...", , GlobalConfig.LogLevelEnum.Debug)
             Dim LstVisibleRows As List(Of DataRow) = GetVisibleRows(False)

@@ -387,7 +387,7 @@ Partial Public Class WordImport
 
     Dim jrnl = GetPostings(_ActiveDocument, Doc367)
     For Each jrnlEntry In jrnl.GetAllListEntries
-      Doc367.Journal.Add(jrnlEntry, DocServer.PostingEnums.PostingAddFlags.None)
+      Doc367.Journal.Add(jrnlEntry, DocServer.PostingEnums.PostingAddFlags.NORMAL)
 
     Next
 

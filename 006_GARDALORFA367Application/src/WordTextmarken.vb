@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Has no members. Bookmarks are added through cWinwordWordBasic.AddBookmark.
 ''' </summary>
-Public Class WordTextmarken
+Partial Public Class WordTextmarken
 
 
 End Class

@@ -93,7 +93,7 @@ Public Class ZinswertGuiHandler
     Private Sub LoadData()
         _SettingValues = True
         numPercentage.Value = _Zinswert.InterestRateValue
-        If _Zinswert.InterestType = InterestValue.InterestModeEnum.VariableValueEczb Then
+        If _Zinswert.InterestType = InterestValue.InterestModeEnum.EZB Then
             chkEZB.Checked = True
             If _Zinswert.InterestRateValue = CDec(5) Then
                 Rad9Percent.Checked = False

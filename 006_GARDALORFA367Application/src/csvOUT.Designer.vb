@@ -255,11 +255,11 @@ Public Class csvOUT
             'Neue Zinsen HF
             Output(Buchung.NewMainDebitInterest)
 
-            For AG As AccountGroup.AccountGroupEnum = AccountGroup.AccountGroupEnum.Cost To AccountGroup.AccountGroupEnum.SubsequentDebits
+            For AG As AccountGroup.AccountGroupEnum = AccountGroup.AccountGroupEnum.Costs To AccountGroup.AccountGroupEnum.MainDebit
                 Output(Buchung.Consumed(AG))
             Next
 
-            For AG As AccountGroup.AccountGroupEnum = AccountGroup.AccountGroupEnum.Cost To AccountGroup.AccountGroupEnum.SubsequentDebits
+            For AG As AccountGroup.AccountGroupEnum = AccountGroup.AccountGroupEnum.Costs To AccountGroup.AccountGroupEnum.MainDebit
                 Output(Buchung.Rest(AG))
             Next
             Output(FormatDec(Buchung.RestList.Sum, False, False), True)
@@ -298,37 +298,37 @@ Public Class csvOUT
             Output(Buchung.NewMainDebitInterest)
 
             'Verrechng. Kosten (EKK)
-            Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.Cost).Credit, False, False))
+            Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.Costs).Credit, False, False))
             'Verrechng. Kosten-Zinsen (MZK)
-            If CType(.PostingType, PostingEnums.PostingTypeEnum) = PostingEnums.PostingTypeEnum.Tilgung Then
-                Output(FormatDec(-(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.InterestCosts).Debit), False, False))
+            If CType(.PostingType, PostingEnums.PostingTypeEnum) = PostingEnums.PostingTypeEnum.Zinsverjährung Then
+                Output(FormatDec(-(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.CostInterest).Debit), False, False))
             Else
-                Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.InterestCosts).Credit, False, False))
+                Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.CostInterest).Credit, False, False))
             End If
 
             'Verrechng. verz. Kosten (MK)
-            Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.SubsequentCosts).Credit, False, False))
+            Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.InterestedCosts).Credit, False, False))
             'Verrechng. Zinsen Forderg. (MZF)
-            If CType(.PostingType, PostingEnums.PostingTypeEnum) = PostingEnums.PostingTypeEnum.Tilgung Then
-                Output(FormatDec(-(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.InterestMainDebit).Debit), False, False))
+            If CType(.PostingType, PostingEnums.PostingTypeEnum) = PostingEnums.PostingTypeEnum.Zinsverjährung Then
+                Output(FormatDec(-(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.MainDebitInterest).Debit), False, False))
             Else
-                Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.InterestMainDebit).Credit, False, False))
+                Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.MainDebitInterest).Credit, False, False))
             End If
 
             'Verrechng. Forderung (EHF)
-            Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.SubsequentDebits).Credit, False, False))
+            Output(FormatDec(.ConsumptionList.Value(AccountGroup.AccountGroupEnum.MainDebit).Credit, False, False))
 
             'Rest Kosten unverz. (EK)
-            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.Cost).Balance, False, False))
+            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.Costs).Balance, False, False))
             'Rest Zinsen Kosten (ZK)
-            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.InterestCosts).Balance, False, False))
+            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.CostInterest).Balance, False, False))
 
             'Rest Kosten verzinsl. (MK)
-            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.SubsequentCosts).Balance, False, False))
+            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.InterestedCosts).Balance, False, False))
             'Rest Zinsen Forderg. (MZF)
-            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.InterestMainDebit).Balance, False, False))
+            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.MainDebitInterest).Balance, False, False))
             'Rest Forderung (HF)
-            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.SubsequentDebits).Balance, False, False))
+            Output(FormatDec(.RestList.Value(AccountGroup.AccountGroupEnum.MainDebit).Balance, False, False))
             'Rest Gesamt
 
             If .RestValue.Balance > 0 Then

@@ -184,7 +184,7 @@ Partial Public Class dxZahlungsImport
                 ' The combo index is cast straight to the enum, so the item order in
                 ' cboAccountGroup must match the numeric enum values. With no selection,
                 ' SelectedIndex is -1 and -1 is cast.
-                .AccountGroup = CType(cboAccountGroup.SelectedIndex, DocServer.AccountGroup.AccountGroupEnum)
+                .AccountGroup = CType(cboAccountGroup.SelectedIndex, AccountGroup.AccountGroupEnum)
             End With
 
             .Whitelist = txtWhitelist.Text
@@ -457,8 +457,6 @@ Partial Public Class dxZahlungsImport
         numMindestbetrag.Enabled = chkMindestbetrag.Checked
     End Sub
 
-
-    Public Property ImportDefinition As ImportPaymentDefinition
 
     ''' <summary>
     ''' Both limit checkboxes share this handler, so either change refreshes both fields.

@@ -31,4 +31,14 @@ Partial Public Class dxZahlungsImport
         End If
     End Sub
 
+    ''' <summary>
+    ''' Writes the column mapping of the loaded definition to the log; caller names the loading step.
+    ''' </summary>
+    Private Sub Analyze(caller As String)
+        If _importDefinition Is Nothing Then Return
+        With _importDefinition
+            LogTools.LogMessage($"dxZahlungsImport.Analyze({caller}): {.Name}: Datum={.ColumnDatum}, Betrag={.ColumnBetrag}, Auftraggeber={.ColumnAuftraggeber}, Verwendungszweck={.ColumnVerwendungszweck}, IBAN={.ColumnIBAN}", "", GlobalConfig.LogLevelEnum.Debug)
+        End With
+    End Sub
+
 End Class

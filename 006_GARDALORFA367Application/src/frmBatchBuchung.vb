@@ -27,7 +27,7 @@ Public Class frmBatchBuchung
     Private Shared _lastBetrag As Decimal = 0D
     Private Shared _lastBetragBis As Decimal = 0D
     Private Shared _lastText As String = ""
-    Private Shared _lastPostingType As PostingEnums.PostingTypeEnum = PostingEnums.PostingTypeEnum.Forderung
+    Private Shared _lastPostingType As PostingEnums.PostingTypeEnum = PostingEnums.PostingTypeEnum.Forderungsänderung
     Private Shared _lastBatchMode As BatchMode = BatchMode.Add
     Private Shared _lastMarkingMode As MarkingMode = MarkingMode.NoChange
     Private Shared _lastClearMarksBeforeStart As Boolean = False
@@ -87,7 +87,7 @@ Public Class frmBatchBuchung
             Me.txtBezeichnung.Text = previousData.Text
 
             ' Lade die Verzinsungsdaten, falls vorhanden
-            If previousData.InterestType = InterestValue.InterestModeEnum.WieHauptforderung Then
+            If previousData.InterestType = InterestValue.InterestModeEnum.None Then
                 Me.chkVerzinsungWieInFA.Checked = True
                 ' UcEditInterestChange1 wird in Me.chkVerzinsungWieInFA_CheckedChanged deaktiviert
             Else
@@ -126,13 +126,13 @@ Public Class frmBatchBuchung
             Dim val As PostingEnums.PostingTypeEnum = CInt(rowpostt(0))
             Select Case val
                 ' Only these seven types are offered. Case Else drops every other row.
-                Case PostingEnums.PostingTypeEnum.Forderung,
+                Case PostingEnums.PostingTypeEnum.Forderungsänderung,
                     PostingEnums.PostingTypeEnum.Zahlung,
-                    PostingEnums.PostingTypeEnum.Einspruch_Widerspruch_Rechtsbehelf,
-                    PostingEnums.PostingTypeEnum.Verrechnung,
-                    PostingEnums.PostingTypeEnum.Festzusetzende_Kosten,
-                    PostingEnums.PostingTypeEnum.Halbe_Gebuehr,
-                    PostingEnums.PostingTypeEnum.Zinsaenderung
+                    PostingEnums.PostingTypeEnum.unverzinslicheKosten,
+                    PostingEnums.PostingTypeEnum.Zahlung,
+                    PostingEnums.PostingTypeEnum.festgesetzteKosten,
+                    PostingEnums.PostingTypeEnum.verzinsteKosten,
+                    PostingEnums.PostingTypeEnum.Zinsänderung
                     _allowedPostingTypes.ImportRow(rowpostt)
                 Case Else
             End Select
@@ -169,7 +169,7 @@ Public Class frmBatchBuchung
             ' next is compared against column 0.
             .DataSource = _allowedPostingTypes.DefaultView
             'set default posting type to Forderung
-            Me.cboBuchungsTyp.SelectedValue = PostingEnums.PostingTypeEnum.Forderung
+            Me.cboBuchungsTyp.SelectedValue = PostingEnums.PostingTypeEnum.Forderungsänderung
         End With
 
         ' Setze Standardwerte und Sichtbarkeit
@@ -283,7 +283,7 @@ Public Class frmBatchBuchung
                 ' Verzinsungseinstellungen übernehmen
                 If chkVerzinsungWieInFA.Checked Then
                     ' Wenn "Verzinsung wie Forderung" aktiviert ist, verwende default Werte
-                    .InterestType = InterestValue.InterestModeEnum.WieHauptforderung
+                    .InterestType = InterestValue.InterestModeEnum.None
                     ' WieHauptforderung with rate 0 means each statement uses the interest stored
                     ' in its own head.
                     .InterestRateValue = 0D
@@ -301,12 +301,12 @@ Public Class frmBatchBuchung
                         End If
                     Catch ex As Exception
                         ' Fehler bei der Übernahme der Verzinsungseinstellungen
-                        .InterestType = InterestValue.InterestModeEnum.WieHauptforderung
+                        .InterestType = InterestValue.InterestModeEnum.None
                         .InterestRateValue = 0D
                     End Try
                 Else
                     ' Fallback auf Standard
-                    .InterestType = InterestValue.InterestModeEnum.WieHauptforderung
+                    .InterestType = InterestValue.InterestModeEnum.None
                     .InterestRateValue = 0D
                 End If
 
@@ -396,12 +396,12 @@ Public Class frmBatchBuchung
 
         ' Prüfe, ob ein Betrag eingegeben wurde, außer bei "Zinsänderung"
         Select Case ausgewaehlterTyp
-            Case PostingEnums.PostingTypeEnum.Forderung,
+            Case PostingEnums.PostingTypeEnum.Forderungsänderung,
                 PostingEnums.PostingTypeEnum.Zahlung,
-                PostingEnums.PostingTypeEnum.Einspruch_Widerspruch_Rechtsbehelf,
-                PostingEnums.PostingTypeEnum.Verrechnung,
-                PostingEnums.PostingTypeEnum.Festzusetzende_Kosten,
-                PostingEnums.PostingTypeEnum.Halbe_Gebuehr
+                PostingEnums.PostingTypeEnum.unverzinslicheKosten,
+                PostingEnums.PostingTypeEnum.Zahlung,
+                PostingEnums.PostingTypeEnum.festgesetzteKosten,
+                PostingEnums.PostingTypeEnum.verzinsteKosten
 
                 ' This check runs in every batch mode, so Remove and Search also need a non-zero
                 ' amount for these types. Only zero versus non-zero matters here; the stored
@@ -447,7 +447,7 @@ Public Class frmBatchBuchung
 
         ' Aktualisiere die Sichtbarkeit des Betragsfeldes basierend auf dem Buchungstyp
         ' Nur bei "Zinsänderung" soll der Betrag ausgeblendet werden
-        If ausgewaehlterTyp = PostingEnums.PostingTypeEnum.Zinsaenderung Then
+        If ausgewaehlterTyp = PostingEnums.PostingTypeEnum.Zinsänderung Then
             Me.txtBetrag.Visible = False
             Me.txtBetrag.Enabled = False
             Me.lblBetrag.Visible = False
@@ -459,9 +459,9 @@ Public Class frmBatchBuchung
 
         ' Für bestimmte Buchungstypen die Verzinsungseinstellungen ein-/ausblenden
         Select Case ausgewaehlterTyp
-            Case PostingEnums.PostingTypeEnum.Forderung,
-                PostingEnums.PostingTypeEnum.Festzusetzende_Kosten,
-                PostingEnums.PostingTypeEnum.Halbe_Gebuehr
+            Case PostingEnums.PostingTypeEnum.Forderungsänderung,
+                PostingEnums.PostingTypeEnum.festgesetzteKosten,
+                PostingEnums.PostingTypeEnum.verzinsteKosten
                 Me.chkVerzinsungWieInFA.Visible = True
                 Me.chkVerzinsungWieInFA.Enabled = True
                 ' Selecting one of these types always re-checks the box, so a custom interest
@@ -471,7 +471,7 @@ Public Class frmBatchBuchung
                 Me.UcEditInterestChange1.Enabled = False
                 ' Aktualisiere den Titel der Verzinsungskontrolle basierend auf dem Buchungstyp
                 UpdateInterestControlTitle(ausgewaehlterTyp)
-            Case PostingEnums.PostingTypeEnum.Zinsaenderung
+            Case PostingEnums.PostingTypeEnum.Zinsänderung
                 ' Bei "Zinsänderung": Kontrolle aktivieren, Checkbox verstecken
                 Me.chkVerzinsungWieInFA.Visible = False
                 ' Unchecking fires chkVerzinsungWieInFA_CheckedChanged, which enables the editor.
@@ -499,11 +499,11 @@ Public Class frmBatchBuchung
                         ' Forderung and Zinsaenderung take the Hauptforderung interest, the cost
                         ' types take festgesetzteKosten. Other types keep the posting's previous
                         ' values.
-                        Case PostingEnums.PostingTypeEnum.Forderung,
-                             PostingEnums.PostingTypeEnum.Zinsaenderung
+                        Case PostingEnums.PostingTypeEnum.Forderungsänderung,
+                             PostingEnums.PostingTypeEnum.Zinsänderung
                             interestPosting.LoadValue(_dummyDocument.Head.Hauptforderung)
-                        Case PostingEnums.PostingTypeEnum.Festzusetzende_Kosten,
-                             PostingEnums.PostingTypeEnum.Halbe_Gebuehr
+                        Case PostingEnums.PostingTypeEnum.festgesetzteKosten,
+                             PostingEnums.PostingTypeEnum.verzinsteKosten
                             interestPosting.LoadValue(_dummyDocument.Head.festgesetzteKosten)
                     End Select
                     Me.UcEditInterestChange1.Initialize(_dummyDocument, interestPosting)
@@ -522,10 +522,10 @@ Public Class frmBatchBuchung
     ''' </summary>
     Private Sub UpdateInterestControlTitle(typ As PostingEnums.PostingTypeEnum)
         Select Case typ
-            Case PostingEnums.PostingTypeEnum.Forderung
+            Case PostingEnums.PostingTypeEnum.Forderungsänderung
                 Me.UcEditInterestChange1.Title = "&Verzinsung Hauptforderung"
-            Case PostingEnums.PostingTypeEnum.Festzusetzende_Kosten,
-                 PostingEnums.PostingTypeEnum.Halbe_Gebuehr
+            Case PostingEnums.PostingTypeEnum.festgesetzteKosten,
+                 PostingEnums.PostingTypeEnum.verzinsteKosten
                 Me.UcEditInterestChange1.Title = "&Verzinsung Kosten"
             Case Else
                 Me.UcEditInterestChange1.Title = "&Verzinsung"
@@ -536,18 +536,18 @@ Public Class frmBatchBuchung
     ''' </summary>
     Private Sub UpdateInfoLabel(typ As PostingEnums.PostingTypeEnum)
         Select Case typ
-            Case PostingEnums.PostingTypeEnum.Verrechnung
+            Case PostingEnums.PostingTypeEnum.Zahlung
                 Me.lblInfo.Text = "Verrechnung nach §367 BGB (Kosten → Zinsen → Hauptforderung)"
             Case PostingEnums.PostingTypeEnum.Zahlung
                 Me.lblInfo.Text = "Zahlung wird direkt auf die Hauptforderung verrechnet"
-            Case PostingEnums.PostingTypeEnum.Forderung
+            Case PostingEnums.PostingTypeEnum.Forderungsänderung
                 Me.lblInfo.Text = "Buchung wird hinzugefügt"
-            Case PostingEnums.PostingTypeEnum.Festzusetzende_Kosten,
-                 PostingEnums.PostingTypeEnum.Halbe_Gebuehr
+            Case PostingEnums.PostingTypeEnum.festgesetzteKosten,
+                 PostingEnums.PostingTypeEnum.verzinsteKosten
                 Me.lblInfo.Text = "Buchung wird hinzugefügt"
-            Case PostingEnums.PostingTypeEnum.Einspruch_Widerspruch_Rechtsbehelf
+            Case PostingEnums.PostingTypeEnum.unverzinslicheKosten
                 Me.lblInfo.Text = "Buchung wird hinzugefügt (unverzinslich)"
-            Case PostingEnums.PostingTypeEnum.Zinsaenderung
+            Case PostingEnums.PostingTypeEnum.Zinsänderung
                 Me.lblInfo.Text = "Zinsänderung wird auf ALLE Hauptforderungen angewendet"
             Case Else
                 Me.lblInfo.Text = "Buchung wird ohne Referenzen/Bezüge hinzugefügt"

@@ -37,7 +37,7 @@ Public Class frmBatchRegularPosting
     Private Shared _lastBetrag As Decimal = 0D
     Private Shared _lastBetragBis As Decimal = 0
     Private Shared _lastText As String = ""
-    Private Shared _lastPostingType As PostingTypeEnum = PostingTypeEnum.Forderung
+    Private Shared _lastPostingType As PostingTypeEnum = PostingTypeEnum.Forderungsänderung
     Private Shared _lastBatchMode As BatchMode = BatchMode.Add
     Private Shared _lastMarkingMode As MarkingMode = MarkingMode.NoChange
     Private Shared _lastClearMarksBeforeStart As Boolean = False
@@ -105,7 +105,7 @@ Public Class frmBatchRegularPosting
         txtBezeichnung.Text = previousData.Text
 
         ' Verwende PostingData statt Buchung für Verzinsung
-        If previousData.InterestType = InterestValue.InterestModeEnum.vomFA Then
+        If previousData.InterestType = InterestValue.InterestModeEnum.None Then
             chkVerzinsungWieInFA.Checked = True
         Else
             chkVerzinsungWieInFA.Checked = False
@@ -154,13 +154,13 @@ Public Class frmBatchRegularPosting
             Select Case typ
                 ' Zinsaenderung is allowed but carries no amount. ValidateInput leaves it out of
                 ' the amount check, and UpdateUIBasedOnBuchungsTyp hides txtBetrag for it.
-                Case PostingEnums.PostingTypeEnum.Forderung,
-                     PostingEnums.PostingTypeEnum.Verrechnung,
+                Case PostingEnums.PostingTypeEnum.Forderungsänderung,
+                     PostingEnums.PostingTypeEnum.Zahlung,
                      PostingEnums.PostingTypeEnum.Zahlung,
                      PostingEnums.PostingTypeEnum.festgesetzteKosten,
-                     PostingEnums.PostingTypeEnum.Kosten,
-                     PostingEnums.PostingTypeEnum.Gebuehren,
-                     PostingEnums.PostingTypeEnum.Zinsaenderung
+                     PostingEnums.PostingTypeEnum.verzinsteKosten,
+                     PostingEnums.PostingTypeEnum.unverzinslicheKosten,
+                     PostingEnums.PostingTypeEnum.Zinsänderung
                     _allowedPostingTypes.ImportRow(typRow)
             End Select
         Next
@@ -191,7 +191,7 @@ Public Class frmBatchRegularPosting
             .DataSource = _allowedPostingTypes.DefaultView
         End With
         ' Zuweisung mit real verfügbaren Typen
-        cboBuchungsTyp.SelectedValue = PostingTypeEnum.Forderung
+        cboBuchungsTyp.SelectedValue = PostingTypeEnum.Forderungsänderung
 
         ' Füllung mit Datum Time Scale 
         Dim dt As New DataTable
@@ -352,7 +352,7 @@ Public Class frmBatchRegularPosting
             ' Verzinsung - nur wichtig für Add-Modus mit verzinslichen Buchungstypen
             ' Bei Remove/Find-Modus oder unverzinslichen Buchungen: immer vomFA (Kopfdaten)
             If chkVerzinsungWieInFA.Checked Then
-                .InterestType = InterestValue.InterestModeEnum.vomFA
+                .InterestType = InterestValue.InterestModeEnum.None
                 .InterestRateValue = 0
             Else
                 ' Verzinsung aus den eingegebenen Werten
@@ -367,11 +367,11 @@ Public Class frmBatchRegularPosting
                             .InterestRateValue = interested.InterestRateValue
                         End If
                     Catch ex As Exception
-                        .InterestType = InterestValue.InterestModeEnum.vomFA
+                        .InterestType = InterestValue.InterestModeEnum.None
                         .InterestRateValue = 0
                     End Try
                 Else
-                    .InterestType = InterestValue.InterestModeEnum.vomFA
+                    .InterestType = InterestValue.InterestModeEnum.None
                     .InterestRateValue = 0
                 End If
             End If
@@ -468,12 +468,12 @@ Public Class frmBatchRegularPosting
         ' Betragspflicht prüfen (Forderung, Verrechnung, Zahlung, Kosten, Gebühren)
         Dim selectedPostingType = CType(cboBuchungsTyp.SelectedValue, PostingTypeEnum)
         Select Case selectedPostingType
-            Case PostingTypeEnum.Forderung,
-                 PostingTypeEnum.Verrechnung,
+            Case PostingTypeEnum.Forderungsänderung,
+                 PostingTypeEnum.Zahlung,
                  PostingTypeEnum.Zahlung,
                  PostingTypeEnum.festgesetzteKosten,
-                 PostingTypeEnum.Kosten,
-                 PostingTypeEnum.Gebuehren
+                 PostingTypeEnum.verzinsteKosten,
+                 PostingTypeEnum.unverzinslicheKosten
                 ' Only zero versus non-zero matters here. The leading "0" makes input such as ",5"
                 ' convert to 0.5. Text that CDec cannot convert raises an exception out of
                 ' ValidateInput. Zinsaenderung is exempt because its amount field is hidden.
@@ -512,7 +512,7 @@ Public Class frmBatchRegularPosting
         Dim selectedType As PostingTypeEnum = CInt(cboBuchungsTyp.SelectedValue)
 
         ' Update Amount field based on posting type
-        If selectedType = PostingTypeEnum.Zinsaenderung Then
+        If selectedType = PostingTypeEnum.Zinsänderung Then
             txtBetrag.Visible = False
             txtBetrag.Enabled = False
             lblBetrag.Visible = False
@@ -525,7 +525,7 @@ Public Class frmBatchRegularPosting
         ' Verzinsung je nach Buchungstyp
         Select Case selectedType
             ' Verzinsliche Buchungstypen: Forderung, festgesetzte Kosten, Kosten
-            Case PostingTypeEnum.Forderung, PostingTypeEnum.festgesetzteKosten, PostingTypeEnum.Kosten
+            Case PostingTypeEnum.Forderungsänderung, PostingTypeEnum.festgesetzteKosten, PostingTypeEnum.verzinsteKosten
                 chkVerzinsungWieInFA.Visible = True
                 chkVerzinsungWieInFA.Enabled = True
                 chkVerzinsungWieInFA.Checked = True
@@ -535,7 +535,7 @@ Public Class frmBatchRegularPosting
                 UcEditInterestChange1.Enabled = False
                 ' Update title based on posting type
                 UpdateInterestControlTitle(selectedType)
-            Case PostingTypeEnum.Zinsaenderung
+            Case PostingTypeEnum.Zinsänderung
                 ' Zinsänderungen wirken auf alle Forderungsaufstellungen
                 chkVerzinsungWieInFA.Visible = False
                 ' Hidden and unchecked, so btnOK takes the interest from UcEditInterestChange1 and
@@ -562,9 +562,9 @@ Public Class frmBatchRegularPosting
                             ' Forderung and Zinsaenderung take the head's main claim interest, and
                             ' the cost types take the cost interest. Any other type keeps whatever
                             ' the template held before.
-                            Case PostingEnums.PostingTypeEnum.Forderung, PostingEnums.PostingTypeEnum.Zinsaenderung
+                            Case PostingEnums.PostingTypeEnum.Forderungsänderung, PostingEnums.PostingTypeEnum.Zinsänderung
                                 .LoadValue(_dummyDocument.Head.Hauptforderung)
-                            Case PostingEnums.PostingTypeEnum.festgesetzteKosten, PostingEnums.PostingTypeEnum.Kosten
+                            Case PostingEnums.PostingTypeEnum.festgesetzteKosten, PostingEnums.PostingTypeEnum.verzinsteKosten
                                 .LoadValue(_dummyDocument.Head.festgesetzteKosten)
                         End Select
                         UcEditInterestChange1.Initialize(_dummyDocument, DirectCast(_dummyBuchung, DocServer.InterestedAmount))
@@ -581,11 +581,11 @@ Public Class frmBatchRegularPosting
 
     Private Sub UpdateInterestControlTitle(typ As PostingTypeEnum)
         Select Case typ
-            Case PostingEnums.PostingTypeEnum.Forderung
+            Case PostingEnums.PostingTypeEnum.Forderungsänderung
                 UcEditInterestChange1.Title = "&Verzinsung Hauptforderung"
 
             Case PostingEnums.PostingTypeEnum.festgesetzteKosten,
-                 PostingEnums.PostingTypeEnum.Kosten
+                 PostingEnums.PostingTypeEnum.verzinsteKosten
                 UcEditInterestChange1.Title = "&Verzinsung Kosten"
 
             Case Else
@@ -596,23 +596,23 @@ Public Class frmBatchRegularPosting
 
     Private Sub UpdateInfoLabel(typ As PostingTypeEnum)
         Select Case typ
-            Case PostingTypeEnum.Verrechnung
+            Case PostingTypeEnum.Zahlung
                 lblInfo.Text = "Verrechnung nach §367 BGB (Kosten → Zinsen → Hauptforderung)"
 
             Case PostingTypeEnum.Zahlung
                 lblInfo.Text = "Zahlung wird direkt auf die Hauptforderung verrechnet"
 
-            Case PostingTypeEnum.Forderung
+            Case PostingTypeEnum.Forderungsänderung
                 lblInfo.Text = "Buchung wird hinzugefügt"
 
             Case PostingTypeEnum.festgesetzteKosten,
-                 PostingTypeEnum.Kosten
+                 PostingTypeEnum.verzinsteKosten
                 lblInfo.Text = "Buchung wird hinzugefügt"
 
-            Case PostingTypeEnum.Gebuehren
+            Case PostingTypeEnum.unverzinslicheKosten
                 lblInfo.Text = "Buchung wird hinzugefügt (unverzinslich)"
 
-            Case PostingTypeEnum.Zinsaenderung
+            Case PostingTypeEnum.Zinsänderung
                 lblInfo.Text = "Zinsänderung wird auf ALLE Hauptforderungen angewendet"
 
             Case Else

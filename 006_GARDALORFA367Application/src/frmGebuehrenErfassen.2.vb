@@ -72,16 +72,16 @@ Partial Public Class frmGebuehrenErfassen
                 If chkAnwaltskostenFestgesetzt.Checked Then
                     ' Fixed costs take their interest type and rate from the document head's
                     ' festgesetzteKosten rather than keeping the posting's own.
-                    .PostingType = DocServer.PostingEnums.PostingTypeEnum.Estimate 'festgesetzte Kosten
+                    .PostingType = DocServer.PostingEnums.PostingTypeEnum.festgesetzteKosten 'festgesetzte Kosten
                     .InterestType = My.Application.Session.ActiveDocument.Head.festgesetzteKosten.InterestType
                     .InterestRateValue = My.Application.Session.ActiveDocument.Head.festgesetzteKosten.InterestRateValue
                 Else
-                    .PostingType = DocServer.PostingEnums.PostingTypeEnum.BasicClaim
+                    .PostingType = DocServer.PostingEnums.PostingTypeEnum.unverzinslicheKosten
                 End If
 
             End With
             With My.Application.Session.ActiveDocument '...und ablegen im Dokument 
-                .Journal.Add(BuchungAnwaltskosten, DocServer.PostingEnums.PostingAddFlags.None)
+                .Journal.Add(BuchungAnwaltskosten, DocServer.PostingEnums.PostingAddFlags.NORMAL)
                 With .Gebuehren
                     ' The record keeps both the posting's ID and the posting object, so it stays
                     ' linked to this journal entry.
@@ -140,11 +140,11 @@ Partial Public Class frmGebuehrenErfassen
                 .Text = "Gerichtsgebühren"
                 If Trim(txtBuchungstextGerichtskosten.Text) <> "" Then .Text = Trim(txtBuchungstextGerichtskosten.Text)
 
-                .PostingType = DocServer.PostingEnums.PostingTypeEnum.BasicClaim
+                .PostingType = DocServer.PostingEnums.PostingTypeEnum.unverzinslicheKosten
 
             End With
             '...und ablegen im Dokument 
-            My.Application.Session.ActiveDocument.Journal.Add(BuchungGerichtsKosten, DocServer.PostingEnums.PostingAddFlags.None)
+            My.Application.Session.ActiveDocument.Journal.Add(BuchungGerichtsKosten, DocServer.PostingEnums.PostingAddFlags.NORMAL)
             ' The ID and the posting are stored so the fee record points to the court posting.
             My.Application.Session.ActiveDocument.Gebuehren.GkgBuchungGUID = BuchungGerichtsKosten.ID
             My.Application.Session.ActiveDocument.Gebuehren.GkGBuchung = BuchungGerichtsKosten

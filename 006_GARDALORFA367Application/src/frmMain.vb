@@ -155,13 +155,36 @@ Partial Public Class frmMain
 
 
 #Region "Online Suggested Postings"
-    Private dtSuggestedPostings As DataTable
+    Private dtSuggestedPostings As New DataTable
     ''' <summary>
     ''' A sort or row filter on this view changes only what the view shows. The rows of
     ''' dtSuggestedPostings and their order stay as they are, so a row index in the view is not a
     ''' row index in the table.
     ''' </summary>
     Private dvSuggestedPostings As DataView
+
+    ''' <summary>
+    ''' Appends one suggested posting as a row of dt; Übernehmen starts as SetSelected.
+    ''' </summary>
+    Private Sub AddBuchung(ByVal p As JournalPosting, ByVal dt As DataTable, ByVal SetSelected As Boolean)
+        Dim DR As DataRow = dt.NewRow
+        With p
+            DR("Übernehmen") = SetSelected
+            DR("Datum") = .Date
+            DR("PostingType") = PostingEnums.PostingTypeDisplay(.PostingType)
+            DR("Betrag") = Display.FormatDec(.Amount, False, False)
+            DR("Bezeichnung") = .Text
+            If .IsInterested Or .PostingBaseType = PostingEnums.PostingBaseTypeEnum.Debit Then
+                DR("Verzinsung") = .InterestRateDisplay(True)
+                DR("Zinssatz") = .GetAbsoluteRateDisplay(InterestManager.GetBaseRateAt(.Date, .document), False)
+            End If
+            DR("ForderungZahlung") = Display.AmountDebitPaymentDisplay(p)
+            DR("Kosten") = Display.BetragKostenDisplay(p)
+            DR("ID") = .ID
+            DR("Posting") = p
+        End With
+        dt.Rows.Add(DR)
+    End Sub
 
     Private _focussedContol As System.Windows.Forms.Control
     Private _interestManager As DocServer.InterestManager
@@ -199,6 +222,7 @@ Partial Public Class frmMain
     ''' subscriber check.
     ''' </summary>
     Public Event AktePfadSelected As AktePfadSelectedEventHandler
+    Public Delegate Sub AktePfadSelectedEventHandler(ByVal AktePfad As String)
 
 #Region "    --- DisplayMode"
 
@@ -207,7 +231,102 @@ Partial Public Class frmMain
     ''' </summary>
     Private _DisplayMode As DisplayMode
 
+    ''' <summary>
+    ''' Shows the view for the mode in the view area; without a document (None) the start panel
+    ''' shows and the header and info area are collapsed.
+    ''' </summary>
+    Friend Sub SetDisplayMode(ByVal mode As DisplayMode)
+        _DisplayMode = mode
+        Dim view As Control = PanelNewStandard
+        Select Case mode
+            Case DisplayMode.Journal, DisplayMode.DocumentsView
+                view = UcViewJournal1
+            Case DisplayMode.AccountOverview, DisplayMode.SingleAccount
+                view = UcViewAccountOverview1
+            Case DisplayMode.ExpirationInterestHF, DisplayMode.ExpirationInterestCosts
+                view = UcViewInterestExpiration1
+            Case DisplayMode.RegularPostings, DisplayMode.PaymentPlan
+                view = UcViewRegularPostings1
+        End Select
+        For Each c As Control In SplitContainerMain.Panel1.Controls
+            c.Visible = c Is view
+        Next
+        SplitContainerAlles.Panel1Collapsed = (mode = DisplayMode.None)
+        SplitContainerMain.Panel2Collapsed = (mode = DisplayMode.None)
+        If mode = DisplayMode.DocumentsView Then ShowInfos(True, True)
+        setMenuItemsEnabled()
+    End Sub
+
+    ''' <summary>
+    ''' Shows or hides the lower area: the infos (suggested postings and memo) and the linked
+    ''' documents. With both False the area is collapsed.
+    ''' </summary>
+    Friend Sub ShowInfos(ByVal Infos As Boolean, ByVal Documents As Boolean)
+        SplitContainerMain.Panel2Collapsed = Not (Infos Or Documents)
+        If Infos Or Documents Then
+            SplitContainerInfoDocuments.Panel1Collapsed = Not Infos
+            SplitContainerInfoDocuments.Panel2Collapsed = Not Documents
+        End If
+        MenuAnsichtInfosToolStripMenuItem.Checked = Infos
+        MenuAnsichtDokumenteToolStripMenuItem.Checked = Documents
+    End Sub
+
 #End Region
+
+    ''' <summary>
+    ''' The main window follows the document the application opened or closed.
+    ''' </summary>
+    Private Sub _application_DocumentOpenedClosed() Handles _application.DocumentOpened, _application.DocumentClosed
+        LoadData()
+    End Sub
+
+    ''' <summary>
+    ''' Menus that work on a document are enabled only while one is open; EnableMenuItem further
+    ''' limits the Buchungen items to the views that allow them.
+    ''' </summary>
+    Private Sub setMenuItemsEnabled()
+        Dim docOpen As Boolean = _session IsNot Nothing AndAlso _session.ActiveDocument IsNot Nothing
+        EnableMenuItem(MenuBuchungenToolStripMenuItem, docOpen)
+        EnableMenuItem(MenuDatenToolStripMenuItem, docOpen)
+        For Each tsi As ToolStripItem In New ToolStripItem() {MenuDateiSpeichernToolStripMenuItem, MenuDateiSpeichernUnterToolStripMenuItem, KopieSpeichernUnterToolStripMenuItem,
+                AnonymisierteKopieDerForderungsaufstellungSpeichernUnterToolStripMenuItem, MenuDateiExportierenToolStripMenuItem, MenuDruckPdfToolStripMenuItem, DruckenToolStripMenuItem, MenuDateiSchließenToolStripMenuItem}
+            tsi.Enabled = docOpen
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Shows the folder of the file (Kopfdaten.AktePfad) of the active document.
+    ''' </summary>
+    Private Sub ShowAktePfad()
+        Dim pfad As String = ""
+        If _session.ActiveDocument IsNot Nothing Then pfad = _session.ActiveDocument.Head.AktePfad
+        LinkAktePfad.Text = pfad
+        AktePfadToolStripMenuItem.Text = pfad
+    End Sub
+
+    ''' <summary>
+    ''' Shows in the status line whether a change of the base rate is due that the rate table does
+    ''' not hold yet.
+    ''' </summary>
+    Private Sub checkEzbInterestChangeOverdue()
+        If InterestManager.IsInterestRateChangeOverdue() Then
+            StatusLabelEzbFile.Text = "Basiszinssätze nicht aktuell"
+            StatusLabelEzbFile.ForeColor = Color.Red
+        Else
+            StatusLabelEzbFile.Text = "Basiszinssätze aktuell"
+            StatusLabelEzbFile.ForeColor = SystemColors.ControlText
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A creditor with both name lines blank counts as unset and gets the session's default
+    ''' creditor, as in the new-file wizard.
+    ''' </summary>
+    Private Sub CheckGläubiger(ByVal Gläubiger As Adresse)
+        If Gläubiger.Name.Trim = "" And Gläubiger.Name2.Trim = "" Then
+            _session.LoadDefaultGlaeubiger(Gläubiger)
+        End If
+    End Sub
 
     ''' <summary>
     ''' Like every Boolean field declared here, this starts as False.

@@ -28,7 +28,7 @@ Partial Public Class frmMain
 
        Public Sub New()
            InitializeComponent()
-           DownloadseiteImInternetÖffnenToolStripMenuItem.Text = "Downloadseite im Internet öffnen (" & globals.DownloadsURL & ")"
+           DownloadseiteImInternetÖffnenToolStripMenuItem.Text = "Downloadseite im Internet öffnen (" & FA367.Toolbox.globals.DownloadsURL & ")"
            ' The session comes from the new FaApplication. Both are published on My.Application
            ' before PanelNewStandard.Initialize runs.
            _application = New FaApplication(Me)
@@ -37,6 +37,10 @@ Partial Public Class frmMain
            My.Application.FaApplication = _application
            My.Application.Session = _session
            PanelNewStandard.Initialize()
+           UcViewJournal1.Initialize(_application)
+           UcViewDocuments1.Initialize(_application)
+           UcViewRegularPostings1.Initialize(_application)
+           UcViewInterestExpiration1.Initialize(_application)
        End Sub
 
 #End Region
@@ -142,8 +146,8 @@ Partial Public Class frmMain
            End If
 
            With _application.Session.ActiveDocument.AccountManager
-               Dim ag2 As AccountGroup = .GetAccountGroup(AccountGroup.AccountGroupEnum.Hauptposten)
-               Dim ag4 As AccountGroup = .GetAccountGroup(AccountGroup.AccountGroupEnum.Zahlungen)
+               Dim ag2 As AccountGroup = .GetAccountGroup(AccountGroup.AccountGroupEnum.CostInterest)
+               Dim ag4 As AccountGroup = .GetAccountGroup(AccountGroup.AccountGroupEnum.MainDebitInterest)
 
                Dim accs As New List(Of Account)
 
@@ -187,7 +191,7 @@ Partial Public Class frmMain
 
            If bAutoShow Then
                Dim frm As New frmMsgBoxShowAgain
-               Dim lpostingHF As JournalPosting = _application.Session.ActiveDocument.FindLastBuchungOf(PostingEnums.PostingTypeEnum.ZinsänderungHF)
+               Dim lpostingHF As JournalPosting = _application.Session.ActiveDocument.FindLastBuchungOf(PostingEnums.PostingTypeEnum.Zinsverjährung)
                ' A ZinsänderungHF posting dated in the current year or later suppresses the
                ' warning.
                If lpostingHF Is Nothing OrElse Year(lpostingHF.Date) < Year(Today) Then
@@ -285,7 +289,7 @@ Partial Public Class frmMain
            Else
                ' The private license cannot edit creditor data. The method returns before any
                ' dialog opens.
-               If My.Application.License.LicenseVersion = Recht.Api.LicenseCheck.LicenseVersionEnum.privat Then
+               If My.Application.License.LicenseVersion = Recht.Api.LicenseCheck.LicenseVersionEnum.[Private] Then
                    MsgBox("In der Private-Version ist das Bearbeiten der Gläubigerdaten leider nicht möglich.")
                    Exit Sub
                Else

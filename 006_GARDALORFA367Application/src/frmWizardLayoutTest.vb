@@ -403,7 +403,8 @@ Public Class frmWizardLayoutTest
         End Try
     End Sub
 
-    Private Sub btnNext_Click(sender As Object, e As EventArgs)
+    Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub frmWizardLayoutTest_Load(sender As Object, e As EventArgs) Handles MyBase.Load

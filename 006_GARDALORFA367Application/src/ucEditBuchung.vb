@@ -195,7 +195,7 @@ Public Class ucEditBuchung
             ' Changing the type of a claim that other postings refer to needs confirmation. On
             ' cancel the old type is restored and the posting is not written. On OK every
             ' reference to it is removed before the new type is stored.
-            If .PostingBaseType = PostingEnums.PostingBaseTypeEnum.Forderung AndAlso .PostingType <> CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum) Then
+            If .PostingBaseType = PostingEnums.PostingBaseTypeEnum.Debit AndAlso .PostingType <> CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum) Then
                 'es gibt loghafte Fehler, wenn hier unbedingt Referenzen 
                 'bestehen bleiben und "trotzdem" ein Typ geändert wird.
                 'bspw. Nebenforderung auf HF zurückgeführt -> Fehler
@@ -247,7 +247,7 @@ Public Class ucEditBuchung
 
             ' Das Soll muss nicht mehr unbedingt auch einen Betrag haben
             Select Case .PostingBaseType
-                Case PostingEnums.PostingBaseTypeEnum.Forderung, PostingEnums.PostingBaseTypeEnum.Zahlung
+                Case PostingEnums.PostingBaseTypeEnum.Debit, PostingEnums.PostingBaseTypeEnum.Payment
                     ' Only claims and payments must have a non-zero amount. Other types may be
                     ' saved with 0.
                     If Me._buchung.Amount = 0 Then
@@ -265,19 +265,19 @@ Public Class ucEditBuchung
                 ' Each type saves through its own sub-panel. Types not listed here store only
                 ' date, text, type and amount.
                 Select Case CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum)
-                    Case PostingEnums.PostingTypeEnum.Forderung, PostingEnums.PostingTypeEnum.Nebenforderung, PostingEnums.PostingTypeEnum.festgesetzte_Kosten
+                    Case PostingEnums.PostingTypeEnum.Forderungsänderung, PostingEnums.PostingTypeEnum.verzinsteKosten, PostingEnums.PostingTypeEnum.festgesetzteKosten
                         UcEditInterestChange1.SaveData(Me._buchung)
-                    Case PostingEnums.PostingTypeEnum.Zahlung, PostingEnums.PostingTypeEnum.Mietzahlung, PostingEnums.PostingTypeEnum.Zinsverjährung_bei_Hauptforderung
+                    Case PostingEnums.PostingTypeEnum.Zahlung, PostingEnums.PostingTypeEnum.ZahlungAufHF, PostingEnums.PostingTypeEnum.Zinsverjährung
                         UcEditReferences1.SaveData(Me._buchung)
-                    Case PostingEnums.PostingTypeEnum.Kosten_verzinsen, PostingEnums.PostingTypeEnum.Hauptforderung_verzinsen
+                    Case PostingEnums.PostingTypeEnum.ZinsenKostenManuell, PostingEnums.PostingTypeEnum.ZinsenHFManuell
                         UcEditAddInterestInfo1.SaveData(Me._buchung)
-                    Case PostingEnums.PostingTypeEnum.Änderung_Zinssatz, PostingEnums.PostingTypeEnum.Zinsen_titulieren
+                    Case PostingEnums.PostingTypeEnum.Zinsänderung, PostingEnums.PostingTypeEnum.Zinstitulierung
                         ' Interest titling needs a reference to one of the interest groups. A rate
                         ' change needs a reference to the principal or to interest-bearing costs.
                         ' In both cases nothing else is written until the group fits.
-                        If CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum) = PostingEnums.PostingTypeEnum.Zinsen_titulieren Then
+                        If CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum) = PostingEnums.PostingTypeEnum.Zinstitulierung Then
                             Select Case CType(Me.UcEditReferences1.UcEditReference1.cboAccountGroup.SelectedValue, AccountGroup.AccountGroupEnum)
-                                Case AccountGroup.AccountGroupEnum.OrigBalance, AccountGroup.AccountGroupEnum.OrigInterestBalance
+                                Case AccountGroup.AccountGroupEnum.CostInterest, AccountGroup.AccountGroupEnum.MainDebitInterest
                                     'alles klar jetzt
                                 Case Else
                                     MsgBox("Sie müssen einen Bezug ('Kostenzinsen' oder 'HF Zinsen') auswählen!", MsgBoxStyle.Exclamation, My.Application.Info.Title)
@@ -286,7 +286,7 @@ Public Class ucEditBuchung
                             End Select
                         Else
                             Select Case CType(Me.UcEditReferences1.UcEditReference1.cboAccountGroup.SelectedValue, AccountGroup.AccountGroupEnum)
-                                Case AccountGroup.AccountGroupEnum.Accural, AccountGroup.AccountGroupEnum.Original
+                                Case AccountGroup.AccountGroupEnum.InterestedCosts, AccountGroup.AccountGroupEnum.MainDebit
                                     'alles klar jetzt
                                 Case Else
                                     MsgBox("Sie müssen einen Bezug ('verzinsl. Kosten' oder 'Hauptforderung') auswählen!", MsgBoxStyle.Exclamation, My.Application.Info.Title)
@@ -315,7 +315,7 @@ Public Class ucEditBuchung
             .DateDebit = Nothing
             If date1.Date > Today.Date Then
                 Select Case .PostingBaseType
-                    Case PostingEnums.PostingBaseTypeEnum.Forderung, PostingEnums.PostingBaseTypeEnum.Zahlung 'Forderung, Zahlung
+                    Case PostingEnums.PostingBaseTypeEnum.Debit, PostingEnums.PostingBaseTypeEnum.Payment 'Forderung, Zahlung
                         Dim btn = MsgBox("Das von Ihnen eingegebene Datum liegt in der Zukunft! Soll die Buchung als einmalige automatische Buchung erfasst werden?", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question)
                         Select Case btn
                             Case MsgBoxResult.Yes
@@ -327,7 +327,7 @@ Public Class ucEditBuchung
                                     .Repitition.Cycle = DateInterval.Month
                                     .Repitition.CycleUnits = 0
                                     .Repitition.Active = True
-                                    _application.Session.ActiveDocument.RegularPostings.Add(rb, PostingEnums.PostingAddFlags.None)
+                                    _application.Session.ActiveDocument.RegularPostings.Add(rb, PostingEnums.PostingAddFlags.NORMAL)
                                 End With
                                 _application.ReloadRegular()
                                 ' Returns before SavedBuchung is raised and without setting
@@ -390,7 +390,7 @@ Public Class ucEditBuchung
         cboBezeichnung.AutoCompleteSource = AutoCompleteSource.CustomSource
 
         Select Case CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum)
-            Case PostingEnums.PostingTypeEnum.Forderung
+            Case PostingEnums.PostingTypeEnum.Forderungsänderung
 
                 AddArrayCompletion(Entstehungen)
                 ' Adds 24 suggestions, one for each month of last year and this year, for example
@@ -401,20 +401,20 @@ Public Class ucEditBuchung
                         cboBezeichnung.AutoCompleteCustomSource.Add("Mietforderung " & Format(jahr, "####") & "-" & Format(monat, "00"))
                     Next
                 Next
-            Case PostingEnums.PostingTypeEnum.Kosten
+            Case PostingEnums.PostingTypeEnum.unverzinslicheKosten
                 AddArrayCompletion(BelegeKosten)
-            Case PostingEnums.PostingTypeEnum.Nebenforderung, PostingEnums.PostingTypeEnum.festgesetzte_Kosten
+            Case PostingEnums.PostingTypeEnum.verzinsteKosten, PostingEnums.PostingTypeEnum.festgesetzteKosten
                 AddArrayCompletion(Nebenforderungen)
-            Case PostingEnums.PostingTypeEnum.Änderung_Zinssatz
+            Case PostingEnums.PostingTypeEnum.Zinsänderung
                 AddArrayCompletion(Zinsenänderungen)
-            Case PostingEnums.PostingTypeEnum.Zinsverjährung_bei_Hauptforderung
+            Case PostingEnums.PostingTypeEnum.Zinsverjährung
                 AddArrayCompletion(zinsverjährung)
-            Case PostingEnums.PostingTypeEnum.Zinsen_titulieren
+            Case PostingEnums.PostingTypeEnum.Zinstitulierung
                 AddArrayCompletion(zinstitulierung)
-            Case PostingEnums.PostingTypeEnum.Zwischensumme_Zinsen
+            Case PostingEnums.PostingTypeEnum.ZinsenBisHeute
                 AddArrayCompletion(zwischensumme)
 
-            Case PostingEnums.PostingTypeEnum.Zahlung, PostingEnums.PostingTypeEnum.Mietzahlung
+            Case PostingEnums.PostingTypeEnum.Zahlung, PostingEnums.PostingTypeEnum.ZahlungAufHF
                 AddArrayCompletion(Zahlungen)
                 Dim dtm As Date
                 ' Runs from +1 down to -12, so 14 months from next month back to a year ago. With
@@ -440,7 +440,7 @@ Public Class ucEditBuchung
             Select Case CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum)
                 ' Interest-rate changes and interest subtotals carry no amount, so the amount
                 ' field is hidden and disabled for them.
-                Case PostingEnums.PostingTypeEnum.Änderung_Zinssatz, PostingEnums.PostingTypeEnum.Zwischensumme_Zinsen
+                Case PostingEnums.PostingTypeEnum.Zinsänderung, PostingEnums.PostingTypeEnum.ZinsenBisHeute
                     txtBetrag.Visible = False
                     txtBetrag.Enabled = False
                     lblBetrag.Visible = False
@@ -453,22 +453,22 @@ Public Class ucEditBuchung
                 ' The flags are interest change, references and manual interest. The designer
                 ' places the references, manual interest and hint panels on the same area, so
                 ' these flags decide which of them is seen.
-                Case PostingEnums.PostingTypeEnum.Forderung, PostingEnums.PostingTypeEnum.Nebenforderung, PostingEnums.PostingTypeEnum.festgesetzte_Kosten
+                Case PostingEnums.PostingTypeEnum.Forderungsänderung, PostingEnums.PostingTypeEnum.verzinsteKosten, PostingEnums.PostingTypeEnum.festgesetzteKosten
                     Me.SetInterestChangeReferencesVisibleEnabled(True, False, True)
                     SetStandardInterestValue(CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum))
-                Case PostingEnums.PostingTypeEnum.Zahlung, PostingEnums.PostingTypeEnum.Zinsverjährung_bei_Hauptforderung
+                Case PostingEnums.PostingTypeEnum.Zahlung, PostingEnums.PostingTypeEnum.Zinsverjährung
                     Me.SetInterestChangeReferencesVisibleEnabled(False, True, False)
-                Case PostingEnums.PostingTypeEnum.Mietzahlung
+                Case PostingEnums.PostingTypeEnum.ZahlungAufHF
                     Me.SetInterestChangeReferencesVisibleEnabled(False, True, False)
-                Case PostingEnums.PostingTypeEnum.Kosten, PostingEnums.PostingTypeEnum.Zwischensumme_Zinsen
+                Case PostingEnums.PostingTypeEnum.unverzinslicheKosten, PostingEnums.PostingTypeEnum.ZinsenBisHeute
                     Me.SetInterestChangeReferencesVisibleEnabled(False, False, False)
-                Case PostingEnums.PostingTypeEnum.Änderung_Zinssatz, PostingEnums.PostingTypeEnum.Zinsen_titulieren
+                Case PostingEnums.PostingTypeEnum.Zinsänderung, PostingEnums.PostingTypeEnum.Zinstitulierung
                     Me.SetInterestChangeReferencesVisibleEnabled(True, True, False)
-                    If CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum) = PostingEnums.PostingTypeEnum.Zinsen_titulieren Then
+                    If CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum) = PostingEnums.PostingTypeEnum.Zinstitulierung Then
                         SetStandardInterestValue(CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum))
                     End If
 
-                Case PostingEnums.PostingTypeEnum.Kosten_verzinsen, PostingEnums.PostingTypeEnum.Hauptforderung_verzinsen
+                Case PostingEnums.PostingTypeEnum.ZinsenKostenManuell, PostingEnums.PostingTypeEnum.ZinsenHFManuell
                     Me.SetInterestChangeReferencesVisibleEnabled(False, False, True)
                     SetStandardInterestValue(CType(cboBuchungsTyp.SelectedValue, PostingEnums.PostingTypeEnum))
                 Case Else

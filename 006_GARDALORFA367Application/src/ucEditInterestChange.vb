@@ -43,7 +43,7 @@ Public Class ucEditInterestChange
         _buchung = buchung
         _Zinshandler = New ZinswertGuiHandler(_buchung, RadZinslos, radZinsen5Percent, radZinsen8percent, radZinsen9percent, radZinsenUserDefined, chkZinsenEZB, numZinsenPercentage, lblFKPercent)
         With buchung
-            If .InterestType = InterestValue.InterestModeEnum.InterestByBasiszinsEZB AndAlso .InterestRateValue <> 0 Then
+            If .InterestType = InterestValue.InterestModeEnum.EZB AndAlso .InterestRateValue <> 0 Then
                 chkZinsenEZB.Checked = True
 
                 If .InterestRateValue = 5 Then
@@ -58,7 +58,7 @@ Public Class ucEditInterestChange
                     radZinsen9percent.Checked = True
                     numZinsenPercentage.Enabled = False
                 ElseIf .InterestRateValue = 0 Then
-                    .InterestType = InterestValue.InterestModeEnum.NoFixedInterest
+                    .InterestType = InterestValue.InterestModeEnum.None
                     RadZinslos.Checked = True
 
                 Else
@@ -70,7 +70,7 @@ Public Class ucEditInterestChange
                 chkZinsenEZB.Checked = False
                 My.Application.DoEvents()
                 ' Either a zero rate or the no-interest mode selects the 0% option.
-                If .InterestRateValue = 0 Or .InterestType = InterestValue.InterestModeEnum.NoFixedInterest Then
+                If .InterestRateValue = 0 Or .InterestType = InterestValue.InterestModeEnum.None Then
                     RadZinslos.Checked = True
                     My.Application.DoEvents()
                     RadZinslos.Checked = True  'und nochmal...

@@ -164,24 +164,24 @@ Public Class ucEditReference
         ' Base types not listed keep the previous _Mode and default group.
         Select Case _BaseType
 
-            Case PostingEnums.PostingBaseTypeEnum.Debit, PostingEnums.PostingBaseTypeEnum.RefundObjection
-                _Mode = FaSystem.ReferenceMode.Debit
+            Case PostingEnums.PostingBaseTypeEnum.Debit, PostingEnums.PostingBaseTypeEnum.InterestChange
+                _Mode = FaSystem.ReferenceMode.InterestedDebitOnly
                 ' CreditAc is one of the groups for which CheckEnabled disables the grid.
-                _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.CreditAc
+                _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.General
 
-            Case PostingEnums.PostingBaseTypeEnum.Reduction
-                _Mode = FaSystem.ReferenceMode.Refund
-                _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.Interest
+            Case PostingEnums.PostingBaseTypeEnum.Adjustment
+                _Mode = FaSystem.ReferenceMode.InterestsOnly
+                _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.MainDebitInterest
 
-            Case PostingEnums.PostingBaseTypeEnum.Credit
-                If buchungstyp <> PostingEnums.PostingTypeEnum.CreditCost Then
+            Case PostingEnums.PostingBaseTypeEnum.Payment
+                If buchungstyp <> PostingEnums.PostingTypeEnum.ZahlungAufHF Then
                     ' Normalfall: Gutschrift: Gutschrift auf Kontengruppen
-                    _Mode = FaSystem.ReferenceMode.Credit
-                    _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.NoAccountGroup
+                    _Mode = FaSystem.ReferenceMode.AllPlusGeneral
+                    _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.General
                 Else
                     ' Rückzahlung von Kosten: Gutschrift auf Kosten
-                    _Mode = FaSystem.ReferenceMode.CreditCost
-                    _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.Interest
+                    _Mode = FaSystem.ReferenceMode.PaymentOnMainDebit
+                    _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.MainDebitInterest
                     ' Forcing FirstTime reloads the group list and takes the preselection from the
                     ' posting's saved reference groups on every call in CreditCost mode.
                     FirstTime = True
@@ -607,8 +607,8 @@ Public Class ucEditReference
             ' NoAccountGroup, Credit and CreditAc allow no account selection, so the grid is
             ' disabled. A SelectedValue that cannot be converted also disables it.
             Select Case CType(cboAccountGroup.SelectedValue, AccountGroup.AccountGroupEnum)
-                Case AccountGroup.AccountGroupEnum.NoAccountGroup,
-                AccountGroup.AccountGroupEnum.Credit, AccountGroup.AccountGroupEnum.CreditAc
+                Case AccountGroup.AccountGroupEnum.General,
+                AccountGroup.AccountGroupEnum.General, AccountGroup.AccountGroupEnum.General
                     setEnabled(False)
                 Case Else
                     setEnabled(True)
@@ -637,12 +637,12 @@ Public Class ucEditReference
             ' alle Referenzen löschen
             .RemoveAllReferences()
 
-            If Posting.PostingBaseType = PostingEnums.PostingBaseTypeEnum.NoTypeYet Then
+            If Posting.PostingBaseType = PostingEnums.PostingBaseTypeEnum.None Then
                 ' Keine Verrechnung
             Else
 
                 ' neue Referenz anfügen
-                If CType(cboAccountGroup.SelectedValue, AccountGroup.AccountGroupEnum) <> AccountGroup.AccountGroupEnum.Unknown Then
+                If CType(cboAccountGroup.SelectedValue, AccountGroup.AccountGroupEnum) <> AccountGroup.AccountGroupEnum.Undefined Then
 
                     ' A group with no ticked rows still gets an empty reference group, which the
                     ' label shows as automatic settlement.
@@ -746,7 +746,7 @@ Public Class ucEditReference
     Private Function HasSelected() As Boolean
 
         ' NoAccountGroup always shows automatic mode, whatever rows DtAccounts still holds.
-        If CType(cboAccountGroup.SelectedValue, AccountGroup.AccountGroupEnum) = AccountGroup.AccountGroupEnum.NoAccountGroup Then
+        If CType(cboAccountGroup.SelectedValue, AccountGroup.AccountGroupEnum) = AccountGroup.AccountGroupEnum.General Then
             Return False
         End If
 

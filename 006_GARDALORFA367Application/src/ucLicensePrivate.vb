@@ -11,7 +11,7 @@ Public Class ucLicensePrivate
         Dim frO As New frmOrder
         ' A ZENTEREX license preselects the Forderungsmanager in the order form, and every other
         ' type preselects the Forderungsaufstellung.
-        If My.Application.License.LicenseType = LicenseCheck.LicenseTypeEnum.ZENTEREX Then
+        If My.Application.License.LicenseType = LicenseCheck.LicenseTypeEnum.SKFM367 Then
             frO.radFM367.Checked = True
         Else
             frO.radFA367.Checked = True
@@ -138,10 +138,10 @@ Public Class ucLicensePrivate
     End Function
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        RaiseLicenseEvent(ucLicense.LicenseActionEnum.OpenWWWbNICEde)
+        RaiseLicenseEvent(ucLicense.LicenseActionEnum.OpenWwwSolremexDe)
     End Sub
 
-    Public Overrides Sub Initialize(Lic As License)
+    Friend Overrides Sub Initialize(Lic As LicenseCheck.License)
 
         MyBase.Initialize(Lic)
 

@@ -32,11 +32,11 @@ Public Class ucLicenseStandard
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        RaiseLicenseEvent(LicenseActionEnum.OpenWWWbNICEde)
+        RaiseLicenseEvent(LicenseActionEnum.OpenWwwSolremexDe)
 
     End Sub
 
-    Public Overrides Sub Initialize(Lic As License)
+    Friend Overrides Sub Initialize(Lic As LicenseCheck.License)
         MyBase.Initialize(Lic)
         ' All four boxes are filled only when an evaluation date exists; otherwise they keep their
         ' designer text.

@@ -18,8 +18,6 @@ Partial Public Class ucPanelNewPremium
 
 #Region "properties"
 
-    Private Property CreateSummaries() As Boolean
-
 #End Region
 
 #Region "private methods"
@@ -199,9 +197,6 @@ Partial Public Class ucPanelNewPremium
             SetColumnsVisible()
         End If
     End Sub
-
-    '' Callback-Delegat
-    Private Delegate Sub RefreshDGVCallback()
 
     Private Sub SetSummaries()
 

@@ -10,6 +10,7 @@ Partial Public Class ucPanelNewPremium
 
 #Region "consts, members , propertys"
 
+#If False Then ' repeat: SetColumnsVisible is built from UcPanelNewPremium.3.vb
     Private Sub SetColumnsVisible()
         With Me.dxGridViewFiles
             ' Every column is made read-only first. "Selected" is made editable again further
@@ -263,6 +264,7 @@ Partial Public Class ucPanelNewPremium
         My.Application.DoEvents()
 
     End Sub
+#End If
 
     ''' <summary>
     ''' A double-click with no focused data row, for example on a group row or an empty area, does
@@ -336,6 +338,10 @@ Partial Public Class ucPanelNewPremium
     ''' A DBNull or any value that cannot be converted to Boolean counts as not selected.
     ''' </summary>
     Private Function GetSelectedFromDRV(ByVal DRV As DataRowView) As Boolean
+        Return GetSelectedFromDRV(DRV.Row)
+    End Function
+
+    Private Function GetSelectedFromDRV(ByVal DRV As DataRow) As Boolean
         Try
             If DRV("Selected") IsNot Nothing Then
                 Return CBool(DRV("Selected"))
@@ -351,6 +357,10 @@ Partial Public Class ucPanelNewPremium
     ''' False.
     ''' </summary>
     Private Function GetHasVorliegendeForderungenFromDRV(ByVal DRV As DataRowView) As Boolean
+        Return GetHasVorliegendeForderungenFromDRV(DRV.Row)
+    End Function
+
+    Private Function GetHasVorliegendeForderungenFromDRV(ByVal DRV As DataRow) As Boolean
         Try
             If DRV("VorliegendeForderungen") IsNot Nothing Then
                 Return CDec(DRV("VorliegendeForderungen")) <> 0

@@ -106,7 +106,7 @@ Partial Public Class ucPanelNewPremium
 
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picCloseVideos.Click
         ShowVideoPanel(False)
         VideosAnzeigenToolStripMenuItem.Checked = False
         My.Settings.FM_ShowVideos = False
@@ -194,8 +194,6 @@ Partial Public Class ucPanelNewPremium
         End If
     End Sub
 
-    Private Delegate Sub SetAutoCompletionDelegate(Box As TextBox, Value As String)
-
     ''' <summary>
     ''' When called from a worker thread, the call is re-sent through Invoke so the control is
     ''' changed only on the thread that owns it.
@@ -221,7 +219,6 @@ Partial Public Class ucPanelNewPremium
         End If
     End Sub
 
-    Private Delegate Sub btnEnableDelegate(btn As Control, Value As Boolean)
     Private Sub ButtonEnable(btn As Control, Value As Boolean)
         'https://www.mycsharp.de/wbb2/thread.php?threadid=42807
 
@@ -233,7 +230,6 @@ Partial Public Class ucPanelNewPremium
         End If
     End Sub
 
-    Private Delegate Sub TextboxValueDelegate(Box As TextBox, Value As Double)
     Private Sub SetTextBoxValue(Box As TextBox, value As Double)
         'https://www.mycsharp.de/wbb2/thread.php?threadid=42807
 
@@ -313,11 +309,6 @@ Partial Public Class ucPanelNewPremium
         End Select
     End Sub
 
-    Private Enum EmpfaengerEnum
-        Gläubiger
-        Schuldner
-    End Enum
-
     Private Sub SendMahnschreibenTo(GlaeubigerSchuldner As EmpfaengerEnum)
         ShowPrereleaseInfo(AddressOf Actions.MahnschreibenErstellen)
 
@@ -370,18 +361,18 @@ Partial Public Class ucPanelNewPremium
 
     Private Sub btnAcceptSuggestedDebits_Click(sender As System.Object, e As System.EventArgs) Handles btnAcceptSuggestedDebits.Click
         Dim Posting As New PostingData
-        Posting.PostingType = PostingTypeEnum.Suggested
+        Posting.PostingType = PostingTypeEnum.Forderungsänderung
         ' This acts only on rows that are visible, marked and have pending claims, and only after
         ' the user confirms.
         If MsgBox("Sollen jetzt alle vorliegenden Forderungen aller sichtbaren und markierten Forderungsaufstellungen übernommen werden?", vbOKCancel) = MsgBoxResult.Ok Then
-            DoActionToAllVisible(AddressOf Actions.VorliegendeBuchungenUebernehmen, Posting, True, True)
+            DoActionToAllVisible(AddressOf Actions.VorliegendeBuchungenUebernehmen, Posting, True, , True)
         End If
 
     End Sub
 
     Private Sub btnZahlungseingangBuchen_Click(sender As System.Object, e As System.EventArgs) Handles btnZahlungseingangBuchen.Click
         Dim Posting As New PostingData
-        Posting.PostingType = PostingTypeEnum.ManualPayment
+        Posting.PostingType = PostingTypeEnum.Zahlung
         ' If the amount text does not parse under the current culture, TryParse leaves Amount at
         ' 0.
         Decimal.TryParse(txtBoxBetrag.Text, Posting.Amount)
@@ -389,7 +380,7 @@ Partial Public Class ucPanelNewPremium
         Posting.Text = txtZahlungText.Text
 
         ' This books only onto the focused row; marking is not required.
-        DoActionToCurrent(AddressOf Actions.AddPosting, Posting, False, True)
+        DoActionToCurrent(AddressOf Actions.AddPosting, Posting, , False, True)
     End Sub
 
     Private Sub ShowPrereleaseInfo(Optional Action As Actions.ActionDelegate = Nothing)
@@ -441,6 +432,7 @@ Partial Public Class ucPanelNewPremium
         End If
     End Sub
 
+#If False Then ' repeats: DeleteFA to CheckCache are built from UcPanelNewPremium.4.vb
     ''' <summary>
     ''' The file list is reloaded whether or not deletion succeeded, so the grid matches what is on
     ''' disk.
@@ -611,5 +603,6 @@ Partial Public Class ucPanelNewPremium
             ShowList()
         End If
     End Sub
+#End If
 
 End Class

@@ -4,6 +4,7 @@ Partial Public Class ucPanelNewPremium
     Inherits System.Windows.Forms.UserControl
 
 
+#If False Then ' repeats: the delegates and enums are built from UcPanelNewPremium.6.vb
 #Region "Delegaten"
 
     'Reload from Outside
@@ -39,9 +40,11 @@ Partial Public Class ucPanelNewPremium
     End Enum
 
 #End Region 'Felder
+#End If
 
 #Region "Events"
 
+#If False Then ' repeats: txtBoxBetrag_KeyDown to LöschenVorliegendeZahlungen are built from UcPanelNewPremium.4.vb
     ''' <summary>
     ''' The arrow and page keys move the grid focus instead of the caret, so payments can be typed
     ''' row after row. All other keys pass through.
@@ -195,13 +198,14 @@ Partial Public Class ucPanelNewPremium
         DoActionToCurrent(AddressOf Actions.VorliegendeBuchungenLoeschen, NewData, False, True, False)
 
     End Sub
+#End If
 
     Private Sub ÜbernehmenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÜbernehmenVorliegendeForderungenToolStripMenuItem.Click
 
         If CurrentRow() Is Nothing Then Exit Sub
         Dim NewData As New PostingData()
-        NewData.PostingType = DocServer.PostingEnums.PostingTypeEnum.Forderung
-        DoActionToCurrent(AddressOf Actions.VorliegendeBuchungenUebernehmen, NewData, False, True, True)
+        NewData.PostingType = DocServer.PostingEnums.PostingTypeEnum.Forderungsänderung
+        DoActionToCurrent(AddressOf Actions.VorliegendeBuchungenUebernehmen, NewData, , False, True, True)
 
     End Sub
 
@@ -209,8 +213,8 @@ Partial Public Class ucPanelNewPremium
 
         If CurrentRow() Is Nothing Then Exit Sub
         Dim NewData As New PostingData()
-        NewData.PostingType = DocServer.PostingEnums.PostingTypeEnum.Forderung
-        DoActionToCurrent(AddressOf Actions.VorliegendeBuchungenLoeschen, NewData, False, True, True)
+        NewData.PostingType = DocServer.PostingEnums.PostingTypeEnum.Forderungsänderung
+        DoActionToCurrent(AddressOf Actions.VorliegendeBuchungenLoeschen, NewData, , False, True, True)
 
     End Sub
 
@@ -225,7 +229,7 @@ Partial Public Class ucPanelNewPremium
     ''' This hides the sums panel without resizing the grid, touching the menu check or changing
     ''' FM_ShowSums.
     ''' </summary>
-    Private Sub PictureBox4_Click(sender As Object, e As EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Click(sender As Object, e As EventArgs) Handles picCloseSums.Click
         Panel1.Dock = DockStyle.None
         Panel1.SendToBack()
         dxGridControlFiles.Refresh()
@@ -416,16 +420,16 @@ Partial Public Class ucPanelNewPremium
     End Sub
 
     Private Sub DruckenPDFHochToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DruckenPDFHochToolStripMenuItem.Click
-        DoActionToCurrent(AddressOf Actions.PrintToPDFPortrait, Nothing, False, True, False)
+        DoActionToCurrent(AddressOf Actions.PrintToPDFPortrait, Nothing, , False, True, False)
     End Sub
 
     ''' <summary>
     ''' Standard widths replace both other choices. Saving the flags makes this the mode on the next
     ''' load.
     ''' </summary>
-    Private Sub StandardbreitenSetzenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StandardbreitenSetzenToolStripMenuItem.Click
+    Private Sub StandardbreitenSetzenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StandardAnsichtToolStripMenuItem.Click
         SetStandardColumnSize()
-        StandardbreitenSetzenToolStripMenuItem.Checked = True
+        StandardAnsichtToolStripMenuItem.Checked = True
         GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem.Checked = False
         SpaltenbreitenSpeichernToolStripMenuItem.Checked = False
         SaveAutoWidthSettings()
@@ -437,7 +441,7 @@ Partial Public Class ucPanelNewPremium
     Private Sub SaveAutoWidthSettings()
         Try
             My.Settings.FM_ColumnWidthUseSaved = GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem.Checked
-            My.Settings.FM_ColumnWidthUseDefault = StandardbreitenSetzenToolStripMenuItem.Checked
+            My.Settings.FM_ColumnWidthUseDefault = StandardAnsichtToolStripMenuItem.Checked
             My.Settings.Save()
         Catch ex As Exception
         End Try
@@ -449,7 +453,7 @@ Partial Public Class ucPanelNewPremium
 
     Private Sub GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem.Click
         LoadFMColumns()
-        StandardbreitenSetzenToolStripMenuItem.Checked = False
+        StandardAnsichtToolStripMenuItem.Checked = False
         GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem.Checked = True
         SaveAutoWidthSettings()
     End Sub
@@ -481,7 +485,7 @@ Partial Public Class ucPanelNewPremium
     ''' </summary>
     Private Sub SpaltenbreitenSpeichernToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SpaltenbreitenSpeichernToolStripMenuItem.Click
         SaveFMColumns()
-        StandardbreitenSetzenToolStripMenuItem.Checked = False
+        StandardAnsichtToolStripMenuItem.Checked = False
         GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem.Checked = True
         SaveAutoWidthSettings()
     End Sub
@@ -511,7 +515,7 @@ Partial Public Class ucPanelNewPremium
     ''' </summary>
     Private Sub SetColumnWidth()
         GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem.Checked = My.Settings.FM_ColumnWidthUseSaved
-        StandardbreitenSetzenToolStripMenuItem.Checked = My.Settings.FM_ColumnWidthUseDefault
+        StandardAnsichtToolStripMenuItem.Checked = My.Settings.FM_ColumnWidthUseDefault
         SetColumnWidth(My.Settings.FM_ColumnWidthUseSaved, My.Settings.FM_ColumnWidthUseDefault)
     End Sub
 
@@ -537,7 +541,7 @@ Partial Public Class ucPanelNewPremium
         If IsDBNull(Datei) OrElse Datei.Trim = "" Then Exit Sub
 
         If IO.File.Exists(Datei) Then
-            Toolbox.Tools.StartExplorerSearchFile(Datei)
+            Toolbox.Tools.OpenExplorerSearchFile(Datei)
         Else
             If _Cache IsNot Nothing Then
                 _Cache.RefreshList(My.Settings.FM_MaxSubDirs)

@@ -9,7 +9,6 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.Data
 Imports DevExpress.XtraEditors.Repository
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class ucPanelNewPremium
     Inherits System.Windows.Forms.UserControl
 

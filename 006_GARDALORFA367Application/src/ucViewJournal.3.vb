@@ -18,11 +18,11 @@ Partial Public Class ucViewJournal
     Public Delegate Sub EditModeChangedEventHandler(EditMode As Interfaces.EditMode)
 
     Private Sub btnKosten_Click(sender As Object, e As EventArgs) Handles btnKosten.Click
-        NewBuchung(DocServer.PostingEnums.PostingTypeEnum.Kosten, "")
+        NewBuchung(DocServer.PostingEnums.PostingTypeEnum.unverzinslicheKosten, "")
     End Sub
 
     Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
-        NewBuchung(DocServer.PostingEnums.PostingTypeEnum.Briefpapier, "")
+        NewBuchung(DocServer.PostingEnums.PostingTypeEnum.festgesetzteKosten, "")
     End Sub
 
     Private Sub SimpleButton4_VisibleChanged(sender As Object, e As EventArgs) Handles SimpleButton4.VisibleChanged

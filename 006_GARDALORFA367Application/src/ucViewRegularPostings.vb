@@ -249,7 +249,7 @@ Public Class ucViewRegularPostings
 
             ' Interest columns are filled for interest-bearing postings and for costs. The
             ' absolute rate uses the base rate in force on the posting date.
-            If .IsInterested Or .PostingBaseType = PostingEnums.PostingBaseTypeEnum.Costs Then
+            If .IsInterested Or .PostingBaseType = PostingEnums.PostingBaseTypeEnum.Debit Then
                 DR("Verzinsung") = .InterestRateDisplay(True)   ' tatsächliche Verzinsung 
                 DR("Zinssatz") = .GetAbsoluteRateDisplay(InterestManager.GetBaseRateAt(.Date, .document), False)
             Else

@@ -2,6 +2,6 @@ Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Interop.Word
 Imports App = Microsoft.Office.Interop.Word.Application
 
-Public Class wordTextmarken
+Partial Public Class wordTextmarken
 
 End Class

@@ -1,0 +1,19 @@
+Imports System.Runtime.InteropServices
+
+''' <summary>
+''' The COM interface IOleMessageFilter (objidl.h), implemented by WordMessageFilter and passed to
+''' CoRegisterMessageFilter.
+''' </summary>
+<ComImport(), Guid("00000016-0000-0000-C000-000000000046"), InterfaceType(ComInterfaceType.InterfaceIsIUnknown)>
+Friend Interface IOleMessageFilter
+
+    <PreserveSig()>
+    Function HandleInComingCall(ByVal dwCallType As Integer, ByVal hTaskCaller As IntPtr, ByVal dwTickCount As Integer, ByVal lpInterfaceInfo As IntPtr) As Integer
+
+    <PreserveSig()>
+    Function RetryRejectedCall(ByVal hTaskCallee As IntPtr, ByVal dwTickCount As Integer, ByVal dwRejectType As Integer) As Integer
+
+    <PreserveSig()>
+    Function MessagePending(ByVal hTaskCallee As IntPtr, ByVal dwTickCount As Integer, ByVal dwPendingType As Integer) As Integer
+
+End Interface
