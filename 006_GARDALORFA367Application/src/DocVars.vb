@@ -93,10 +93,22 @@ Partial Friend Class DocVars
         Dim intZinsMethode As Integer = CInt(ReadVariable(Doc, "Zinstage"))
         If intZinsMethode = 0 Then intZinsMethode = DefaultZinstage
         If intZinsMethode <> DefaultZinstage Then
-            Return Kopfdaten.Zinsmethode.bgb
+            Return Kopfdaten.Zinsmethode.act_act
         End If
         ' The cast requires Zinsmethode to have a member with value 360.
         Return CType(DefaultZinstage, Kopfdaten.Zinsmethode)
+    End Function
+
+    ''' <summary>
+    ''' True when the document variable FirstTime is set. Word writes a Boolean as "True", "Wahr"
+    ''' or a number, depending on how it was stored.
+    ''' </summary>
+    Public Shared Function FirstTime(ByVal Doc As Microsoft.Office.Interop.Word.Document) As Boolean
+        Select Case LCase(ReadVariable(Doc, "FirstTime"))
+            Case "true", "wahr", "1", "-1"
+                Return True
+        End Select
+        Return False
     End Function
 
     ''' <summary>

@@ -266,7 +266,7 @@ Public Module EmailTemplates
     ' ----------------------------------------------------------------
     '  Platzhalter-Ersetzung
     ' ----------------------------------------------------------------
-    Public Function RenderTemplate(templateText As String, receipient As DocServer.Adresse, fa367Doc As DocServer.Document) As String
+    Public Function RenderTemplate(templateText As String, receipient As EVVONEX.DocServer.Adresse, fa367Doc As DocServer.Document) As String
 
         ' vbCrLf is listed before vbLf so a CRLF pair counts as one break. A trailing newline
         ' gives a final empty element, so "A\r\nB\r\n" yields paragraphs A, B and one &nbsp;
@@ -329,7 +329,7 @@ Public Module EmailTemplates
     ''' <summary>
     ''' Ersetzt die Platzhalter im übergebenen Text mit Werten.
     ''' </summary>
-    Public Function ReplaceVariables(text As String, receipient As DocServer.Adresse, fa367Doc As DocServer.Document) As String
+    Public Function ReplaceVariables(text As String, receipient As EVVONEX.DocServer.Adresse, fa367Doc As DocServer.Document) As String
         Dim result As String = text
         If receipient IsNot Nothing Then
             ' An empty salutation from the address falls back to the generic greeting.

@@ -1,4 +1,5 @@
 Imports GARDALOR.FA367.FManager
+Imports GARDALOR.FA367.Application.Tools
 
 Public Class ImportPaymentMatchRecord
 

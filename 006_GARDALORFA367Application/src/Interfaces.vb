@@ -16,6 +16,9 @@ Public Class Interfaces
 	End Enum
 
 
+	Public Interface IEditEventArgs
+	End Interface
+
 	Public Interface IucViewWithGrid
 		Sub FocusGrid()
 

@@ -433,7 +433,7 @@ Public MustInherit Class PdfOut
     ''' row lower. A zero amount still draws an empty cell so the column advances. Credits are
     ''' negated before formatting. Returns whether a value was written.
     ''' </summary>
-    Protected Function OutPut(ByRef YOffset As Integer, ByVal Amount As DocServer.AccountPostingAmounts, ByVal Brush As XBrush, ByVal fontNumbers As XFont, ByVal Debit As Boolean) As Boolean
+    Protected Function OutPut(ByRef YOffset As Integer, ByVal Amount As EVVONEX.DocServer.AccountPostingAmounts, ByVal Brush As XBrush, ByVal fontNumbers As XFont, ByVal Debit As Boolean) As Boolean
         If Debit Then
             If Amount.Debit <> 0 Then
                 Dim org As Integer = LinePosition
@@ -833,7 +833,9 @@ Public MustInherit Class PdfOut
         Dim gr = XGraphics.FromPdfPage(Page)
         Dim Logo As XImage = Nothing
         If _UseLogo = True And Not _LogoFile Is Nothing Then
-            Logo = _LogoFile
+            Dim ms As New System.IO.MemoryStream()
+            _LogoFile.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
+            Logo = XImage.FromStream(ms)
         ElseIf _LogoFilename <> "" And System.IO.File.Exists(_LogoFilename) Then
             Try
                 Logo = PdfSharp.Drawing.XImage.FromFile(_LogoFilename)

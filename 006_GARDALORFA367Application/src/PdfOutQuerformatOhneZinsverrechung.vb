@@ -49,40 +49,40 @@ Public Class PdfOutQuerformatOhneZinsverrechung
             End If
 
             ' verrechnete Kosten OutPut  ******
-            OutPut(DocServer.Display.AmountDebitPaymentDisplay2(Buchung), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.AmountDebitPaymentDisplay2(Buchung), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             ' zins-Tage
-            OutPut(DocServer.Display.FormatNum(Buchung.InterestDays), PdfOut.AlignEnum.Center, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.FormatNum(Buchung.InterestDays), PdfOut.AlignEnum.Center, PrintBrush, FontNumbers)
 
             ' enstandene Zinsen OutPut  ******
-            Dim sum As String = DocServer.Display.FormatDec(.NewInterests.Sum, False, False, DocServer.Display.ShowWhatIfPositive.None)
+            Dim sum As String = EVVONEX.DocServer.Display.FormatDec(.NewInterests.Sum, False, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None)
             ' Cells are placed in call order, so moving or dropping a call shifts every later
             ' column.
             OutPut(sum, PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             ' KVT OutPut  ******
-            OutPut(DocServer.Display.FormatDec(.ConsumptionList.Value(DocServer.AccountGroup.AccountGroupEnum.Costs).Credit * -1, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.FormatDec(.ConsumptionList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.Costs).Credit * -1, False, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             ' verrechnet Z-KVT  ******
-            OutPut(DocServer.Display.VerrechnungKostenZinsenDisplay(Buchung, True), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.VerrechnungKostenZinsenDisplay(Buchung, True), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             '      Verzugszinsen
-            OutPut(DocServer.Display.FormatDec(.ConsumptionList.Value(DocServer.AccountGroup.AccountGroupEnum.InterestedCosts).Credit * -1, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
-            OutPut(DocServer.Display.VerrechnungHFZinsenDisplay(Buchung, True), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.FormatDec(.ConsumptionList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.InterestedCosts).Credit * -1, False, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.VerrechnungHFZinsenDisplay(Buchung, True), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             '      Eigene Verzugszinsen
-            OutPut(DocServer.Display.FormatDec(.ConsumptionList.Value(DocServer.AccountGroup.AccountGroupEnum.MainDebit).Credit * -1, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.FormatDec(.ConsumptionList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.MainDebit).Credit * -1, False, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             ' Forderung offen, Rest KVT, Rest Z-KVT ... OutPut  ******
-            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.Costs).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
-            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.CostInterest).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.FormatDec(.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.Costs).Balance, False, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.FormatDec(.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.CostInterest).Balance, False, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             '        Verzugszinsen
-            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.InterestedCosts).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
-            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.MainDebitInterest).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.FormatDec(.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.InterestedCosts).Balance, False, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.FormatDec(.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.MainDebitInterest).Balance, False, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             '        Eigene Verzugszinsen
-            OutPut(DocServer.Display.FormatDec(.RestList.Value(DocServer.AccountGroup.AccountGroupEnum.MainDebit).Balance, False, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+            OutPut(EVVONEX.DocServer.Display.FormatDec(.RestList.Value(EVVONEX.DocServer.AccountGroup.AccountGroupEnum.MainDebit).Balance, False, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
 
             ' Rest Forderung OutPut  ******
             If .RestValue.Balance > 0 Then
@@ -94,7 +94,7 @@ Public Class PdfOutQuerformatOhneZinsverrechung
                 ' warning prints instead of the total.
                 OutPut("Fehler: Summe >0 UND Restwert<0", PdfOut.AlignEnum.Right, Nothing, Nothing)
             Else
-                OutPut(DocServer.Display.FormatDec(Buchung.RestList.Sum, True, False, DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
+                OutPut(EVVONEX.DocServer.Display.FormatDec(Buchung.RestList.Sum, True, False, EVVONEX.DocServer.Display.ShowWhatIfPositive.None), PdfOut.AlignEnum.Right, PrintBrush, FontNumbers)
             End If
 
         End With

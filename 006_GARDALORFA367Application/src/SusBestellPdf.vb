@@ -141,7 +141,7 @@ Public Class SusBestellPdf
 
         ' Personal is the user's Documents folder. The name is unique only to the second, so two
         ' calls in the same second target the same path.
-        Dim filePath = IO.Path.Combine(
+        Dim filePath = System.IO.Path.Combine(
             Environment.GetFolderPath(Environment.SpecialFolder.Personal),
             $"SUS-Bestellformular_{DateTime.Now:yyyy-MM-dd_HHmmss}.pdf")
         _doc.Save(filePath)
@@ -162,7 +162,9 @@ Public Class SusBestellPdf
                 ' The height is fixed at 50 pt and the width keeps the aspect ratio, e.g. a
                 ' 200×100 bitmap becomes 100 pt wide.
                 Dim logoW = bmp.Width * (logoH / bmp.Height)
-                Using xImg = XImage.FromGdiPlusImage(bmp)
+                Dim ms As New System.IO.MemoryStream()
+                bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
+                Using xImg = XImage.FromStream(ms)
                     Dim xLogo = _page.Width.Point - MR - logoW
                     ' Drawn 12 pt above the title baseline so the logo top lines up roughly with
                     ' the title text.

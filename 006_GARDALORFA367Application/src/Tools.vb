@@ -223,15 +223,15 @@ Partial Public Class Tools
         If DocServerMy.Settings.UserCode <> "" Then
           ' Zusatz is joined onto the ver value with no separator, so it must not contain "&" or
           ' spaces.
-          uri = globals.baseL & "NoLicense" & "&code=" & DocServerMy.Settings.UserCode & "&ver=" & My.Application.Info.Version.ToString & Zusatz
+          uri = Toolbox.globals.baseL & "NoLicense" & "&code=" & DocServerMy.Settings.UserCode & "&ver=" & My.Application.Info.Version.ToString & Zusatz
         Else
-          uri = globals.baseL & "NoLicense" & "&ver=" & My.Application.Info.Version.ToString & Zusatz
+          uri = Toolbox.globals.baseL & "NoLicense" & "&ver=" & My.Application.Info.Version.ToString & Zusatz
         End If
       Else
         If DocServerMy.Settings.UserCode <> "" Then
-          uri = globals.baseL & LicenseTest(My.Application.License.LicenseKey) & "&code=" & DocServerMy.Settings.UserCode & "&ver=" & My.Application.Info.Version.ToString & Zusatz
+          uri = Toolbox.globals.baseL & LicenseTest(My.Application.License.LicenseKey) & "&code=" & DocServerMy.Settings.UserCode & "&ver=" & My.Application.Info.Version.ToString & Zusatz
         Else
-          uri = globals.baseL & LicenseTest(My.Application.License.LicenseKey) & "&ver=" & My.Application.Info.Version.ToString & Zusatz
+          uri = Toolbox.globals.baseL & LicenseTest(My.Application.License.LicenseKey) & "&ver=" & My.Application.Info.Version.ToString & Zusatz
         End If
       End If
       request = DirectCast(WebRequest.Create(uri), System.Net.HttpWebRequest)
@@ -271,21 +271,21 @@ Partial Public Class Tools
           If DocServerMy.Settings.UserCode <> "" Then
             ' This uses the licence key stored in settings, not the application licence, so it
             ' does not need the main form.
-            uri = globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&code=" & DocServerMy.Settings.UserCode & "&ver=" & My.Application.Info.Version.ToString
+            uri = Toolbox.globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&code=" & DocServerMy.Settings.UserCode & "&ver=" & My.Application.Info.Version.ToString
           Else
-            uri = globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&ver=" & My.Application.Info.Version.ToString
+            uri = Toolbox.globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&ver=" & My.Application.Info.Version.ToString
           End If
         Catch ex As Exception
-          uri = globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&ver=" & My.Application.Info.Version.ToString
+          uri = Toolbox.globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&ver=" & My.Application.Info.Version.ToString
         End Try
       End If
 
       ' A non-empty Zusatz is sent as "_<Zusatz>__EXEC__" after the version.
       If Zusatz <> "" Then
         If DocServerMy.Settings.UserCode <> "" Then
-          uri = globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&code=" & DocServerMy.Settings.UserCode & "&ver=" & My.Application.Info.Version.ToString & "_" & Zusatz & "__EXEC__"
+          uri = Toolbox.globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&code=" & DocServerMy.Settings.UserCode & "&ver=" & My.Application.Info.Version.ToString & "_" & Zusatz & "__EXEC__"
         Else
-          uri = globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&ver=" & My.Application.Info.Version.ToString & "_" & Zusatz & "__EXEC__"
+          uri = Toolbox.globals.baseL & LicenseTest(DocServerMy.Settings.LicenseKey) & "&ver=" & My.Application.Info.Version.ToString & "_" & Zusatz & "__EXEC__"
         End If
       End If
 

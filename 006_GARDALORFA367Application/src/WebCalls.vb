@@ -81,7 +81,7 @@ Public Class WebCalls
             End With
         Catch ex As Exception
             Try
-                Return CallUrl(String.Format(DocServer.My.Settings.oldapiURL_releasenotes, My.Application.Info.Version.Major.ToString))
+                Return CallUrl(String.Format(Global.GARDALOR.My.Settings.oldapiURL_releasenotes, My.Application.Info.Version.Major.ToString))
             Catch ex2 As Exception
                 Return Nothing
             End Try
@@ -91,23 +91,23 @@ Public Class WebCalls
     End Function
 
     Public Shared Sub Zinsmethoden()
-        CallUrl(DocServer.My.Settings.api_url_zinsmethoden)
+        CallUrl(Global.GARDALOR.My.Settings.api_url_zinsmethoden)
     End Sub
 
     Public Shared Sub DeJureBGB(ByVal paragraph As Integer)
-        CallUrl(Toolbox.Tools.OfficialBgbUrl(paragraph))
+        CallUrl(String.Format(Global.GARDALOR.My.Settings.api_url_dejure, paragraph))
     End Sub
 
     Friend Shared Sub VideoKurz()
-        CallUrl(DocServer.My.Settings.api_url_videokurz)
+        CallUrl(Global.GARDALOR.My.Settings.api_url_videokurz)
     End Sub
 
     Friend Shared Sub VideoLang()
-        CallUrl(DocServer.My.Settings.api_url_videolang)
+        CallUrl(Global.GARDALOR.My.Settings.api_url_videolang)
     End Sub
 
     Friend Shared Sub Videos()
-        CallUrl(DocServer.My.Settings.api_url_videos)
+        CallUrl(Global.GARDALOR.My.Settings.api_url_videos)
     End Sub
 
 

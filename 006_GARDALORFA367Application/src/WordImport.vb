@@ -21,7 +21,7 @@ Partial Public Class WordImport
       End With
 
       With .Hauptforderung
-        .IsLoading = True   'Hier muss ausnahmsweise mal eine Zinsberechnung unterdrückt werden!
+        doc367.Head.IsLoading = True   'Hier muss ausnahmsweise mal eine Zinsberechnung unterdrückt werden!
         .LoadValue(DocBookmarks.HFZins(_ActiveDocument))
       End With
 
@@ -62,11 +62,12 @@ Partial Public Class WordImport
       Else
         ImportHeader = 0
       End If
+      .IsLoading = False
     End With
 
   End Function
 
-  Private Shared Sub FillAdresse(ByVal Partei As DocServer.Adresse, ByVal WithText As String)
+  Private Shared Sub FillAdresse(ByVal Partei As EVVONEX.DocServer.Adresse, ByVal WithText As String)
     ' Unset elements stay Chr(0), so the array grows in steps. Lines split on CR only, the first
     ' line then also on LF, VT and comma, and name parts also on space.
     Dim trennzeichen(4) As Char
@@ -152,14 +153,14 @@ Partial Public Class WordImport
     Return rValue
   End Function
 
-  Private Shared Sub SchuldnerLesen(ByVal Schuldner As DocServer.Adresse)
+  Private Shared Sub SchuldnerLesen(ByVal Schuldner As EVVONEX.DocServer.Adresse)
 
     Dim Zeile As String = DocBookmarks.Schuldner(_ActiveDocument)
     FillAdresse(Schuldner, Zeile)
 
   End Sub
 
-  Private Shared Sub GläubigerLesen(ByVal Gläubiger As DocServer.Adresse)
+  Private Shared Sub GläubigerLesen(ByVal Gläubiger As EVVONEX.DocServer.Adresse)
 
     Dim Zeile As String = DocBookmarks.Gläubiger(_ActiveDocument)
     FillAdresse(Gläubiger, Zeile)
@@ -192,9 +193,9 @@ Partial Public Class WordImport
 
     ' 0 or 360 means 360 days. Any other number, such as 365, selects 365 days.
     If zmethode = 0 OrElse zmethode = 360 Then
-      Zinsberechnung = DocServer.Kopfdaten.Zinsmethode.Days360
+      Zinsberechnung = DocServer.Kopfdaten.Zinsmethode.kfm_30_360
     Else
-      Zinsberechnung = DocServer.Kopfdaten.Zinsmethode.Days365
+      Zinsberechnung = DocServer.Kopfdaten.Zinsmethode.act_act
     End If
 
   End Sub
@@ -382,6 +383,42 @@ Partial Public Class WordImport
     End If
 
   End Sub
+
+  ''' <summary>
+  ''' Updates the field behind the "zähler" bookmark, so the posting count read afterwards is
+  ''' current.
+  ''' </summary>
+  Private Shared Sub UpdateZaehler()
+    If DocBookmarks.GotoBookmark(_ActiveDocument, "zähler") Then
+      Selection().MoveRight(Microsoft.Office.Interop.Word.WdUnits.wdWord, 1, Microsoft.Office.Interop.Word.WdMovementType.wdExtend)
+      Selection().Fields.Update()
+    End If
+  End Sub
+
+  ''' <summary>
+  ''' True while the Word form still carries the document variable FirstTime, i.e. it was made from
+  ''' the template and never filled in.
+  ''' </summary>
+  Private Shared Function IsFirstTime() As Boolean
+    Return DocVars.FirstTime(_ActiveDocument)
+  End Function
+
+  ''' <summary>
+  ''' Reads as many posting rows as the "zähler" bookmark counts, starting in the cell after that
+  ''' bookmark. Rows that give no posting are skipped.
+  ''' </summary>
+  Private Shared Function GetPostings(ByVal doc As Microsoft.Office.Interop.Word.Document, Doc367 As DocServer.Document) As DocServer.Journal(Of DocServer.JournalPosting)
+    Dim jrnl As New DocServer.Journal(Of DocServer.JournalPosting)(Doc367.AccountManager)
+    Dim count As Integer = DocBookmarks.Zähler(doc)
+    If DocBookmarks.GotoBookmark(doc, "zähler") Then
+      doc.Application.Selection.MoveRight(Microsoft.Office.Interop.Word.WdUnits.wdCell, 1)
+      For i As Integer = 1 To count
+        Dim op As DocServer.OldPosting = readLine(doc, Doc367.Head)
+        If op IsNot Nothing Then jrnl.Add(op.Posting)
+      Next
+    End If
+    Return jrnl
+  End Function
 
   Private Shared Sub ImportPostings(Doc367 As DocServer.Document)
 

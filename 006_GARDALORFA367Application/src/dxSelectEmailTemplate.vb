@@ -14,9 +14,9 @@ Public Class dxSelectEmailTemplate
     Private _receipientType As ReceipientType
     Private _templates As List(Of String)
     Private _document As DocServer.Document
-    Private _receipient As DocServer.Adresse
+    Private _receipient As EVVONEX.DocServer.Adresse
 
-    Public Sub New(receipientType As ReceipientType, document As DocServer.Document, receipient As DocServer.Adresse)
+    Public Sub New(receipientType As ReceipientType, document As DocServer.Document, receipient As EVVONEX.DocServer.Adresse)
 
         ' Dieser Aufruf ist für den Designer erforderlich.
         InitializeComponent()

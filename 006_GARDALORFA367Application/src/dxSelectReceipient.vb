@@ -68,7 +68,7 @@ Public Class dxSelectReceipient
             SelectedTemplate = "Standard.mail367"
             Return True
         ElseIf radChooseTemplate.Checked Then
-            Dim adresse As DocServer.Adresse = Nothing
+            Dim adresse As EVVONEX.DocServer.Adresse = Nothing
             Select Case receipientType
                 Case EmailTemplates.ReceipientType.Schuldner
                     adresse = _document.Head.Schuldner(0)

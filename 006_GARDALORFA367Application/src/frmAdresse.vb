@@ -82,9 +82,9 @@ Public Class frmAdresse
     Private _loadingCBOs As Boolean
     Private Sub LoadCbo()
         _loadingCBOs = True
-        LoadAnrede(cboAn)
-        LoadCboCountries(cboLand)
-        LoadTitel(cboTitel)
+        Tools.LoadAnrede(cboAn)
+        Tools.LoadCboCountries(cboLand)
+        Tools.LoadTitel(cboTitel)
         _loadingCBOs = False
     End Sub
     Private Sub LoadValues()

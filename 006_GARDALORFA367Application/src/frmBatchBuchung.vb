@@ -267,7 +267,7 @@ Public Class frmBatchBuchung
                     Try
                         ' The filtered text is written back into the box. If CDec cannot convert
                         ' it, the amount becomes 0.
-                        txtBetrag.Text = Tools.CharOnly(txtBetrag.Text, "0123456789.,-+")
+                        txtBetrag.Text = Toolbox.Tools.CharOnly(txtBetrag.Text, "0123456789.,-+")
                         .Amount = CDec(txtBetrag.Text)
                     Catch ex As Exception
                         .Amount = 0D
@@ -342,7 +342,7 @@ Public Class frmBatchBuchung
                 ' Bis-Betrag übernehmen (OPTIONAL)
                 If TextBox1.Visible AndAlso TextBox1.Text.Trim.Length > 0 Then
                     Try
-                        TextBox1.Text = Tools.CharOnly(TextBox1.Text, "0123456789.,-+")
+                        TextBox1.Text = Toolbox.Tools.CharOnly(TextBox1.Text, "0123456789.,-+")
                         .BetragBis = CDec(TextBox1.Text)
                     Catch ex As Exception
                         ' A Bis amount that cannot be converted falls back to the Von amount, e.g.

@@ -1,5 +1,5 @@
 Imports GARDALOR.FA367.DocServer
-Imports GARDALOR.FA367.DocServer.Interfaces
+Imports GARDALOR.EVVONEX.DocServer.Interfaces
 
 Public Class frmBuchungVerrechnung
     Private dtPosts As New DataTable

@@ -569,7 +569,7 @@ Public Class frmCalc
     End Sub
 
 
-    Private Sub TxtMwSt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TxtMwSt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMwSt.LostFocus
         txtBlind.Focus()
     End Sub
 

@@ -152,13 +152,13 @@ Partial Public Class frmGebuehrenErfassen
     End Sub
 
 
-    Private Sub TxtStreitwert_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub TxtStreitwert_EditValueChanged(sender As Object, e As EventArgs) Handles txtStreitwert.EditValueChanged
         ' While _Initialize is set, field changes do not trigger a recalculation.
         If _Initialize Then Exit Sub
         SetStrw()
     End Sub
 
-    Private Sub chkMwSt_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkMwSt_CheckedChanged(sender As Object, e As EventArgs) Handles chkMwSt.CheckedChanged
         If _Initialize Then Exit Sub
         Calculate()
     End Sub
@@ -167,7 +167,7 @@ Partial Public Class frmGebuehrenErfassen
     ''' Copies the fee breakdown to the clipboard in the HTML clipboard format: a header of offsets,
     ''' then the HTML document, with the table between the fragment markers.
     ''' </summary>
-    Private Sub btnCopySheet_Click(sender As Object, e As EventArgs)
+    Private Sub btnCopySheet_Click(sender As Object, e As EventArgs) Handles btnCopySheet.Click
         ' The six-digit placeholder values must match the search strings used in the Replace calls
         ' below exactly. Each replacement is also six digits long, so the header length, and with
         ' it every computed offset, stays the same.
@@ -250,6 +250,99 @@ Partial Public Class frmGebuehrenErfassen
             MsgBox("Die Tabelle wurde jetzt in die Zwischenablage kopiert. Fügen Sie sie einfach in ein Word-Dokument ein!")
         Catch ex As Exception
             MsgBox("Fehler beim Setzen der Zwischenablage! " & vbNewLine & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Binds each fee line to a GebuehrenController. The stage buttons carry their InstanzEnum in
+    ''' Tag, which the controllers read; both table lists start at the table valid today.
+    ''' </summary>
+    Private Sub frmGebuehrenErfassen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        _Initialize = True
+        radAussergerichtlicheMahnung.Tag = RVG.InstanzEnum.Aussergerichtlich
+        radMahnbescheid.Tag = RVG.InstanzEnum.Mahnbescheid
+        radVollstreckungsbescheid.Tag = RVG.InstanzEnum.Vollstreckungsbescheid
+        radInstanz1.Tag = RVG.InstanzEnum.ErsteInstanz
+        radInstanz2.Tag = RVG.InstanzEnum.ZweiteInstanz
+        radInstanz3.Tag = RVG.InstanzEnum.DritteInstanz
+        _InstanzController = New GebuehrenController.InstanzController(radAussergerichtlicheMahnung, radMahnbescheid, radVollstreckungsbescheid, radInstanz1, radInstanz2, radInstanz3)
+
+        dtpBuchungsDatum.Value = Today
+        For Each pair In New KeyValuePair(Of ComboBox, RVG_GKG_Base)() {New KeyValuePair(Of ComboBox, RVG_GKG_Base)(cboRVG, RVG.Instance), New KeyValuePair(Of ComboBox, RVG_GKG_Base)(cboGKG, GKG.Instance)}
+            ' The list position is the table version the calculations use.
+            pair.Key.Items.Clear()
+            For Each tabelle In pair.Value.TabelleVersionen.Values
+                pair.Key.Items.Add(tabelle.title)
+            Next
+            If pair.Key.Items.Count > 0 Then pair.Key.SelectedIndex = Math.Min(pair.Value.GetDefaultVersion(Today), pair.Key.Items.Count - 1)
+        Next
+        spinMwSt.Value = My.Application.MwStSatz(Nothing)
+
+        _dictController = New Dictionary(Of RVG.WelcheGebuehrEnum, GebuehrenController)
+        AddController(RVG.WelcheGebuehrEnum.Geschäftsgebühr, chkGeschäftsgebühr, SpinGeschäftsgebühr, txtStrwGeschäftsgebühr, lblGeschäftsgebühr)
+        AddController(RVG.WelcheGebuehrEnum.VerfahrensGebuehr, chkVerfahrensgebühr, spinVerfahrensGebühr, txtStrwVerfahrensGebühr, lblVerfahrensgebühr)
+        AddController(RVG.WelcheGebuehrEnum.ErhöhungsGebühr, chkErhöhungsgebühr, spinErhöhungsGebühr, txtStrwErhöhungsGebühr, lblErhöhungsgebühr)
+        AddController(RVG.WelcheGebuehrEnum.TerminsGebuehr, chkTerminsgebühr, spinTerminsGebühr, txtStrwTerminsgebühr, lblTerminsgebühr)
+        AddController(RVG.WelcheGebuehrEnum.EinigungsGebühr, chkEinigungsGebühr, spinEinigungsGebühr, txtStrwEinigungsGebühr, lblEinigungsGebühr)
+        AddController(RVG.WelcheGebuehrEnum.AnrechnungGeschäftsgebühr, chkAnrechnungGeschäftsgebühr, spinAnrechnungGeschäftsgebühr, txtStrwAnrechnungGeschäftsgebühr, lblAnrechnungGeschäftsgebühr)
+        AddController(RVG.WelcheGebuehrEnum.AnrechnungVerfahrensgebühr, chkAnrechnungVerfahrensgebühr, SpinAnrechnungVerfahrensgebühr, txtStrwAnrechnungVerfahrensgebühr, lblAnrechnungVerfahrensgebühr)
+        ' The flat rate is computed from the subtotal and the two credits, so it comes last.
+        AddController(RVG.WelcheGebuehrEnum.Auslagenpauschale, chkAuslagenpauschale, SpinAuslagenpauschale, txtStrwAuslagenpauschale, lblAuslagenPauschale, lblAnrechnungGeschäftsgebühr, lblAnrechnungVerfahrensgebühr, lblZwischenSumme)
+        _Initialize = False
+        SetStrw()
+    End Sub
+
+    Private Sub AddController(Gebühr As RVG.WelcheGebuehrEnum, chk As CheckBox, spin As SpinEdit, txtStrw As TextEdit, lbl As Label, Optional anrechnung1 As Label = Nothing, Optional anrechnung2 As Label = Nothing, Optional zwischenSumme As Label = Nothing)
+        Dim controller As New GebuehrenController(Gebühr, chk, spin, txtStrw, lbl, cboRVG, _InstanzController, anrechnung1, anrechnung2, zwischenSumme)
+        AddHandler controller.ValueChanged, AddressOf Controller_ValueChanged
+        _dictController(Gebühr) = controller
+    End Sub
+
+    Private Sub Controller_ValueChanged(sender As Object, e As EventArgs)
+        If _Initialize Then Exit Sub
+        Calculate()
+    End Sub
+
+    Private Sub Gerichtskosten_Changed(sender As Object, e As EventArgs) Handles spinMwSt.EditValueChanged, numGerichtsGebuehrFaktor.EditValueChanged, cboGKG.SelectedIndexChanged
+        If _Initialize Then Exit Sub
+        Calculate()
+    End Sub
+
+    ''' <summary>
+    ''' The dispute value applies to every fee line; each controller recalculates when its own
+    ''' value field changes.
+    ''' </summary>
+    Private Sub SetStrw()
+        For Each txt As TextEdit In New TextEdit() {txtStrwGeschäftsgebühr, txtStrwVerfahrensGebühr, txtStrwErhöhungsGebühr, txtStrwTerminsgebühr, txtStrwEinigungsGebühr, txtStrwAnrechnungGeschäftsgebühr, txtStrwAnrechnungVerfahrensgebühr, txtStrwAuslagenpauschale}
+            txt.Text = txtStreitwert.Text
+        Next
+        Calculate()
+    End Sub
+
+    ''' <summary>
+    ''' Sums the fee lines (credits count negative) into the subtotal, adds the expense flat rate
+    ''' computed from it, then VAT and gross; the court fee follows the GKG table, factor and stage.
+    ''' </summary>
+    Private Sub Calculate()
+        ' Writing the subtotal makes the flat-rate line recalculate, which calls back here.
+        Static busy As Boolean
+        If busy OrElse _dictController Is Nothing Then Exit Sub
+        busy = True
+        Try
+            Dim zwischenSumme As Double = 0
+            For Each controller In _dictController.Values
+                If controller.Gebühr <> RVG.WelcheGebuehrEnum.Auslagenpauschale Then zwischenSumme += controller.Value
+            Next
+            lblZwischenSumme.Text = Format(zwischenSumme, "#,##0.00")
+            Dim netto As Double = zwischenSumme + _dictController(RVG.WelcheGebuehrEnum.Auslagenpauschale).Value
+            Dim mwst As Double = 0
+            If chkMwSt.Checked Then mwst = Math.Round(netto * CDbl(spinMwSt.Value) / 100, 2, MidpointRounding.AwayFromZero)
+            lblSummeNetto.Text = Format(netto, "#,##0.00")
+            lblUmsatzSteuer.Text = Format(mwst, "#,##0.00")
+            txtAnwaltsgebuehr.Text = Format(netto + mwst, "#,##0.00")
+            txtGerichtsGebuehr.Text = Format(GKG.Instance.GKG_Kosten(RVG_GKG_Base.XVal(txtStreitwert.Text), cboGKG.SelectedIndex, numGerichtsGebuehrFaktor.Value, _InstanzController.Value), "#,##0.00")
+        Finally
+            busy = False
         End Try
     End Sub
 

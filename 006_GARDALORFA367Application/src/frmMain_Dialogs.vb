@@ -41,6 +41,8 @@ Partial Public Class frmMain
            UcViewDocuments1.Initialize(_application)
            UcViewRegularPostings1.Initialize(_application)
            UcViewInterestExpiration1.Initialize(_application)
+           UcViewAccountOverview1.Initialize(_application)
+           SetDisplayMode(DisplayMode.None)
        End Sub
 
 #End Region
@@ -519,14 +521,16 @@ enableSubmenu:
                    .MinimumWidth = 80
                    .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                End With
+               ' Width below MinimumWidth means MinimumWidth in .NET but throws under Mono, so the
+               ' hidden columns ask for it directly.
                With .Columns("ID")
                    .Visible = False
-                   .Width = 0
+                   .Width = .MinimumWidth
                End With
                ' The hidden Posting column keeps the JournalPosting object with its row.
                With .Columns("Posting")
                    .Visible = False
-                   .Width = 0
+                   .Width = .MinimumWidth
                End With
 
                .Refresh()

@@ -48,7 +48,7 @@ Public Class frmOrder
     ''' </summary>
     Private Shared Function PreisText(ByVal Forderungsmanager As Boolean) As String
         Try
-            Return ": einmalig " & My.Application.AktuellerPreisInEuro(Forderungsmanager).ToString & ",- Euro netto"
+            Return ": einmalig " & Format(My.Application.AktuellerPreisInEuro(Forderungsmanager), "#,##0") & ",- Euro netto"
         Catch ex As Exception
             Return ""
         End Try

@@ -257,7 +257,7 @@ Public Class frmZahlungsImportPre
     Private Sub lblDirDone_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblDirDefinitions.LinkClicked, lblDirDone.LinkClicked, lblDirProgress.LinkClicked, lblDefaultDirectory.LinkClicked, lblExportFolder.LinkClicked
         Dim path As String = CType(sender, LinkLabel).Text
         If Directory.Exists(path) Then
-            Tools.OpenExplorerInFolder(path)
+            Toolbox.Tools.OpenExplorerInFolder(path)
         End If
     End Sub
 

@@ -143,10 +143,15 @@ Public Class ucEditAddInterest
             End Select
         End If
 
+        ' A base-rate change takes effect on the day the statement's Verzinsungstag gives (one day
+        ' earlier with TagDerZahlung), as in the journal.
         Dim grenzen As New List(Of Date)
         grenzen.Add(von)
         If chkUeberBasis.Checked AndAlso _Document IsNot Nothing Then
-            grenzen.AddRange(InterestManager.GetBaseRates(von, bis, _Document).Keys)
+            For Each br As BaseRateDefinition.BaseRate In InterestManager.GetBaseRates(von, bis, _Document).Values
+                Dim ab As Date = br.GueltigAbBereinigt(_Document.Head.Verzinsungstag)
+                If ab > von AndAlso ab < bis Then grenzen.Add(ab)
+            Next
         End If
         grenzen.Add(bis)
 
@@ -156,9 +161,10 @@ Public Class ucEditAddInterest
             If chkUeberBasis.Checked AndAlso _Document IsNot Nothing Then
                 satz += InterestManager.GetBaseRateAt(grenzen(i), _Document)
             End If
-            summe += numBetrag.Value * satz / 100D * tage(grenzen(i), grenzen(i + 1)) / tageImJahr
+            ' Each part is rounded to cents, as the journal rounds per interest period.
+            summe += Math.Round(numBetrag.Value * satz / 100D * tage(grenzen(i), grenzen(i + 1)) / tageImJahr, 2)
         Next
-        _Zinsen = Math.Round(summe, 2)
+        _Zinsen = summe
         lblErgebnis.Text = "Zinsen: " & Format(_Zinsen, "#,##0.00") & " € für " & tage(von, bis).ToString & " Tage"
     End Sub
 

@@ -149,13 +149,14 @@ Public Class ucEditRegularPosting
 
     Private Sub LoadData()
         With _buchung
-            cboBuchungsTyp.SelectedValue = .PostingType
+            ' The lists hold the enum values as Integer, so the values are set as Integer.
+            cboBuchungsTyp.SelectedValue = CInt(.PostingType)
             chkAktiv.Checked = .Repitition.Active
             If .Repitition.NextDate > CDate("01.01.1980") Then dtpDatum.Value = .Repitition.NextDate
             txtBetrag.Text = Display.FormatDec(.Amount, False, False, Display.ShowWhatIfPositive.None)
             cboBezeichnung.Text = .TextOriginal
             numAlle.Value = Math.Max(numAlle.Minimum, Math.Min(numAlle.Maximum, .Repitition.CycleUnits))
-            cboTurnus.SelectedValue = .Repitition.Cycle
+            cboTurnus.SelectedValue = CInt(.Repitition.Cycle)
             If .Repitition.LastDate.HasValue Then
                 dtpEnde.Value = .Repitition.LastDate.Value
                 dtpEnde.Checked = True

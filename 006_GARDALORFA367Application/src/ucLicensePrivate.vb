@@ -47,7 +47,7 @@ Public Class ucLicensePrivate
         twzText &= "bisherige Lizenz: " & s.LicenseKey & vbVerticalTab
         twzText &= "aktuelle Version: " & My.Application.Info.Version.ToString
 
-        Dim FileName As String = Tools.ValidFileName(s.RA_NAME) & "_Register.txt"
+        Dim FileName As String = Toolbox.Tools.ValidFileName(s.RA_NAME) & "_Register.txt"
 
         Dim filePath As String = IO.Path.Combine(
             System.Environment.GetFolderPath(
@@ -74,7 +74,7 @@ Public Class ucLicensePrivate
     Private Sub Register()
 
         'Lizenz Prüfen 
-        Dim L As New License(Me.frmLicense.txtLicense.Text, "")
+        Dim L As New LicenseCheck.License(Me.frmLicense.txtLicense.Text, "")
         If L.IsLicenseValid Then
 
             'Firmierung prüfen  
@@ -126,7 +126,7 @@ Public Class ucLicensePrivate
             ctrInvalid = txtOrt
         ElseIf txtTelefon.Text.Trim.Length < 8 Then
             ctrInvalid = txtTelefon
-        ElseIf Not Tools.IsValidEMail(txtEmail.Text) Then
+        ElseIf Not Toolbox.Tools.IsValidEMail(txtEmail.Text) Then
             ctrInvalid = txtEmail
         Else
             Return True

@@ -163,9 +163,9 @@ Public Class ucViewDocuments
                         Exit Sub
                     End If
 
-                    If Not TypeOf obj Is DocServer.DocumentLink Then Exit Sub
+                    If Not TypeOf obj Is EVVONEX.DocServer.DocumentLink Then Exit Sub
 
-                    Dim dokumentLink As DocServer.DocumentLink = CType(obj, DocServer.DocumentLink)
+                    Dim dokumentLink As EVVONEX.DocServer.DocumentLink = CType(obj, EVVONEX.DocServer.DocumentLink)
 
                     ' The field name is trimmed and lowercased, so the Case labels must stay
                     ' lowercase.
@@ -279,25 +279,25 @@ Public Class ucViewDocuments
         _application.EditActiveBuchung()
     End Sub
 
-    Private Sub fileMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub fileMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ÖffnenToolStripMenuItem.Click
         If TypeOf sender Is ToolStripMenuItem Then
             Dim menuItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
             ' Only menu items whose Tag holds a DocumentLink do anything; all other senders are
             ' ignored.
             If menuItem.Tag IsNot Nothing Then
-                If TypeOf menuItem.Tag Is DocServer.DocumentLink Then
-                    CType(menuItem.Tag, DocServer.DocumentLink).OpenFile()
+                If TypeOf menuItem.Tag Is EVVONEX.DocServer.DocumentLink Then
+                    CType(menuItem.Tag, EVVONEX.DocServer.DocumentLink).OpenFile()
                 End If
             End If
         End If
     End Sub
 
-    Private Sub removeFileMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub removeFileMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EntfernenToolStripMenuItem.Click
         If TypeOf sender Is ToolStripMenuItem Then
             Dim menuItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
             If menuItem.Tag IsNot Nothing Then
-                If TypeOf menuItem.Tag Is DocServer.DocumentLink Then
-                    Dim dl = CType(menuItem.Tag, DocServer.DocumentLink)
+                If TypeOf menuItem.Tag Is EVVONEX.DocServer.DocumentLink Then
+                    Dim dl = CType(menuItem.Tag, EVVONEX.DocServer.DocumentLink)
                     Try
                         ' Links are removed by path, not by instance, and any error from the
                         ' removal is ignored.
@@ -322,11 +322,11 @@ Public Class ucViewDocuments
     ''' <summary>
     ''' Returns Nothing when there is no current row or the current item is not a DocumentLink.
     ''' </summary>
-    Private Function CurrentDocumentLink() As DocServer.DocumentLink
+    Private Function CurrentDocumentLink() As EVVONEX.DocServer.DocumentLink
         Dim cur As Object = DocumentLinkBindingSource.Current
 
-        If TypeOf (cur) Is DocServer.DocumentLink Then
-            Return CType(cur, DocServer.DocumentLink)
+        If TypeOf (cur) Is EVVONEX.DocServer.DocumentLink Then
+            Return CType(cur, EVVONEX.DocServer.DocumentLink)
         Else
             Return Nothing
         End If
@@ -343,7 +343,7 @@ Public Class ucViewDocuments
     End Sub
 
     Private Sub loadCurrentDocument()
-        Dim dl As DocServer.DocumentLink = CurrentDocumentLink()
+        Dim dl As EVVONEX.DocServer.DocumentLink = CurrentDocumentLink()
         ' Only existing files with a .pdf extension (any case) are loaded into the preview;
         ' everything else clears it.
         If dl IsNot Nothing AndAlso dl.Path <> "" AndAlso Path.GetExtension(dl.Path).ToLower = ".pdf" AndAlso File.Exists(dl.Path) Then
@@ -371,7 +371,7 @@ Public Class ucViewDocuments
     End Sub
 
     Private Sub GridControlDocuments_DoubleClick(sender As Object, e As EventArgs) Handles GridControlDocuments.DoubleClick
-        Dim dl As DocServer.DocumentLink = CurrentDocumentLink()
+        Dim dl As EVVONEX.DocServer.DocumentLink = CurrentDocumentLink()
         If dl IsNot Nothing Then dl.OpenFile()
     End Sub
 End Class

@@ -144,4 +144,100 @@ Partial Public Class ucViewJournal
     Private Sub btnAnwaltGerichtKosten_DoubleClick(sender As Object, e As EventArgs) Handles btnAnwaltGerichtKosten.DoubleClick
 
     End Sub
+
+    ''' <summary>
+    ''' The four width choices in the order their position is stored in
+    ''' My.Settings.JournalColumnWidthMode.
+    ''' </summary>
+    Private Function ColumnWidthMenuItems() As ToolStripMenuItem()
+        Return New ToolStripMenuItem() {SpaltenbreitenAutomatischAnpassenToolStripMenuItem, SpaltenbreiteInklÜberschriftenAutomatischAnpassenToolStripMenuItem, StandardSpaltenbreitenWiederherstellenToolStripMenuItem, GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem}
+    End Function
+
+    ''' <summary>
+    ''' Stores which width choice is checked, so the next start uses it again.
+    ''' </summary>
+    Private Sub SaveAutoWidthSettings()
+        My.Settings.JournalColumnWidthMode = Array.FindIndex(ColumnWidthMenuItems, Function(item) item.Checked)
+        Toolbox.SettingsHelper.SafeSave(My.Settings)
+    End Sub
+
+    ''' <summary>
+    ''' Applies the stored width choice to freshly built columns, which start at standard widths.
+    ''' </summary>
+    Private Sub ApplyColumnWidthSetting()
+        Dim mode As Integer = My.Settings.JournalColumnWidthMode
+        Select Case mode
+            Case 0
+                SetColumnAutoSizeMode(DataGridViewAutoSizeColumnMode.AllCellsExceptHeader)
+            Case 1
+                SetColumnAutoSizeMode(DataGridViewAutoSizeColumnMode.AllCells)
+            Case 3
+                LoadJournalColumns()
+            Case Else
+                mode = 2
+        End Select
+        Dim items = ColumnWidthMenuItems()
+        For i As Integer = 0 To items.Length - 1
+            items(i).Checked = (i = mode)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The widths the columns get when built. Shortened is passed on by callers and does not
+    ''' change the widths.
+    ''' </summary>
+    Private Sub SetStandardColumnSize(ByVal dGridView As DataGridView, ByVal Shortened As Boolean)
+        Dim widths As New Dictionary(Of String, Integer) From {
+            {"Datum", 70}, {"BT", 130}, {"Bezeichnung", 200}, {"Verzinsung", 70}, {"Zinssatz", 70},
+            {"Verrechnung", 130}, {"ForderungZahlung", 90}, {"Kosten", 90}, {"Rest", 90}}
+        For Each col As DataGridViewColumn In dGridView.Columns
+            col.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+            If widths.ContainsKey(col.Name) Then col.Width = widths(col.Name)
+        Next
+    End Sub
+
+    Private Sub SetColumnAutoSizeMode(ByVal mode As DataGridViewAutoSizeColumnMode)
+        For Each col As DataGridViewColumn In DataGridView367.Columns
+            col.AutoSizeMode = mode
+        Next
+    End Sub
+
+    Private Sub SpaltenbreitenAutomatischAnpassenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SpaltenbreitenAutomatischAnpassenToolStripMenuItem.Click
+        SetColumnAutoSizeMode(DataGridViewAutoSizeColumnMode.AllCellsExceptHeader)
+        SpaltenbreitenAutomatischAnpassenToolStripMenuItem.Checked = True
+        SpaltenbreiteInklÜberschriftenAutomatischAnpassenToolStripMenuItem.Checked = False
+        StandardSpaltenbreitenWiederherstellenToolStripMenuItem.Checked = False
+        GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem.Checked = False
+
+        SaveAutoWidthSettings()
+    End Sub
+
+    Private Sub SpaltenbreiteInklÜberschriftenAutomatischAnpassenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SpaltenbreiteInklÜberschriftenAutomatischAnpassenToolStripMenuItem.Click
+        SetColumnAutoSizeMode(DataGridViewAutoSizeColumnMode.AllCells)
+        SpaltenbreitenAutomatischAnpassenToolStripMenuItem.Checked = False
+        SpaltenbreiteInklÜberschriftenAutomatischAnpassenToolStripMenuItem.Checked = True
+        StandardSpaltenbreitenWiederherstellenToolStripMenuItem.Checked = False
+        GespeicherteSpaltenbreitenWiederherstellenToolStripMenuItem.Checked = False
+
+        SaveAutoWidthSettings()
+    End Sub
 End Class
+
+Namespace My
+    Partial Friend NotInheritable Class MySettings
+        ''' <summary>
+        ''' Which column width choice of the journal is active: 0 automatic, 1 automatic with
+        ''' headers, 2 standard, 3 saved widths.
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("2")>
+        Public Property JournalColumnWidthMode() As Integer
+            Get
+                Return CType(Me("JournalColumnWidthMode"), Integer)
+            End Get
+            Set
+                Me("JournalColumnWidthMode") = Value
+            End Set
+        End Property
+    End Class
+End Namespace

@@ -28,6 +28,14 @@ Namespace Microsoft.Office.Interop.Word
             Return doc
         End Function
 
+        ''' <summary>A new empty document ("DokumentN"), which becomes the active one.</summary>
+        Public Function Add() As Document
+            Dim doc As New Document(_app, "Dokument" & (_list.Count + 1))
+            _list.Add(doc)
+            Active = doc
+            Return doc
+        End Function
+
         Friend Sub Remove(doc As Document)
             _list.Remove(doc)
             If Active Is doc Then Active = If(_list.Count > 0, _list(_list.Count - 1), Nothing)

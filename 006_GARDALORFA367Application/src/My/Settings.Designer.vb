@@ -45,18 +45,6 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property ActivationKey() As String
-            Get
-                Return CType(Me("ActivationKey"),String)
-            End Get
-            Set
-                Me("ActivationKey") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Arial")>  _
         Public Property BASEOUT_headerFontName() As String
             Get
@@ -976,66 +964,6 @@ Namespace My
             End Get
             Set
                 Me("ZinsVerrechnungenAusgebenImQuerformat") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("https://portal.vendor.example/fa367/play-video/24/")>  _
-        Public Property api_url_videokurz() As String
-            Get
-                Return CType(Me("api_url_videokurz"),String)
-            End Get
-            Set
-                Me("api_url_videokurz") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("https://portal.vendor.example/fa367/play-video/21/")>  _
-        Public Property api_url_videolang() As String
-            Get
-                Return CType(Me("api_url_videolang"),String)
-            End Get
-            Set
-                Me("api_url_videolang") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("https://portal.vendor.example/soft/products/1/videos/")>  _
-        Public Property api_url_videos() As String
-            Get
-                Return CType(Me("api_url_videos"),String)
-            End Get
-            Set
-                Me("api_url_videos") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("https://de.wikipedia.org/wiki/Zinsberechnungsmethode")>  _
-        Public Property api_url_zinsmethoden() As String
-            Get
-                Return CType(Me("api_url_zinsmethoden"),String)
-            End Get
-            Set
-                Me("api_url_zinsmethoden") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("https://releases.vendor.example/index.php?page=releasenotes&version={0}")>  _
-        Public Property oldapiURL_releasenotes() As String
-            Get
-                Return CType(Me("oldapiURL_releasenotes"),String)
-            End Get
-            Set
-                Me("oldapiURL_releasenotes") = value
             End Set
         End Property
 

@@ -20,17 +20,17 @@ Public Class frmPass
 
         If CorrectPw Then
             ' Resetting the counter lets the next dialog open without a wait.
-            My.Settings.tries = 0
-            SettingsHelper.SafeSave(My.Settings)
+            FA367.Application.My.Settings.tries = 0
+            SettingsHelper.SafeSave(FA367.Application.My.Settings)
             Me.Label2.Visible = True
             Me.Refresh()
-            My.Application.DoEvents()
+            FA367.Application.My.Application.DoEvents()
             System.Threading.Thread.Sleep(3000)
             Me.Label2.Visible = False
         Else
             ' The saved count is what frmPass_Shown uses to lengthen the wait.
-            My.Settings.tries += 1
-            SettingsHelper.SafeSave(My.Settings)
+            FA367.Application.My.Settings.tries += 1
+            SettingsHelper.SafeSave(FA367.Application.My.Settings)
         End If
         ' Wrong entries also return OK, so callers must check CorrectPw.
         Me.DialogResult = DialogResult.OK
@@ -46,22 +46,22 @@ Public Class frmPass
     Private Sub frmPass_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Label1.Visible = False
         Label2.Visible = False
-        My.Application.DoEvents()
+        FA367.Application.My.Application.DoEvents()
         ' From the third failed try on, input is locked 2 seconds per try, e.g. 3 tries wait 6
         ' seconds and 5 tries 10 seconds.
-        If My.Settings.tries > 2 Then
+        If FA367.Application.My.Settings.tries > 2 Then
             Me.btnOK.Enabled = False
             Me.txtpw.Enabled = False
             Me.Label1.Visible = True
             Me.Refresh()
-            My.Application.DoEvents()
+            FA367.Application.My.Application.DoEvents()
             ' Sleep blocks the UI thread, so the form does not respond during the wait.
-            System.Threading.Thread.Sleep(2000 * My.Settings.tries)
+            System.Threading.Thread.Sleep(2000 * FA367.Application.My.Settings.tries)
             Me.btnOK.Enabled = True
             Me.txtpw.Enabled = True
             Me.Label1.Visible = False
             Me.Refresh()
-            My.Application.DoEvents()
+            FA367.Application.My.Application.DoEvents()
         End If
     End Sub
  
