@@ -152,7 +152,7 @@ Public Class ucEditBuchung
                 dtpDatum.Value = .DateOriginal
             End If
 
-            cboBuchungsTyp.SelectedValue = .PostingType
+            cboBuchungsTyp.SelectedValue = CInt(.PostingType)
             ' Lets the messages queued by the type change run before amount and text are filled
             ' in.
             My.Application.DoEvents()
@@ -207,7 +207,7 @@ Public Class ucEditBuchung
                     f.LoadData(_buchung, pl, pr, ps)
                     Dim result = f.ShowDialog
                     If result = Windows.Forms.DialogResult.Cancel Then
-                        cboBuchungsTyp.SelectedValue = .PostingType
+                        cboBuchungsTyp.SelectedValue = CInt(.PostingType)
                         My.Application.DoEvents()
 
                         Return False
