@@ -232,12 +232,12 @@ Partial Public Class frmMain
     Private _DisplayMode As DisplayMode
 
     ''' <summary>
-    ''' Shows the view for the mode in the view area; without a document (None) the start panel
-    ''' shows and the header and info area are collapsed.
+    ''' Shows the view for the mode in the view area; without a document (None) the start panel,
+    ''' or the file list once it is loaded, shows and the header and info area are collapsed.
     ''' </summary>
     Friend Sub SetDisplayMode(ByVal mode As DisplayMode)
         _DisplayMode = mode
-        Dim view As Control = PanelNewStandard
+        Dim view As Control = If(PanelNewPremium.Cache Is Nothing, CType(PanelNewStandard, Control), PanelNewPremium)
         Select Case mode
             Case DisplayMode.Journal, DisplayMode.DocumentsView
                 view = UcViewJournal1

@@ -45,6 +45,20 @@ Partial Public Class frmMain
            SetDisplayMode(DisplayMode.None)
        End Sub
 
+       ''' <summary>
+       ''' A base rate published since the last start is taken over first, so the status line
+       ''' shows whether the rates are current. A Forderungsmanager licence starts with the file
+       ''' list instead of the start panel.
+       ''' </summary>
+       Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles Me.Load
+           InterestManager.LoadPartsIfNecessary()
+           If My.Application.License.LicenseType = Recht.Api.LicenseCheck.LicenseTypeEnum.SKFM367 AndAlso My.Application.CheckDemo(My.MyApplication.CheckTypeEnum.FileList) Then
+               PanelNewPremium.ShowList()
+               SetDisplayMode(DisplayMode.None)
+           End If
+           LoadStatus()
+       End Sub
+
 #End Region
 
 #Region "Functions"

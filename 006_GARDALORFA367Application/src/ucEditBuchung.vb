@@ -152,6 +152,7 @@ Public Class ucEditBuchung
                 dtpDatum.Value = .DateOriginal
             End If
 
+            ' The type table holds the values as Integer, and Mono's combo matches SelectedValue by Equals.
             cboBuchungsTyp.SelectedValue = CInt(.PostingType)
             ' Lets the messages queued by the type change run before amount and text are filled
             ' in.

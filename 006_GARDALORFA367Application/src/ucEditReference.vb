@@ -211,17 +211,17 @@ Public Class ucEditReference
                     ' first reference group's Group is used.
                     If _Buchung.GetReferenceCluster.GetReferenceGroups.Count = 0 Then
                         ' keine Daten vorhanden
-                        .SelectedValue = _DefaultValueReferenceGroup
+                        .SelectedValue = CInt(_DefaultValueReferenceGroup)
                     Else
                         ' es sind schon Daten vorbelegt, dann die 1. Gruppe nehmen
-                        .SelectedValue = _Buchung.GetReferenceCluster.GetReferenceGroups(0).Group
+                        .SelectedValue = CInt(_Buchung.GetReferenceCluster.GetReferenceGroups(0).Group)
                     End If
                 Else
                     ' After a posting type change the old value may not exist in the new list, so
                     ' the default is used.
                     If PostingTypeChanged Then
                         ' Posting Type ist geändert worden, dann wieder auf den Anfang zurücksetzen
-                        .SelectedValue = _DefaultValueReferenceGroup
+                        .SelectedValue = CInt(_DefaultValueReferenceGroup)
                     Else
                         ' nur die Daten geändert: uns merken, welcher Wert eingestellt war
                         If SelectedValue IsNot Nothing Then

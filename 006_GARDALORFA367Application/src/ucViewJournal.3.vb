@@ -223,21 +223,3 @@ Partial Public Class ucViewJournal
     End Sub
 End Class
 
-Namespace My
-    Partial Friend NotInheritable Class MySettings
-        ''' <summary>
-        ''' Which column width choice of the journal is active: 0 automatic, 1 automatic with
-        ''' headers, 2 standard, 3 saved widths.
-        ''' </summary>
-        <Global.System.Configuration.UserScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("2")>
-        Public Property JournalColumnWidthMode() As Integer
-            Get
-                Return CType(Me("JournalColumnWidthMode"), Integer)
-            End Get
-            Set
-                Me("JournalColumnWidthMode") = Value
-            End Set
-        End Property
-    End Class
-End Namespace

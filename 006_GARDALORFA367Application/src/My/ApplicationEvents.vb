@@ -12,12 +12,33 @@ Namespace My
 
         Public Enum CheckTypeEnum
             NewJournalPosting
+            FileList
         End Enum
 
 #Region "Start"
 
+        ''' <summary>
+        ''' Before the main window: the licence terms on the first start (Update stays True in the
+        ''' DocServer settings until they are accepted; declining ends the program), the private
+        ''' settings saved before an update, the start of the Forderungsmanager demo period and
+        ''' the web data for the licence.
+        ''' </summary>
         Private Sub MyApplication_Startup(sender As Object, e As StartupEventArgs) Handles Me.Startup
             ReadCommandLine(e.CommandLine)
+            If Global.GARDALOR.My.Settings.Update Then
+                Using frm As New frmLizenz
+                    If frm.ShowDialog() <> DialogResult.OK Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
+                End Using
+                Global.GARDALOR.My.Settings.Update = False
+                SettingsHelper.SafeSave(Global.GARDALOR.My.Settings)
+            End If
+            ToolsSettings.AutoUpdateSettings()
+            If License.IsDemo AndAlso License.LicenseType = LicenseCheck.LicenseTypeEnum.SKFM367 Then LicenseCheck.License.ButtonDemoStart = FmDemoTracker.ErsterGebrauch()
+            ApiRetriever.SetKeys(License.LicenseKey, Global.GARDALOR.My.Settings.ActivationKey)
+            ApiRetriever.Load_Everything_Necessary()
         End Sub
 
         ''' <summary>

@@ -332,12 +332,6 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend ReadOnly Property print() As Global.System.Drawing.Bitmap
-            Get
-                Return CType(ResourceManager.GetObject("print"), Global.System.Drawing.Bitmap)
-            End Get
-        End Property
-
         Friend ReadOnly Property print_48() As Global.System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("print_48"), Global.System.Drawing.Bitmap)

@@ -945,7 +945,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Demo")>  _
         Public Property VX27ID() As String
             Get
                 Return CType(Me("VX27ID"),String)
@@ -976,6 +976,21 @@ Namespace My
             End Get
             Set
                 Me("tries") = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Which column width choice of the journal is active: 0 automatic, 1 automatic with
+        ''' headers, 2 standard, 3 saved widths.
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("2")>
+        Public Property JournalColumnWidthMode() As Integer
+            Get
+                Return CType(Me("JournalColumnWidthMode"), Integer)
+            End Get
+            Set
+                Me("JournalColumnWidthMode") = Value
             End Set
         End Property
     End Class
