@@ -136,7 +136,7 @@ Public Class PdfOutQuerformat
 
         'eigene Adresse ausgeben
         If My.Application.License.LicenseVersion = (GARDALOR.Recht.Api.LicenseCheck.LicenseVersionEnum.Demo) Then
-            ' The lawyer licence prints the program title and link right-aligned; all other
+            ' The demo licence prints the program title and link right-aligned; all other
             ' licences print the lawyer's name and address line.
             gfx.DrawString("Forderungsaufstellung 367", FontTitle, XBrushes.Black, New XRect(MarginLeft, MarginTop + LinePosition, Page.Width.Point - MarginRight - MarginLeft, MarginTop + LinePosition + LineDistance), FormatRight)
             LinePosition += LineDistance '-----------------------------------------Zeile Anschaft

@@ -1,3 +1,4 @@
+Imports System.Configuration
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports GARDALOR.FA367.Toolbox
 Imports GARDALOR.Recht.Api
@@ -25,6 +26,15 @@ Namespace My
         ''' </summary>
         Private Sub MyApplication_Startup(sender As Object, e As StartupEventArgs) Handles Me.Startup
             ReadCommandLine(e.CommandLine)
+            ' Mono saves every setting not assigned in this run as empty, so each one is assigned
+            ' again before a save.
+            For Each settings As ApplicationSettingsBase In {My.Settings, Global.GARDALOR.My.Settings}
+                AddHandler settings.SettingsSaving, Sub(s, a)
+                                                       For Each v As SettingsPropertyValue In DirectCast(s, ApplicationSettingsBase).PropertyValues
+                                                           v.PropertyValue = v.PropertyValue
+                                                       Next
+                                                   End Sub
+            Next
             If Global.GARDALOR.My.Settings.Update Then
                 Using frm As New frmLizenz
                     If frm.ShowDialog() <> DialogResult.OK Then
