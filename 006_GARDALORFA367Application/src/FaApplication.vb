@@ -175,22 +175,6 @@ Public Class FaApplication
         RaiseEvent EditActivePosting()
     End Sub
 
-    Public Sub EditRegular(buchung As RegularPosting, EditMode As Interfaces.EditMode)
-        RaiseEvent EditRegularPosting(buchung, EditMode)
-    End Sub
-
-    Public Sub EditActiveRegular()
-        RaiseEvent EditActiveRegularPosting()
-    End Sub
-
-    Public Sub DeleteRegular()
-        RaiseEvent DeleteRegularPosting()
-    End Sub
-
-    Public Sub DuplicateRegular()
-        RaiseEvent DuplicateRegularPosting()
-    End Sub
-
     Public Sub ReloadRegular()
         RaiseEvent ReloadRegularPostings()
     End Sub

@@ -13,12 +13,10 @@ Public MustInherit Class baseOUT
     Public Class column
         Private ReadOnly _HeaderText As String
         Private ReadOnly _Width As Decimal
-        Private ReadOnly _Offset As Decimal
 
         Public Sub New(ByVal headerText As String, ByVal width As Decimal, ByVal offset As Decimal)
             _HeaderText = headerText
             _Width = width
-            _Offset = offset
         End Sub
 
         Public ReadOnly Property HeaderText As String
@@ -30,12 +28,6 @@ Public MustInherit Class baseOUT
         Public ReadOnly Property Width As Decimal
             Get
                 Return _Width
-            End Get
-        End Property
-
-        Public ReadOnly Property Offset As Decimal
-            Get
-                Return _Offset
             End Get
         End Property
 

@@ -477,9 +477,14 @@ Public Class frmCalc
         txtBlind.Focus()
     End Sub
     Private Sub ToggleNumLock()
-        ' Synthesizes a press and a release, which together toggle NumLock once.
-        keybd_event(VK_NUMLOCK, &H45, KEYEVENTF_EXTENDEDKEY, 0)
-        keybd_event(VK_NUMLOCK, &H45, KEYEVENTF_EXTENDEDKEY Or KEYEVENTF_KEYUP, 0)
+        ' Synthesizes a press and a release, which together toggle NumLock once. Where the system
+        ' has no user32 (not Windows), NumLock stays as it is.
+        Try
+            keybd_event(VK_NUMLOCK, &H45, KEYEVENTF_EXTENDEDKEY, 0)
+            keybd_event(VK_NUMLOCK, &H45, KEYEVENTF_EXTENDEDKEY Or KEYEVENTF_KEYUP, 0)
+        Catch ex As DllNotFoundException
+        Catch ex As EntryPointNotFoundException
+        End Try
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click, btnCancel.Click

@@ -192,7 +192,11 @@ Public Class frmWizardLayoutTest
         Else
             txtSchuldnerVorname.Focus()
         End If
-        Me.DiagnoseSkalierung()
+        ' Mono has no Control.DeviceDpi, so the dump cannot run there; the dialog goes on without it.
+        Try
+            Me.DiagnoseSkalierung()
+        Catch ex As MissingMethodException
+        End Try
     End Sub
 
     Private Sub DiagnoseSkalierung()

@@ -566,8 +566,9 @@ Public Class ucEditReference
             ' Spalte "Referenz"
             .Columns.Add("Referenz", "")
             With .Columns("Referenz")
-                ' This column is hidden and holds the row's Account object.
-                .Width = 0
+                ' This column is hidden and holds the row's Account object. Width below
+                ' MinimumWidth means MinimumWidth in .NET but throws under Mono.
+                .Width = .MinimumWidth
                 .Visible = False
                 .DataPropertyName = .Name
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

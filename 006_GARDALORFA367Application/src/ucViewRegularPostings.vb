@@ -172,8 +172,10 @@ Public Class ucViewRegularPostings
             End With
 
             .Columns.Add("Zinssatz", "aktueller Zinssatz")
+            ' Width below MinimumWidth means MinimumWidth in .NET but throws under Mono, so the
+            ' hidden columns ask for it directly.
             With .Columns("Zinssatz")
-                .Width = 0
+                .Width = .MinimumWidth
                 .Visible = False
             End With
 
@@ -198,10 +200,10 @@ Public Class ucViewRegularPostings
                 .DefaultCellStyle.BackColor = My.Settings.GridViewDefaultCellStyleBackColor
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
             End With
-            .Columns("ID").Width = 0
+            .Columns("ID").Width = .Columns("ID").MinimumWidth
             .Columns("ID").Visible = False
             .Columns.Add("Posting", "Posting")
-            .Columns("Posting").Width = 0
+            .Columns("Posting").Width = .Columns("Posting").MinimumWidth
             .Columns("Posting").Visible = False
             .Columns("Posting").DataPropertyName = "Posting"
         End With
