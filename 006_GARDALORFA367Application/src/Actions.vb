@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' The actions the file-list panel runs on one statement file, each on the document opened in
 ''' its own session, and the texts the outputs share. Every action that changes a document saves

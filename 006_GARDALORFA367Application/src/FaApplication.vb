@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' The main window's link to its DocServer session: the file commands (new, open, merge, save)
 ''' and the events the views listen to.

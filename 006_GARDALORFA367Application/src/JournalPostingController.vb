@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' Formats the values of one journal posting for output, e.g. the allocations (Verrechnungen) of
 ''' a payment to the account groups.

@@ -14,8 +14,6 @@ Imports GARDALOR.FA367.DocServer
 Imports GARDALOR.FA367.FManager
 Imports GARDALOR.FA367.Toolbox
 Imports GARDALOR.FA367.Toolbox.LogTools
-Imports GARDALOR.FA367.Toolbox.GlobalConfig
-Imports GARDALOR.FA367.Application.Actions
 Imports GARDALOR.Recht.Api.BusinessLogic
 
 Partial Public Class UcPanelNewPremium

@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.Toolbox
-
 ''' <summary>
 ''' Writes the layout of a form (client size, DPI and the bounds of its direct controls) to the log
 ''' at Debug level, to trace layout problems at other screen scalings.

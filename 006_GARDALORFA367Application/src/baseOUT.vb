@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' Base class of the statement outputs (PDF, CSV): the posting columns, font names and sizes, the
 ''' date format and the print options of the current run.

@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' Instalment plan calculator: splits the open amount of the active statement into rates of a
 ''' chosen size, due every n months from the first date, and shows the plan. OK adds the plan to

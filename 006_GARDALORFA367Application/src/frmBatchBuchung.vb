@@ -129,7 +129,6 @@ Public Class frmBatchBuchung
                 Case PostingEnums.PostingTypeEnum.Forderungsänderung,
                     PostingEnums.PostingTypeEnum.Zahlung,
                     PostingEnums.PostingTypeEnum.unverzinslicheKosten,
-                    PostingEnums.PostingTypeEnum.Zahlung,
                     PostingEnums.PostingTypeEnum.festgesetzteKosten,
                     PostingEnums.PostingTypeEnum.verzinsteKosten,
                     PostingEnums.PostingTypeEnum.Zinsänderung
@@ -397,7 +396,6 @@ Public Class frmBatchBuchung
         ' Prüfe, ob ein Betrag eingegeben wurde, außer bei "Zinsänderung"
         Select Case ausgewaehlterTyp
             Case PostingEnums.PostingTypeEnum.Forderungsänderung,
-                PostingEnums.PostingTypeEnum.Zahlung,
                 PostingEnums.PostingTypeEnum.unverzinslicheKosten,
                 PostingEnums.PostingTypeEnum.Zahlung,
                 PostingEnums.PostingTypeEnum.festgesetzteKosten,

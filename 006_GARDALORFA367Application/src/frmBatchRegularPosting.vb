@@ -156,7 +156,6 @@ Public Class frmBatchRegularPosting
                 ' the amount check, and UpdateUIBasedOnBuchungsTyp hides txtBetrag for it.
                 Case PostingEnums.PostingTypeEnum.Forderungsänderung,
                      PostingEnums.PostingTypeEnum.Zahlung,
-                     PostingEnums.PostingTypeEnum.Zahlung,
                      PostingEnums.PostingTypeEnum.festgesetzteKosten,
                      PostingEnums.PostingTypeEnum.verzinsteKosten,
                      PostingEnums.PostingTypeEnum.unverzinslicheKosten,
@@ -469,7 +468,6 @@ Public Class frmBatchRegularPosting
         Dim selectedPostingType = CType(cboBuchungsTyp.SelectedValue, PostingTypeEnum)
         Select Case selectedPostingType
             Case PostingTypeEnum.Forderungsänderung,
-                 PostingTypeEnum.Zahlung,
                  PostingTypeEnum.Zahlung,
                  PostingTypeEnum.festgesetzteKosten,
                  PostingTypeEnum.verzinsteKosten,

@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' Lists the base-rate changes (Basiszinssätze) the program knows, newest first.
 ''' </summary>

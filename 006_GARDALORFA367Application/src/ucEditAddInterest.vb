@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' Interest calculator of the posting editor: interest on an amount at a fixed rate or at a rate
 ''' over the base rate (split at every base-rate change) for a period, counted with the day method

@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' Shown in the posting editor for manually entered interest (interest on the claim or on costs)
 ''' in place of the interest-rate panel: the interest is booked as an amount, and the booked

@@ -608,8 +608,7 @@ Public Class ucEditReference
             ' NoAccountGroup, Credit and CreditAc allow no account selection, so the grid is
             ' disabled. A SelectedValue that cannot be converted also disables it.
             Select Case CType(cboAccountGroup.SelectedValue, AccountGroup.AccountGroupEnum)
-                Case AccountGroup.AccountGroupEnum.General,
-                AccountGroup.AccountGroupEnum.General, AccountGroup.AccountGroupEnum.General
+                Case AccountGroup.AccountGroupEnum.General
                     setEnabled(False)
                 Case Else
                     setEnabled(True)

@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' Editor of one automatic (regular) posting, used by ucViewRegularPostings the way ucEditBuchung
 ''' is used by the journal: type, next run, amount, text, repetition (every n days / weeks / months

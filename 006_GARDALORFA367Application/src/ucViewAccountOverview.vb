@@ -1,5 +1,3 @@
-Imports GARDALOR.FA367.DocServer
-
 ''' <summary>
 ''' Shows the accounts of the active statement (AccountManager): with "Alle Konten" every account
 ''' posting with its running balance, for a single group one total row per account.

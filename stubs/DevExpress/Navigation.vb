@@ -6,10 +6,6 @@ Imports DevExpress.Utils
 Imports DevExpress.Utils.Animation
 
 Namespace DevExpress.XtraBars.Navigation
-    Public Enum AccordionControlState
-        Normal
-        Minimized
-    End Enum
     Public Enum AccordionControlViewType
         Standard
         HamburgerMenu
@@ -23,7 +19,6 @@ Namespace DevExpress.XtraBars.Navigation
         [Default]
         Fluent
         Hide
-        Touch
     End Enum
     Public Enum ShowFilterControl
         Auto
@@ -62,7 +57,6 @@ Namespace DevExpress.XtraBars.Navigation
     End Class
     Public Class AccordionOptionsMinimizing
         Public Property AllowMinimizeMode As DefaultBoolean
-        Public Property State As AccordionControlState
     End Class
     Public Class AccordionElementImageOptions
         Public Property Image As Image

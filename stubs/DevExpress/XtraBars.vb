@@ -1,4 +1,4 @@
-' Stand-in for the DevExpress WinForms suite: DevExpress.XtraBars (bar manager, bars, bar items)
+' Stand-in for the DevExpress WinForms suite: DevExpress.XtraBars (bar items)
 ' and DevExpress.XtraBars.FluentDesignSystem (Fluent form, title bar, container). Written from
 ' the project's callers only.
 Imports System.ComponentModel
@@ -6,29 +6,6 @@ Imports DevExpress.Utils
 Imports DevExpress.XtraBars.Navigation
 
 Namespace DevExpress.XtraBars
-    Public Enum BarCanDockStyle
-        Bottom
-    End Enum
-    Public Enum BarDockStyle
-        None
-        Top
-        Bottom
-    End Enum
-    Public Class BarOptions
-        Public Property AllowQuickCustomization As Boolean
-        Public Property DrawDragBorder As Boolean
-        Public Property MultiLine As Boolean
-        Public Property UseWholeRow As Boolean
-    End Class
-    Public Class Bar
-        Public Property BarName As String
-        Public Property CanDockStyle As BarCanDockStyle
-        Public Property DockCol As Integer
-        Public Property DockRow As Integer
-        Public Property DockStyle As BarDockStyle
-        Public ReadOnly Property OptionsBar As New BarOptions
-        Public Property Text As String
-    End Class
     Public Class BarItem
         Inherits Component
         Public Property Id As Integer
@@ -36,28 +13,6 @@ Namespace DevExpress.XtraBars
     End Class
     Public Class SkinDropDownButtonItem
         Inherits BarItem
-    End Class
-    Public Class BarDockControl
-        Inherits Control
-        Public Property Manager As BarManager
-    End Class
-    Public Class BarManager
-        Inherits Component
-        Implements ISupportInitialize
-        Public Sub New()
-        End Sub
-        Public Sub New(container As IContainer)
-            container?.Add(Me)
-        End Sub
-        Public ReadOnly Property Bars As New List(Of Bar)
-        Public ReadOnly Property DockControls As New List(Of BarDockControl)
-        Public Property Form As Control
-        Public Property MainMenu As Bar
-        Public Property StatusBar As Bar
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-        End Sub
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
     End Class
 End Namespace
 

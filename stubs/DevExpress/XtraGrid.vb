@@ -332,11 +332,6 @@ Namespace DevExpress.XtraGrid.Views.Base
     End Class
     Public Class FocusedRowChangedEventArgs
         Inherits EventArgs
-        Public Sub New(prevFocusedRowHandle As Integer, focusedRowHandle As Integer)
-            Me.PrevFocusedRowHandle = prevFocusedRowHandle : Me.FocusedRowHandle = focusedRowHandle
-        End Sub
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
-        Public ReadOnly Property FocusedRowHandle As Integer
     End Class
     Public Class PrintInitializeEventArgs
         Inherits EventArgs
@@ -357,7 +352,6 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
     Public Class GridHitInfo
         Public Property Column As GridColumn
         Public Property RowHandle As Integer
-        Public Property InRow As Boolean
         Public Property InRowCell As Boolean
     End Class
 End Namespace
@@ -365,7 +359,6 @@ End Namespace
 Namespace DevExpress.XtraGrid.Views.Grid
     Public Enum DrawFocusRectStyle
         [Default]
-        None
     End Enum
     Public Class GridViewAppearances
         Public ReadOnly Property Empty As New AppearanceObject
@@ -579,9 +572,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend Sub CheckFocus()
             Dim h = FocusedRowHandle
             If h = _focused Then Return
-            Dim prev = _focused
             _focused = h
-            RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, h))
+            RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs())
         End Sub
 
         ' ---- rows ----
@@ -673,7 +665,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Grid Is Nothing Then Return hi
             Dim t = Grid.HitTest(pt.X, pt.Y)
             If t.RowIndex >= 0 Then hi.RowHandle = t.RowIndex
-            hi.InRow = t.RowIndex >= 0
             hi.InRowCell = t.Type = DataGridViewHitTestType.Cell
             If t.ColumnIndex >= 0 Then hi.Column = TryCast(Grid.Columns(t.ColumnIndex).Tag, GridColumn)
             Return hi

@@ -5,11 +5,6 @@ Imports System.ComponentModel
 Namespace DevExpress.XtraTab
     Public Class TabPageChangedEventArgs
         Inherits EventArgs
-        Public Sub New(prevPage As XtraTabPage, page As XtraTabPage)
-            Me.PrevPage = prevPage : Me.Page = page
-        End Sub
-        Public ReadOnly Property PrevPage As XtraTabPage
-        Public ReadOnly Property Page As XtraTabPage
     End Class
 
     Public Class XtraTabPage
@@ -33,9 +28,8 @@ Namespace DevExpress.XtraTab
             MyBase.OnSelectedIndexChanged(e)
             Dim page = SelectedTabPage
             If page Is _prev Then Return
-            Dim prev = _prev
             _prev = page
-            RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(prev, page))
+            RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs())
         End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft Word's interop assembly (Word is a host program that can't be had here),
 ' written from the project's callers. A document is an in-memory list of cells: text typed through
 ' Selection.TypeText goes into the current cell, wdCell/wdLine moves step from cell to cell, and
-' bookmarks remember a cell. Open reads no file; Content.Text gives back all typed text.
+' bookmarks remember a cell. Open reads no file.
 Imports System.Collections
 Imports System.Collections.Generic
 
@@ -69,19 +69,11 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property Bookmarks As Bookmarks
         Public ReadOnly Property Variables As Variables
 
-        ''' <summary>The whole text, each cell ended by vbCr.</summary>
-        Public ReadOnly Property Content As Range
-            Get
-                Return New Range(Me, Integer.MinValue)
-            End Get
-        End Property
-
         Public Sub Close(Optional SaveChanges As Object = Nothing) Implements _Document.Close
             Application.Documents.Remove(Me)
         End Sub
 
         Friend Function CellText(index As Integer) As String
-            If index = Integer.MinValue Then Return String.Concat(Cells.ConvertAll(Function(c) c & vbCr))
             Return If(index >= 0 AndAlso index < Cells.Count, Cells(index), "")
         End Function
 
@@ -160,32 +152,17 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Variable
-        Friend Sub New(name As String, value As String)
-            Me.Name = name
-            Me.Value = value
-        End Sub
-        Public ReadOnly Property Name As String
         Public Property Value As String
     End Class
 
-    ''' <summary>Document variables by name; a missing name throws, as in Word.</summary>
+    ''' <summary>Document variables by name. Nothing sets any here (Open reads no file, and no caller
+    ''' adds one), so every name is missing and throws, as Word does for a variable the document lacks.</summary>
     Public Class Variables
-        Private ReadOnly _list As New List(Of Variable)
-
         Default Public ReadOnly Property Item(Index As Object) As Variable
             Get
-                Dim v As Variable = _list.Find(Function(x) String.Equals(x.Name, CStr(Index), Global.System.StringComparison.OrdinalIgnoreCase))
-                If v Is Nothing Then Throw New Global.System.Runtime.InteropServices.COMException("The requested member of the collection does not exist: " & CStr(Index))
-                Return v
+                Throw New Global.System.Runtime.InteropServices.COMException("The requested member of the collection does not exist: " & CStr(Index))
             End Get
         End Property
-
-        Public Function Add(Name As String, Optional Value As Object = Nothing) As Variable
-            Dim v As New Variable(Name, If(Value Is Nothing, "", CStr(Value)))
-            _list.RemoveAll(Function(x) String.Equals(x.Name, Name, Global.System.StringComparison.OrdinalIgnoreCase))
-            _list.Add(v)
-            Return v
-        End Function
     End Class
 
 End Namespace

@@ -1,7 +1,5 @@
 Imports System.Configuration
 Imports Microsoft.VisualBasic.ApplicationServices
-Imports GARDALOR.FA367.Toolbox
-Imports GARDALOR.Recht.Api
 
 Namespace My
 
