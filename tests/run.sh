@@ -7,7 +7,7 @@ dotnet build GARDALOR.sln -nologo -v q || exit 2
 dotnet build tests/GARDALOR.Tests/GARDALOR.Tests.vbproj -nologo -v q || exit 2
 runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 rm -f results.xml
-MONO_IOMAP=all xvfb-run -a mono "$runner" tests/GARDALOR.Tests/bin/Debug/net48/GARDALOR.Tests.dll -noshadow -xml results.xml "$@"
+HOME="$(mktemp -d)" MONO_IOMAP=all xvfb-run -a mono "$runner" tests/GARDALOR.Tests/bin/Debug/net48/GARDALOR.Tests.dll -noshadow -xml results.xml "$@"
 rc=$?
 [ -f results.xml ] || { echo "0 passed, 1 failed"; exit 1; }
 python3 - <<'PY'

@@ -50,8 +50,19 @@ Public Class FaApplication
         Do
             If firstStep Then
                 Using frm As New frmWizardLayoutTest(_Session)
-                    If frm.ShowDialog(_frmMain) <> DialogResult.OK Then Exit Do
+                    Dim result As DialogResult = frm.ShowDialog(_frmMain)
+                    If result <> DialogResult.OK AndAlso result <> DialogResult.Yes Then Exit Do
                     frm.SaveData()
+                    ' Übernehmen (Yes) finishes at once: the file data keep what the last step
+                    ' would show, "creditor ./. debtor" as In Sachen.
+                    If result = DialogResult.Yes Then
+                        Using finale As New frmKopfDatenStep4Finale(_Session)
+                            finale.SaveData()
+                        End Using
+                        DocOpened(doc)
+                        RaiseEvent OnDocNewFinished()
+                        Exit Sub
+                    End If
                 End Using
                 firstStep = False
             Else

@@ -411,6 +411,13 @@ Public Class frmWizardLayoutTest
         Me.DialogResult = DialogResult.OK
     End Sub
 
+    ''' <summary>
+    ''' Übernehmen ends the wizard here: the file data get their defaults.
+    ''' </summary>
+    Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click
+        Me.DialogResult = DialogResult.Yes
+    End Sub
+
     Private Sub frmWizardLayoutTest_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Load runs after the constructor, so in RVG the firm's own data overwrites the creditor
         ' loaded from the document, and its address fields become read-only.
