@@ -67,6 +67,21 @@ Namespace My
             End Set
         End Property
 
+        ''' <summary>
+        ''' The Bundesbank's page of the base rates, opened from the menu Informationen (Links).
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.bundesbank.de/de/bundesbank/organisation/agb-und-regelungen/basiszinssatz-607820")>  _
+        Public Property BasiszinssaetzeBundesbankURL() As String
+            Get
+                Return CType(Me("BasiszinssaetzeBundesbankURL"),String)
+            End Get
+            Set
+                Me("BasiszinssaetzeBundesbankURL") = value
+            End Set
+        End Property
+
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
@@ -928,6 +943,22 @@ Namespace My
             End Get
             Set
                 Me("Sender_EMail") = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The release the user chose to skip in the update dialog ("skip this version"); the
+        ''' update check no longer offers it.
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property SkipUpdateVersion() As String
+            Get
+                Return CType(Me("SkipUpdateVersion"),String)
+            End Get
+            Set
+                Me("SkipUpdateVersion") = value
             End Set
         End Property
 
