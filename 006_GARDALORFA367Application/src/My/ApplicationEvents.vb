@@ -26,7 +26,7 @@ Namespace My
             ReadCommandLine(e.CommandLine)
             ' Mono saves every setting not assigned in this run as empty, so each one is assigned
             ' again before a save.
-            For Each settings As ApplicationSettingsBase In {My.Settings, Global.GARDALOR.My.Settings}
+            For Each settings As ApplicationSettingsBase In {My.Settings, Global.GARDALOR.My.Settings, Global.GARDALOR.Recht.Api.My.MySettings.Default}
                 AddHandler settings.SettingsSaving, Sub(s, a)
                                                        For Each v As SettingsPropertyValue In DirectCast(s, ApplicationSettingsBase).PropertyValues
                                                            v.PropertyValue = v.PropertyValue
