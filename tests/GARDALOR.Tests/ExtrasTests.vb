@@ -1,0 +1,239 @@
+Imports System.Configuration
+Imports System.Globalization
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+Imports System.Windows.Forms
+Imports GARDALOR.EVVONEX.DocServer
+Imports GARDALOR.FA367.Application
+Imports GARDALOR.FA367.DocServer
+Imports GARDALOR.Recht.Api
+Imports Xunit
+Imports PT = GARDALOR.FA367.DocServer.PostingEnums.PostingTypeEnum
+Imports Mode = GARDALOR.FA367.DocServer.InterestValue.InterestModeEnum
+Imports AppMy = GARDALOR.FA367.Application.My
+
+''' <summary>
+''' Not run beside other tests: base rates, web data and settings are shared by the whole process.
+''' </summary>
+<CollectionDefinition("Extras", DisableParallelization:=True)>
+Public Class ExtrasCollection
+End Class
+
+''' <summary>
+''' Part 006, Extras and Hilfe: base rates, the update check against the web API stand-in, the web
+''' links and the dialogs of the menus and the status line. The main window is frmMain's default
+''' instance of an STA thread, not shown; a dialog it opens is closed from Application.Idle.
+''' </summary>
+<Collection("Extras")>
+Public Class ExtrasTests
+
+    ' 10.000 EUR at 5 points over the base rate from 15.05.2023, interest to 15.09.2023 (TagDerZahlung:
+    ' 46 days at 1,62 + 5 %, 77 days at 3,12 + 5 %). With 4,12 % from 01.07.2023 the second period
+    ' gives 10.000 x 9,12 % x 77/365 = 192,39; read again from EZB.247 it is 171,30 again.
+    <Fact>
+    Public Sub EditedBaseRateChangesTheInterestAndRereadingRestoresIt()
+        OnSta(
+            Sub()
+                Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+                Dim main As frmMain = AppMy.MyProject.Forms.frmMain
+                Dim doc As Document = AppMy.MyProject.Application.Session.NewActiveDocument()
+                doc.Head.Verzinsungstag = GARDALOR.FA367.DocServer.Configuration.VerzinsungsTag.TagDerZahlung
+                PostingFactory.CreateAndAddJournalPosting(doc, #5/15/2023#, PT.Forderungsänderung, 10000D, 5D, Mode.EZB, "Forderung")
+                PostingFactory.CreateAndAddJournalPosting(doc, #9/15/2023#, PT.ZinsenBisHeute, 0D, 0D, Mode.None, "Zinsen")
+                Dim zinsen = Function() doc.AccountManager.GetAccounts(AccountGroup.AccountGroupEnum.MainDebitInterest)(0).AccountPostings.Select(Function(a) a.Debit).ToArray()
+                Assert.Equal({83.43D, 171.3D}, zinsen())
+                Try
+                    Using frm As New frmZinsaenderungen
+                        frm.Show()
+                        frm.dtZinsaenderungen.Select().Single(Function(r) CDate(r("GültigAb")) = #7/1/2023#)("Zinssatz") = 4.12D
+                        InterestManager.ReadEZBDataTable(frm.dtZinsaenderungen)
+                    End Using
+                    doc.AccountManager.ProcessSortedJournal(doc.Journal, doc.RegularPostings)
+                    Assert.Equal({83.43D, 192.39D}, zinsen())
+                Finally
+                    main.MenuExtrasZinsänderungenNeuEinlesenToolStripMenuItem.PerformClick()
+                End Try
+                Assert.Equal({83.43D, 171.3D}, zinsen())
+            End Sub)
+    End Sub
+
+    ' The stand-in's newest published release is 1.9.2.31 (id 11); the release 2.0 in its data is
+    ' not published. Without an answer the program has no release to offer.
+    <Fact>
+    Public Sub UpdateCheckFindsTheNewerReleaseOfTheWebApiAndNoneWithoutAnswer()
+        Dim settings = Global.GARDALOR.Recht.Api.My.MySettings.Default
+        Dim productInfoUrl As String = settings.api_product_info__URL, releaseUrl As String = settings.api_release_info__URL
+        Dim port As Integer = FreePort()
+        settings.api_product_info__URL = "http://127.0.0.1:" & port & "/fa367/{2}/product-info/"
+        settings.api_release_info__URL = "http://127.0.0.1:" & port & "/soft/api/release/{1}/"
+        Dim server As New Global.ApiServer.ApiServer(port)
+        server.Start()
+        Try
+            ApiRetriever.Load_Everything_Necessary(True)
+            Dim release As api_release = webData.ProductInfo.release_available
+            Assert.Equal("1.9.2.31", release.Version_ToString)
+            Assert.True(release.IsNewer)
+            Assert.Equal({"Ratenzahlungsplan", "Gebührentabellen"}, webData.ReleaseInfo.features.Select(Function(f) f.name))
+
+            server.Stop()
+            ApiRetriever.Load_Everything_Necessary(True)
+            Assert.Null(webData.ProductInfo.release_available)
+            Assert.Null(webData.ProductInfo.product)
+        Finally
+            server.Stop()
+            settings.api_product_info__URL = productInfoUrl
+            settings.api_release_info__URL = releaseUrl
+        End Try
+    End Sub
+
+    ' Each link opens the address of its URL setting; the settings name executable scripts here,
+    ' which write down what was opened.
+    <Theory>
+    <InlineData("BGBGesetzlZinssatzToolStripMenuItem", "bgb-246")>
+    <InlineData("ToolStripMenuItem33", "bgb-247")>
+    <InlineData("BGBVerzugszinsenUndSonstigerVerzugsschadenToolStripMenuItem", "bgb-288")>
+    <InlineData("BGBAnrechnungDerLeistungAufMehrereForderungenToolStripMenuItem", "bgb-366")>
+    <InlineData("BGBToolStripMenuItem", "bgb-367")>
+    <InlineData("GBGToolStripMenuItem", "bgb-497")>
+    <InlineData("ZinsmethodenToolStripMenuItem", "zinsmethoden")>
+    <InlineData("BasiszinssätzeDerEZBSeiteDerBundesbankToolStripMenuItem", "bundesbank")>
+    <InlineData("OnlineFAQToolStripMenuItem", "faq")>
+    <InlineData("VideosTutorialsImInterneToolStripMenuItem", "videos")>
+    Public Sub LinkOpensTheAddressOfItsSetting(item As String, page As String)
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "links_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim opened As String = Path.Combine(folder, "opened.txt")
+        Dim script As String = Path.Combine(folder, page)
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$0"" > """ & opened & """" & vbLf)
+        Process.Start("chmod", "+x """ & script & """").WaitForExit()
+        Dim docServer As ApplicationSettingsBase = DocServerSettings()
+        Dim saved = {docServer("api_url_dejure"), docServer("api_url_zinsmethoden"), docServer("api_url_help_faq"), docServer("api_url_videos"), AppMy.MySettings.Default.BasiszinssaetzeBundesbankURL}
+        docServer("api_url_dejure") = Path.Combine(folder, "bgb-{0}")
+        docServer("api_url_zinsmethoden") = Path.Combine(folder, "zinsmethoden")
+        docServer("api_url_help_faq") = Path.Combine(folder, "faq")
+        docServer("api_url_videos") = Path.Combine(folder, "videos")
+        AppMy.MySettings.Default.BasiszinssaetzeBundesbankURL = Path.Combine(folder, "bundesbank")
+        Try
+            Dim dialog As String = Nothing
+            OnSta(Sub() dialog = DialogOpenedBy(DirectCast(ControlOf(item), ToolStripItem)))
+            Assert.Null(dialog)
+            Dim waited As Integer = 0
+            While Not File.Exists(opened) AndAlso waited < 10000
+                Thread.Sleep(100)
+                waited += 100
+            End While
+            Assert.Equal(script, File.ReadAllText(opened).Trim())
+        Finally
+            docServer("api_url_dejure") = saved(0)
+            docServer("api_url_zinsmethoden") = saved(1)
+            docServer("api_url_help_faq") = saved(2)
+            docServer("api_url_videos") = saved(3)
+            AppMy.MySettings.Default.BasiszinssaetzeBundesbankURL = CStr(saved(4))
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    ' Options, licence terms and about box from the menus, licence and order dialog from the
+    ' update-service labels; remote support finds no program here and asks whether to download it.
+    <Theory>
+    <InlineData("OptionenToolStripMenuItem", "frmOptions")>
+    <InlineData("LizenzbedingungenToolStripMenuItem", "frmLizenz")>
+    <InlineData("MenuHilfeÜberForderungsaufstellungNach367ToolStripMenuItem", "frmAbout")>
+    <InlineData("statusLabelUpdateSupportService", "frmLicense")>
+    <InlineData("ToolStripStatusUpdateSupportDays", "frmOrder")>
+    <InlineData("btnTeamviewer", "MessageBoxForm Fernwartung")>
+    Public Sub ItemOpensItsDialog(item As String, dialog As String)
+        Dim opened As String = Nothing
+        OnSta(
+            Sub()
+                Dim control As Object = ControlOf(item)
+                If TypeOf control Is Button Then
+                    ' A button of a window not shown takes no PerformClick; its Click is raised as a click would.
+                    opened = DialogOpenedBy(Sub() GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty}))
+                Else
+                    opened = DialogOpenedBy(DirectCast(control, ToolStripItem))
+                End If
+            End Sub)
+        Assert.Equal(dialog, opened)
+    End Sub
+
+#Region "Helpers"
+
+    ''' <summary>
+    ''' Runs body on a new STA thread, as the program's own thread is, with a main window of its
+    ''' own; an exception of body is thrown here.
+    ''' </summary>
+    Private Shared Sub OnSta(body As Action)
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Dim t As New Thread(
+            Sub()
+                Try
+                    body()
+                Catch ex As Exception
+                    failure = ExceptionDispatchInfo.Capture(ex)
+                Finally
+                    AppMy.MyProject.Forms.frmMain = Nothing
+                End Try
+            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Assert.True(t.Join(TimeSpan.FromMinutes(2)), "the test did not end")
+        failure?.Throw()
+    End Sub
+
+    Private Shared Function DialogOpenedBy(item As ToolStripItem) As String
+        Return DialogOpenedBy(AddressOf item.PerformClick)
+    End Function
+
+    ''' <summary>
+    ''' Clicks and closes the dialog the click opens; its type name (a message box with its title),
+    ''' or Nothing when none opened.
+    ''' </summary>
+    Private Shared Function DialogOpenedBy(click As Action) As String
+        Dim opened As String = Nothing
+        Dim hook As EventHandler =
+            Sub(s, e)
+                For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+                    If f.Modal AndAlso opened Is Nothing Then
+                        opened = f.GetType().Name & If(f.GetType().Name = "MessageBoxForm", " " & f.Text, "")
+                        f.Close()
+                    End If
+                Next
+            End Sub
+        AddHandler System.Windows.Forms.Application.Idle, hook
+        Try
+            click()
+        Finally
+            RemoveHandler System.Windows.Forms.Application.Idle, hook
+        End Try
+        Return opened
+    End Function
+
+    ''' <summary>
+    ''' The menu item, status label or button of that name of the main window.
+    ''' </summary>
+    Private Shared Function ControlOf(name As String) As Object
+        Return GetType(frmMain).GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(AppMy.MyProject.Forms.frmMain)
+    End Function
+
+    ''' <summary>
+    ''' The URL settings of the DocServer (part 001), which WebCalls reads.
+    ''' </summary>
+    Private Shared Function DocServerSettings() As ApplicationSettingsBase
+        Return DirectCast(GetType(Server).Assembly.GetType("GARDALOR.My.MySettings").GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)
+    End Function
+
+    Private Shared Function FreePort() As Integer
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port As Integer = DirectCast(listener.LocalEndpoint, IPEndPoint).Port
+        listener.Stop()
+        Return port
+    End Function
+
+#End Region
+
+End Class
