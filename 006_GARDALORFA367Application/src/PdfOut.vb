@@ -25,6 +25,14 @@ Public MustInherit Class PdfOut
         _Session = session
     End Sub
 
+    ''' <summary>
+    ''' PdfSharp takes its fonts from this resolver in every output; it is set once, before the
+    ''' first XFont of the first output.
+    ''' </summary>
+    Shared Sub New()
+        If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New DejaVuFontResolver
+    End Sub
+
     Public Property Cancelled As Boolean
         Get
             Return _Cancelled
@@ -152,9 +160,12 @@ Public MustInherit Class PdfOut
             End Try
         End If
 
-        ' Opens the file with the application associated with its extension. Exceptions from
-        ' here are not caught in this method.
-        System.Diagnostics.Process.Start(_FileName)
+        ' Opens the file with the application associated with its extension; where there is none
+        ' the PDF stays written and the output goes on.
+        Try
+            System.Diagnostics.Process.Start(_FileName)
+        Catch ex As Exception
+        End Try
     End Sub
 
     ''' <summary>
