@@ -213,11 +213,16 @@ Namespace DevExpress.XtraBars.Navigation
         Public Property FrameInterval As Integer
     End Class
 
+    Public Class SelectedPageChangedEventArgs
+        Inherits EventArgs
+    End Class
+
     ''' <summary>Shows one of its Pages (SelectedPage, docked to fill); the others are hidden.</summary>
     Public Class NavigationFrame
         Inherits Panel
         Implements ISupportInitialize
         Private _selected As NavigationPageBase
+        Public Event SelectedPageChanged(sender As Object, e As SelectedPageChangedEventArgs)
         Public ReadOnly Property Pages As New OwnedCollection(Of NavigationPageBase)
         Public ReadOnly Property Appearance As New AppearanceObject(Me)
         Public ReadOnly Property TransitionAnimationProperties As New TransitionAnimationProperties
@@ -243,12 +248,14 @@ Namespace DevExpress.XtraBars.Navigation
                 Return _selected
             End Get
             Set(value As NavigationPageBase)
+                Dim changed As Boolean = _selected IsNot value
                 _selected = value
                 For Each p In Pages
                     p.Visible = p Is value
                 Next
                 value?.BringToFront()
                 ShowSelected()
+                If changed Then RaiseEvent SelectedPageChanged(Me, New SelectedPageChangedEventArgs)
             End Set
         End Property
         Protected Overridable Sub ShowSelected()

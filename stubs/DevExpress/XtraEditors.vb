@@ -337,6 +337,14 @@ Namespace DevExpress.XtraEditors
             Properties.Bind(Me)
             ShowState()
         End Sub
+        Public Property IsOn As Boolean
+            Get
+                Return Checked
+            End Get
+            Set(value As Boolean)
+                Checked = value
+            End Set
+        End Property
         Public Property ToolTip As String
             Get
                 Return _tip
