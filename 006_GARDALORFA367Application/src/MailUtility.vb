@@ -50,6 +50,20 @@ Module MailUtility
 
 
     Public Sub Save(ByVal message As MailMessage, ByVal filename As String, Optional ByVal addUnsentHeader As Boolean = True)
+        ' Where System.Net.Mail has no MailWriter (Mono), an SmtpClient writes the message into a
+        ' pickup folder of its own, under a name of its own, with the subject already encoded; it is
+        ' copied to filename. (SaveSmtp's default credentials are not supported there.)
+        If GetType(SmtpClient).Assembly.GetType("System.Net.Mail.MailWriter") Is Nothing Then
+            Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+            Directory.CreateDirectory(folder)
+            If addUnsentHeader Then message.Headers.Add("X-Unsent", "1")
+            Using smtpClient As New SmtpClient With {.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory, .PickupDirectoryLocation = folder}
+                smtpClient.Send(message)
+            End Using
+            File.Copy(Directory.GetFiles(folder)(0), filename, True)
+            Directory.Delete(folder, True)
+            Return
+        End If
         Using fs As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.Read)
             If (addUnsentHeader) Then
                 ' Not disposed, because disposing it would also close fs. Written first so the
