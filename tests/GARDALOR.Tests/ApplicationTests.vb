@@ -4,6 +4,9 @@ Imports GARDALOR.EVVONEX.DocServer
 Imports GARDALOR.FA367.Application
 Imports Xunit
 
+' The program's state is shared (settings, the web data, the open forms): test classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Part 006: the program starts the way its users start it, through the VB application framework
 ''' (the generated My.MyApplication.Main), with frmMain as the main form, its menu and the demo

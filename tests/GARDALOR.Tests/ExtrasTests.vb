@@ -65,7 +65,8 @@ Public Class ExtrasTests
     <Fact>
     Public Sub UpdateCheckFindsTheNewerReleaseOfTheWebApiAndNoneWithoutAnswer()
         Dim settings = Global.GARDALOR.Recht.Api.My.MySettings.Default
-        Dim productInfoUrl As String = settings.api_product_info__URL, releaseUrl As String = settings.api_release_info__URL
+        ' The answers are cached in the settings: the other tests get back the ones they had.
+        Dim saved = settings.PropertyValues.Cast(Of SettingsPropertyValue).ToDictionary(Function(v) v.Name, Function(v) v.PropertyValue)
         Dim port As Integer = FreePort()
         settings.api_product_info__URL = "http://127.0.0.1:" & port & "/fa367/{2}/product-info/"
         settings.api_release_info__URL = "http://127.0.0.1:" & port & "/soft/api/release/{1}/"
@@ -84,8 +85,9 @@ Public Class ExtrasTests
             Assert.Null(webData.ProductInfo.product)
         Finally
             server.Stop()
-            settings.api_product_info__URL = productInfoUrl
-            settings.api_release_info__URL = releaseUrl
+            For Each v In saved
+                settings(v.Key) = v.Value
+            Next
         End Try
     End Sub
 

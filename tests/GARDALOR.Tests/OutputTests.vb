@@ -27,6 +27,8 @@ Public Class OutputTests
         Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
         Directory.CreateDirectory(_dir)
         _session = Server.NewSession(False)
+        ' The print choices are saved as the program saves them after its start.
+        Global.GARDALOR.FA367.Application.My.MyApplication.KeepSettingsOnSave()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

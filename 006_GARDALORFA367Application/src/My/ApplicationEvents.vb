@@ -24,15 +24,7 @@ Namespace My
         ''' </summary>
         Private Sub MyApplication_Startup(sender As Object, e As StartupEventArgs) Handles Me.Startup
             ReadCommandLine(e.CommandLine)
-            ' Mono saves every setting not assigned in this run as empty, so each one is assigned
-            ' again before a save.
-            For Each settings As ApplicationSettingsBase In {My.Settings, Global.GARDALOR.My.Settings, Global.GARDALOR.Recht.Api.My.MySettings.Default}
-                AddHandler settings.SettingsSaving, Sub(s, a)
-                                                       For Each v As SettingsPropertyValue In DirectCast(s, ApplicationSettingsBase).PropertyValues
-                                                           v.PropertyValue = v.PropertyValue
-                                                       Next
-                                                   End Sub
-            Next
+            KeepSettingsOnSave()
             If Global.GARDALOR.My.Settings.Update Then
                 Using frm As New frmLizenz
                     If frm.ShowDialog() <> DialogResult.OK Then
@@ -47,6 +39,24 @@ Namespace My
             If License.IsDemo AndAlso License.LicenseType = LicenseCheck.LicenseTypeEnum.SKFM367 Then LicenseCheck.License.ButtonDemoStart = FmDemoTracker.ErsterGebrauch()
             ApiRetriever.SetKeys(License.LicenseKey, Global.GARDALOR.My.Settings.ActivationKey)
             ApiRetriever.Load_Everything_Necessary()
+        End Sub
+
+        Private Shared _keepingSettings As Boolean
+
+        ''' <summary>
+        ''' Mono saves every setting not assigned in this run as empty, so each one is assigned
+        ''' again before a save; once a run.
+        ''' </summary>
+        Friend Shared Sub KeepSettingsOnSave()
+            If _keepingSettings Then Exit Sub
+            _keepingSettings = True
+            For Each settings As ApplicationSettingsBase In {My.Settings, Global.GARDALOR.My.Settings, Global.GARDALOR.Recht.Api.My.MySettings.Default}
+                AddHandler settings.SettingsSaving, Sub(s, a)
+                                                       For Each v As SettingsPropertyValue In DirectCast(s, ApplicationSettingsBase).PropertyValues
+                                                           v.PropertyValue = v.PropertyValue
+                                                       Next
+                                                   End Sub
+            Next
         End Sub
 
         ''' <summary>
