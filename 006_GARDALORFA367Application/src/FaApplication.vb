@@ -189,6 +189,26 @@ Public Class FaApplication
     End Sub
 
     ''' <summary>
+    ''' The regular-postings view opens its editor on the posting (new or edited), on its focused
+    ''' posting, or duplicates or deletes the focused posting.
+    ''' </summary>
+    Public Sub EditRegular(buchung As RegularPosting, EditMode As Interfaces.EditMode)
+        RaiseEvent EditRegularPosting(buchung, EditMode)
+    End Sub
+
+    Public Sub EditActiveRegular()
+        RaiseEvent EditActiveRegularPosting()
+    End Sub
+
+    Public Sub DuplicateRegular()
+        RaiseEvent DuplicateRegularPosting()
+    End Sub
+
+    Public Sub DeleteRegular()
+        RaiseEvent DeleteRegularPosting()
+    End Sub
+
+    ''' <summary>
     ''' After a posting was saved with "Weiter": OK goes on with the next posting, a new one
     ''' (IsNew) or the next one of the journal.
     ''' </summary>

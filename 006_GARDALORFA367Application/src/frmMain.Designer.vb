@@ -864,7 +864,6 @@ Partial Class frmMain
         Me.BuchungenImportierenToolStripMenuItem.Name = "BuchungenImportierenToolStripMenuItem"
         Me.BuchungenImportierenToolStripMenuItem.Size = New System.Drawing.Size(418, 26)
         Me.BuchungenImportierenToolStripMenuItem.Text = "Buchungen &Importieren..."
-        Me.BuchungenImportierenToolStripMenuItem.Visible = False
         '
         'ToolStripMenuItem16
         '
