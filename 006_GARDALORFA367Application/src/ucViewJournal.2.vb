@@ -89,7 +89,7 @@ Partial Public Class ucViewJournal
         End With
     End Sub
 
-    Private Sub ucViewJournal_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged
+    Private Sub ucViewJournal_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged, PanelZusammenFassung.SizeChanged
         ApplyScaleSafeLayout()
     End Sub
 
@@ -288,12 +288,12 @@ Partial Public Class ucViewJournal
         If buchung IsNot Nothing Then EditBuchung(buchung, Interfaces.EditMode.Edit)
     End Sub
 
-    Private Sub DuplicateBuchung()
+    Friend Sub DuplicateBuchung()
         Dim buchung As JournalPosting = ActiveBuchung()
         If buchung IsNot Nothing Then EditBuchung(buchung.CloneWithNewId, Interfaces.EditMode.New)
     End Sub
 
-    Private Sub DeleteBuchung()
+    Friend Sub DeleteBuchung()
         Dim buchung As JournalPosting = ActiveBuchung()
         If buchung Is Nothing Then Exit Sub
         If MsgBox("Sind Sie sicher, dass Sie die Buchung vom " & Format(buchung.Date, DocServer.Configuration.FormatDatum) & ": " & vbCrLf & PostingEnums.PostingTypeDisplay(buchung.PostingType) & " (" & Format(buchung.Amount, DocServer.Configuration.FormatBetrag) & ")" & vbCrLf & "löschen wollen?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -390,9 +390,36 @@ Partial Public Class ucViewJournal
     End Sub
 
     ''' <summary>
+    ''' The document raises this once it has booked the journal again without the posting, so the
+    ''' sums shown are those after the deletion.
+    ''' </summary>
+    Private Sub _Document_PostingDeleted(sender As Object, e As EventArgs) Handles _Document.PostingDeleted
+        displaySums(_Document)
+    End Sub
+
+    ''' <summary>
+    ''' A row added to the journal's table means the journal is no longer empty: the grid replaces
+    ''' the hint to enter the main claim.
+    ''' </summary>
+    Private Sub dtBuchungen_RowChanged(sender As Object, e As DataRowChangeEventArgs) Handles dtBuchungen.RowChanged
+        If e.Action = DataRowAction.Add Then
+            PanelHfInfo.Visible = False
+            DataGridView367.Visible = True
+        End If
+    End Sub
+
+    ''' <summary>
     ''' The main claim: the factory proposes it from the header while the journal is empty.
     ''' </summary>
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click, CMenuNeueBuchungAnlegenToolStripMenuItem.Click
+        NewStandardBuchung()
+    End Sub
+
+    ''' <summary>
+    ''' The standard posting the factory proposes: the main claim while the journal is empty,
+    ''' else the type most used so far.
+    ''' </summary>
+    Friend Sub NewStandardBuchung()
         If _Session Is Nothing OrElse _Session.ActiveDocument Is Nothing Then Exit Sub
         EditBuchung(PostingFactory.CreateDefaultJournalPosting(_Session.ActiveDocument, False), Interfaces.EditMode.New)
     End Sub
@@ -419,6 +446,53 @@ Partial Public Class ucViewJournal
 
     Private Sub CMenuBuchungLöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CMenuBuchungLöschenToolStripMenuItem.Click
         DeleteBuchung()
+    End Sub
+
+    ''' <summary>
+    ''' Edit, delete and duplicate need a focused posting. Info lists the payments explicitly
+    ''' allocated to a claim, so it is offered for claims.
+    ''' </summary>
+    Private Sub CMenuStripJournal_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles CMenuStripJournal.Opening
+        Dim buchung As JournalPosting = CurrentPosting
+        CMenuStripJournalEditPosting.Enabled = buchung IsNot Nothing
+        CMenuBuchungLöschenToolStripMenuItem.Enabled = buchung IsNot Nothing
+        CMenuBuchungDuplizierenToolStripMenuItem.Enabled = buchung IsNot Nothing
+        InfoToolStripMenuItem.Visible = buchung IsNot Nothing AndAlso buchung.PostingBaseType = PostingEnums.PostingBaseTypeEnum.Debit
+    End Sub
+
+    ''' <summary>
+    ''' The postings explicitly allocated to the focused claim; the dialog's button removes all of
+    ''' these allocations and the journal is booked again.
+    ''' </summary>
+    Private Sub InfoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InfoToolStripMenuItem.Click
+        Dim buchung As JournalPosting = CurrentPosting
+        If buchung Is Nothing Then Exit Sub
+        Dim am As AccountManager = _Session.ActiveDocument.AccountManager
+        Using f As New frmBuchungVerrechnung
+            f.LoadData(buchung, am.GetExplicitJournalReferencesTo(buchung), am.GetExplicitRegularReferencesTo(buchung), am.GetExplicitSuggestedReferencesTo(buchung))
+            If f.ShowDialog(Me) = DialogResult.OK Then
+                am.RemoveAllPostReferencesTo(buchung)
+                _Session.ActiveDocument.Recalculate()
+                LoadDocument(_Session.ActiveDocument)
+            End If
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A click on the allocation of a payment opens the posting, whose editor holds its
+    ''' allocations.
+    ''' </summary>
+    Private Sub DataGridView367_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView367.CellContentClick
+        If e.RowIndex < 0 OrElse e.ColumnIndex <> DataGridView367.Columns("Verrechnung").Index Then Exit Sub
+        If CStr(DataGridView367.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) <> "" Then EditBuchung()
+    End Sub
+
+    ''' <summary>
+    ''' A cell value the grid cannot show is logged; the row keeps what the table holds.
+    ''' </summary>
+    Private Sub DataGridView367_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DataGridView367.DataError
+        reporting.Write("Journal, Zeile " & e.RowIndex & ", Spalte " & e.ColumnIndex & ": " & If(e.Exception Is Nothing, "", e.Exception.Message))
+        e.ThrowException = False
     End Sub
 
     Private Sub DataGridView367_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView367.KeyDown
