@@ -308,6 +308,61 @@ Partial Public Class frmGebuehrenErfassen
         Calculate()
     End Sub
 
+    Private Sub cboRVG_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboRVG.SelectedIndexChanged
+        If _Initialize Then Exit Sub
+        Calculate()
+    End Sub
+
+    ''' <summary>
+    ''' The tables in force on the booking date.
+    ''' </summary>
+    Private Sub dtpBuchungsDatum_ValueChanged(sender As Object, e As EventArgs) Handles dtpBuchungsDatum.ValueChanged
+        If _Initialize Then Exit Sub
+        cboRVG.SelectedIndex = Math.Min(RVG.Instance.GetDefaultVersion(dtpBuchungsDatum.Value.Date), cboRVG.Items.Count - 1)
+        cboGKG.SelectedIndex = Math.Min(GKG.Instance.GetDefaultVersion(dtpBuchungsDatum.Value.Date), cboGKG.Items.Count - 1)
+    End Sub
+
+    ''' <summary>
+    ''' The stage's booking text as last entered for it (btnOK stores it per stage), else the
+    ''' default "Anwaltsgebühr"; the court fee follows the stage.
+    ''' </summary>
+    Private Sub radInstanz_CheckedChanged(sender As Object, e As EventArgs) Handles radAussergerichtlicheMahnung.CheckedChanged, radMahnbescheid.CheckedChanged, radVollstreckungsbescheid.CheckedChanged, radInstanz1.CheckedChanged, radInstanz2.CheckedChanged, radInstanz3.CheckedChanged
+        If Not DirectCast(sender, RadioButton).Checked Then Exit Sub
+        Dim text As String
+        If sender Is radAussergerichtlicheMahnung Then
+            text = My.Settings.BuchungsTextAnwaltsgebuehr_aussergerichtlich
+        ElseIf sender Is radMahnbescheid Then
+            text = My.Settings.BuchungsTextAnwaltsgebuehr_Mahnbescheid
+        ElseIf sender Is radVollstreckungsbescheid Then
+            text = My.Settings.BuchungsTextAnwaltsgebuehr_Vollstreckungsbescheid
+        ElseIf sender Is radInstanz1 Then
+            text = My.Settings.BuchungsTextAnwaltsgebuehr_Instanz1
+        ElseIf sender Is radInstanz2 Then
+            text = My.Settings.BuchungsTextAnwaltsgebuehr_Instanz2
+        Else
+            text = My.Settings.BuchungsTextAnwaltsgebuehr_Instanz3
+        End If
+        txtBuchungstextAnwaltsgebuehr.Text = If(String.IsNullOrEmpty(text), "Anwaltsgebühr", text)
+        If _Initialize Then Exit Sub
+        Calculate()
+    End Sub
+
+    ''' <summary>
+    ''' Without lawyer or court costs their amount, text and table are not booked, so they are
+    ''' greyed out.
+    ''' </summary>
+    Private Sub chkAnwaltskosten_CheckedChanged(sender As Object, e As EventArgs) Handles chkAnwaltskosten.CheckedChanged
+        For Each c As Control In New Control() {cboRVG, txtAnwaltsgebuehr, txtBuchungstextAnwaltsgebuehr, chkAnwaltskostenFestgesetzt}
+            c.Enabled = chkAnwaltskosten.Checked
+        Next
+    End Sub
+
+    Private Sub chkGerichtskosten_CheckedChanged(sender As Object, e As EventArgs) Handles chkGerichtskosten.CheckedChanged
+        For Each c As Control In New Control() {cboGKG, numGerichtsGebuehrFaktor, txtGerichtsGebuehr, txtBuchungstextGerichtskosten}
+            c.Enabled = chkGerichtskosten.Checked
+        Next
+    End Sub
+
     ''' <summary>
     ''' The dispute value applies to every fee line; each controller recalculates when its own
     ''' value field changes.
