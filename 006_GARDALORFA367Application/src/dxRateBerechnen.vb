@@ -151,11 +151,11 @@ Public Class dxRateBerechnen
             item.SubItems.Add(Format(betrag, "#,##0.00"))
             item.SubItems.Add(Format(rest, "#,##0.00"))
             If rep.NextDate < Today Then
-                item.ForeColor = My.Settings.Ratenzahlungsplan_PastEntriesColor
+                item.BackColor = My.Settings.Ratenzahlungsplan_PastEntriesColor
             ElseIf rep.NextDate = Today Then
-                item.ForeColor = My.Settings.Ratenzahlungsplan_CurrentEntriesColor
+                item.BackColor = My.Settings.Ratenzahlungsplan_CurrentEntriesColor
             Else
-                item.ForeColor = My.Settings.Ratenzahlungsplan_FutureEntriesColor
+                item.BackColor = My.Settings.Ratenzahlungsplan_FutureEntriesColor
             End If
             lvPlan.Items.Add(item)
             rep.SetNextCycle()

@@ -456,6 +456,8 @@ enableSubmenu:
 
        Private Sub LoadSuggestedPostings(ByVal FA As Document, Optional SetSelected As Boolean = True)
 
+           ' Mono's grid fails to leave a current cell whose column the rebuild below drops.
+           DataGridViewSuggestedPostings.CurrentCell = Nothing
            Dim dt As DataTable = dtSuggestedPostings
            ' Columns and rows are dropped and rebuilt on every call.
            dt.Columns.Clear()

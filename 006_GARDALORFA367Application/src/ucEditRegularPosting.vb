@@ -71,6 +71,8 @@ Public Class ucEditRegularPosting
         Me.BackColor = Color.FromArgb(192, 255, 192)
         GroupBox1.Text = "Automatische Buchung bearbeiten"
         GroupBox1.Dock = DockStyle.Fill
+        ' Docked first, so the buttons anchored to its bottom right keep their distance to it.
+        Me.Controls.Add(GroupBox1)
 
         AddField("Buchungs-&Typ", cboBuchungsTyp, 8, 24, 225)
         cboBuchungsTyp.DropDownStyle = ComboBoxStyle.DropDownList
@@ -113,7 +115,6 @@ Public Class ucEditRegularPosting
         Next
 
         GroupBox1.Controls.AddRange(New Control() {chkAktiv, UcEditInterestChange1, btnNext, btnOK, btnCancel})
-        Me.Controls.Add(GroupBox1)
     End Sub
 
     Private Sub AddField(ByVal caption As String, ByVal ctl As Control, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer)

@@ -346,6 +346,8 @@ Public Class ucViewRegularPostings
 
         End Try
         Me.displaySums(FA)
+        ' Mono raises no RowsAdded when the grid is bound, so the button follows the rows here.
+        checkEnabled()
 
         '* tritt ein, wenn kurz vor Ladung des Dokuments versucht wurde ein neues Dokument anzulegen,
         '* dabei aber beim Einlesen der Daten des letzten Dokuments ein Fehler passierte die nun behoben
@@ -691,6 +693,8 @@ Public Class ucViewRegularPostings
     Private Sub btnCreateSuggestedPostings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateSuggestedPostings.Click
         _Session.ActiveDocument.CreateSuggestions(Today, Nothing)
         If _Session.ActiveDocument.SuggestedPostings.Count > 0 Then
+            ' The views and the main window's list of suggested postings load them.
+            _application.DocOpened(_Session.ActiveDocument)
             frmMain.ShowInfos(True, False)
             frmMain.SetDisplayMode(frmMain.DisplayMode.Journal)
         End If
