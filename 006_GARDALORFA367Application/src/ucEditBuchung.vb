@@ -524,48 +524,58 @@ Public Class ucEditBuchung
                 FinishEditing()
                 Exit Sub
             End If
-            Select Case EditMode
-                Case Interfaces.EditMode.[New]
-                    If _application.ShowNextDialog(Me._buchung, True) = Windows.Forms.DialogResult.OK Then
-                        If Not Me._buchung Is Nothing Then
-                            ' The next new posting starts as a copy of the saved one, with a new
-                            ' id and an empty description.
-                            Me._buchung = Me._buchung.CloneWithNewId
-                            Me._buchung.Text = ""
-                        Else
-                            Me._buchung = PostingFactory.CreateDefaultJournalPosting(_application.Session.ActiveDocument, False)
-
-                        End If
-                    End If
-
-                Case Interfaces.EditMode.Edit
-                    'zur nächsten Buchung springen
-                    Dim e1 = New EditBuchungEventArg(Me)
-                    ' The listener of RequestNextBuchung must set Success, NewBuchung and Index.
-                    ' If Success stays False, the current posting is simply reloaded.
-                    e1.Index = _Index + 1
-                    RaiseEvent RequestNextBuchung(Me, e1)
-                    If e1.Success Then
-                        If _application.ShowNextDialog(Me._buchung, False) = Windows.Forms.DialogResult.OK Then
-                            Me._buchung = e1.NewBuchung
-                            Me._Index = e1.Index
-                            ' A temporary posting ends editing as Cancel instead of loading it.
-                            If Me._buchung.IsTemporary Then
-                                _DialogResult = Windows.Forms.DialogResult.Cancel
-                                FinishEditing()
-                                Exit Sub
-                            End If
-                        End If
-                    End If
-
-
-            End Select
-            LoadData()
-            dtpDatum.Focus()
+            If Not ContinueWithNext() Then Exit Sub
         End If
         ' Runs even when saving failed, so Enter or Escape is ignored again for the next 500 ms.
         StartDelay()
     End Sub
+
+    ''' <summary>
+    ''' What Next does once the posting is saved and the demo check passed: a new posting goes on
+    ''' with a copy of the saved one, an edited one with the next posting of the journal. False when
+    ''' editing ended instead.
+    ''' </summary>
+    Friend Function ContinueWithNext() As Boolean
+        Select Case EditMode
+            Case Interfaces.EditMode.[New]
+                If _application.ShowNextDialog(Me._buchung, True) = Windows.Forms.DialogResult.OK Then
+                    If Not Me._buchung Is Nothing Then
+                        ' The next new posting starts as a copy of the saved one, with a new
+                        ' id and an empty description.
+                        Me._buchung = Me._buchung.CloneWithNewId
+                        Me._buchung.Text = ""
+                    Else
+                        Me._buchung = PostingFactory.CreateDefaultJournalPosting(_application.Session.ActiveDocument, False)
+
+                    End If
+                End If
+
+            Case Interfaces.EditMode.Edit
+                'zur nächsten Buchung springen
+                Dim e1 = New EditBuchungEventArg(Me)
+                ' The listener of RequestNextBuchung must set Success, NewBuchung and Index.
+                ' If Success stays False, the current posting is simply reloaded.
+                e1.Index = _Index + 1
+                RaiseEvent RequestNextBuchung(Me, e1)
+                If e1.Success Then
+                    If _application.ShowNextDialog(Me._buchung, False) = Windows.Forms.DialogResult.OK Then
+                        Me._buchung = e1.NewBuchung
+                        Me._Index = e1.Index
+                        ' A temporary posting ends editing as Cancel instead of loading it.
+                        If Me._buchung.IsTemporary Then
+                            _DialogResult = Windows.Forms.DialogResult.Cancel
+                            FinishEditing()
+                            Return False
+                        End If
+                    End If
+                End If
+
+
+        End Select
+        LoadData()
+        dtpDatum.Focus()
+        Return True
+    End Function
 
     Private Sub StartDelay()
         ' For 500 ms after the panel opens, after Next, or after the calculator closes, Escape and

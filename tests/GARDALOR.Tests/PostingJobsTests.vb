@@ -1,0 +1,407 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports GARDALOR.EVVONEX.DocServer
+Imports GARDALOR.FA367.Application
+Imports GARDALOR.FA367.DocServer
+Imports Xunit
+Imports PT = GARDALOR.FA367.DocServer.PostingEnums.PostingTypeEnum
+Imports Mode = GARDALOR.FA367.DocServer.InterestValue.InterestModeEnum
+Imports Grp = GARDALOR.EVVONEX.DocServer.AccountGroup.AccountGroupEnum
+Imports WinApp = System.Windows.Forms.Application
+
+''' <summary>
+''' Not run beside other tests: each test runs a main window with its dialogs, and the forms of all
+''' threads share one list of open forms.
+''' </summary>
+<CollectionDefinition("PostingJobs", DisableParallelization:=True)>
+Public Class PostingJobsCollection
+End Class
+
+''' <summary>
+''' Part 006, the posting jobs of the main window: frmMain is made and shown on an STA thread of its
+''' own (My.Application is per thread) with a new statement as the wizard leaves it, and driven
+''' through the Buchungen menu, the journal and the editors; the dialogs they open are answered
+''' from Application.Idle as a user would. The statement: 1.000 EUR claim at 10 % of 01.03.2024
+''' and 50 EUR costs of the same day; 30 days to 31.03.2024 give 8,20 EUR interest (1.000 x 10 % x
+''' 30/366), 31 days to 01.04.2024 give 8,47 EUR.
+''' </summary>
+<Collection("PostingJobs")>
+Public Class PostingJobsTests
+    Implements IDisposable
+
+    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "PostingJobsTests_" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(_dir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(_dir, True)
+    End Sub
+
+    Private Shared ReadOnly Property App As Global.GARDALOR.FA367.Application.My.MyApplication
+        Get
+            Return Global.GARDALOR.FA367.Application.My.MyProject.Application
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Runs job on a new, shown frmMain; answer sees each other visible form of the thread (once)
+    ''' while the job waits in a dialog, and a modal form it leaves open is closed.
+    ''' </summary>
+    Private Shared Sub OnMain(job As Action(Of frmMain), Optional answer As Action(Of Form) = Nothing)
+        Dim failure As Exception = Nothing
+        Dim seen As New HashSet(Of Form)
+        Dim hook As EventHandler =
+            Sub(s, e)
+                For Each f As Form In WinApp.OpenForms.Cast(Of Form).ToList()
+                    ' Only forms of this thread: other test classes run their own programs alongside.
+                    If f.Visible AndAlso Not f.InvokeRequired AndAlso Not TypeOf f Is frmMain AndAlso seen.Add(f) Then
+                        If answer IsNot Nothing Then answer(f)
+                        If f.Visible AndAlso f.Modal Then f.Close()
+                    End If
+                Next
+            End Sub
+        Dim t As New Thread(
+            Sub()
+                Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+                AddHandler WinApp.Idle, hook
+                Try
+                    Using main As New frmMain()
+                        main.Show()
+                        job(main)
+                    End Using
+                Catch ex As Exception
+                    failure = ex
+                End Try
+                RemoveHandler WinApp.Idle, hook
+            End Sub) With {.IsBackground = True}
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Assert.True(t.Join(TimeSpan.FromMinutes(2)), "a dialog stayed open")
+        If failure IsNot Nothing Then Throw New Exception("job failed", failure)
+    End Sub
+
+    ''' <summary>
+    ''' A new statement with the claim and the costs, shown as the wizard's Übernehmen shows it.
+    ''' </summary>
+    Private Shared Function NewStatement() As Document
+        Dim doc As Document = App.Session.NewActiveDocument()
+        PostingFactory.CreateAndAddJournalPosting(doc, #3/1/2024#, PT.Forderungsänderung, 1000D, 10D, Mode.Fixed, "Hauptforderung")
+        PostingFactory.CreateAndAddJournalPosting(doc, #3/1/2024#, PT.unverzinslicheKosten, 50D, 0D, Mode.None, "Mahnkosten")
+        App.FaApplication.DocOpened(doc)
+        Return doc
+    End Function
+
+    Private Shared Function AllControls(root As Control) As List(Of Control)
+        Dim all As New List(Of Control)
+        Dim walk As Action(Of Control) = Sub(c)
+                                             all.Add(c)
+                                             For Each child As Control In c.Controls
+                                                 walk(child)
+                                             Next
+                                         End Sub
+        walk(root)
+        Return all
+    End Function
+
+    ''' <summary>Clicks the button of root whose text is one of names (Mono's message box is English).</summary>
+    Private Shared Sub Click(root As Control, ParamArray names As String())
+        AllControls(root).OfType(Of Button)().First(Function(b) b.Visible AndAlso names.Contains(b.Text.Replace("&", "").Trim)).PerformClick()
+    End Sub
+
+    ''' <summary>The text a message box shows (Mono keeps it in a field of its form).</summary>
+    Private Shared Function MessageText(f As Form) As String
+        Dim texts As New List(Of String)
+        Dim t As Type = f.GetType
+        While t IsNot Nothing
+            For Each fi In t.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly)
+                If fi.FieldType Is GetType(String) Then texts.Add(CStr(fi.GetValue(f)))
+            Next
+            t = t.BaseType
+        End While
+        Return String.Join(vbLf, texts.Where(Function(s) s IsNot Nothing))
+    End Function
+
+    Private Shared Function JournalEditor(main As frmMain) As ucEditBuchung
+        Return AllControls(main.UcViewJournal1).OfType(Of ucEditBuchung).Single(Function(c) c.Visible)
+    End Function
+
+    Private Shared Sub Focus(main As frmMain, p As JournalPosting)
+        With main.UcViewJournal1.DataGridView367
+            .CurrentCell = .Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ID").Value) = p.ID).Cells("Datum")
+        End With
+    End Sub
+
+    ' Buchungen > Neue Buchung > Zahlung, 100 EUR on 31.03.2024: § 367 BGB settles the costs, then
+    ' the interest, then the main claim; the journal shows the payment with the sums recomputed.
+    <Fact>
+    Public Sub Zahlung_AusDemMenue_Verrechnung367()
+        Dim z As JournalPosting = Nothing, zeilen As Integer, zahlungen As String = ""
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   main.ZahlungToolStripMenuItem.PerformClick()
+                   Dim ed = JournalEditor(main)
+                   ed.dtpDatum.Value = #3/31/2024#
+                   ed.txtBetrag.Text = "100"
+                   ed.btnOK.PerformClick()
+                   z = doc.Journal.GetAllListEntries.Single(Function(p) p.PostingType = PT.Zahlung)
+                   zeilen = main.UcViewJournal1.DataGridView367.Rows.Count
+                   zahlungen = main.UcViewJournal1.txtZahlungen.Text
+               End Sub)
+        Assert.Equal(100D, z.Amount)
+        Assert.Equal(50D, z.ConsumptionList.Value(Grp.Costs).Credit)
+        Assert.Equal(8.2D, z.ConsumptionList.Value(Grp.MainDebitInterest).Credit)
+        Assert.Equal(41.8D, z.ConsumptionList.Value(Grp.MainDebit).Credit)
+        Assert.Equal(3, zeilen)
+        Assert.Equal("100,00", zahlungen)
+    End Sub
+
+    ' "Weiter" in a new posting: without a licence key the demo check refuses, shows the demo-end
+    ' dialog, keeps the saved posting and closes the editor. The code behind the check, called
+    ' directly, goes on with a copy of the saved posting under a new id and without text.
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub Weiter_DemoSperreUndNaechsteBuchung(hinterDerSperre As Boolean)
+        Dim dialoge As New List(Of String)
+        Dim gespeichert As JournalPosting = Nothing, naechste As JournalPosting = Nothing, offen As Boolean
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   main.ForderungsänderungToolStripMenuItem.PerformClick()
+                   Dim ed = JournalEditor(main)
+                   ed.dtpDatum.Value = #4/1/2024#
+                   ed.txtBetrag.Text = "250"
+                   ed.cboBezeichnung.Text = "Miete April"
+                   If hinterDerSperre Then
+                       Dim saved = CBool(GetType(ucEditBuchung).GetMethod("SaveData", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ed, New Object() {True}))
+                       Assert.True(saved)
+                       Assert.True(ed.ContinueWithNext())
+                   Else
+                       ed.btnNext.PerformClick()
+                   End If
+                   gespeichert = doc.Journal.GetAllListEntries.Single(Function(p) p.Text = "Miete April")
+                   naechste = ed.Buchung
+                   offen = ed.Visible
+               End Sub,
+               Sub(f)
+                   dialoge.Add(f.GetType.Name)
+                   If TypeOf f Is frmDemoEndModern Then f.Close() Else Click(f, "OK")
+               End Sub)
+        Assert.Equal(250D, gespeichert.Amount)
+        Assert.Equal(#4/1/2024#, gespeichert.Date)
+        If hinterDerSperre Then
+            Assert.DoesNotContain("frmDemoEndModern", dialoge)
+            Assert.True(offen)
+            Assert.NotEqual(gespeichert.ID, naechste.ID)
+            Assert.Equal(PT.Forderungsänderung, naechste.PostingType)
+            Assert.Equal(250D, naechste.Amount)
+            Assert.Equal("", naechste.Text)
+        Else
+            Assert.Equal({"frmDemoEndModern"}, dialoge)
+            Assert.False(offen)
+        End If
+    End Sub
+
+    ' Buchungen > Buchung duplizieren on the claim: the copy is saved with an id of its own;
+    ' Buchung löschen on the copy, answered Yes, leaves the first two postings.
+    <Fact>
+    Public Sub Duplizieren_EigeneId_Loeschen()
+        Dim ids As List(Of String) = Nothing, nachDuplizieren As List(Of JournalPosting) = Nothing, frage As String = ""
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   Dim claim = doc.Journal.GetAllListEntries.First
+                   ids = doc.Journal.GetAllListEntries.Select(Function(p) p.ID).ToList
+                   Focus(main, claim)
+                   main.MenuBuchungDuplizierenToolStripMenuItem.PerformClick()
+                   JournalEditor(main).btnOK.PerformClick()
+                   nachDuplizieren = doc.Journal.GetAllListEntries.ToList
+                   Focus(main, nachDuplizieren.Single(Function(p) Not ids.Contains(p.ID)))
+                   main.MenuBuchungLöschenToolStripMenuItem.PerformClick()
+                   Assert.Equal(ids, doc.Journal.GetAllListEntries.Select(Function(p) p.ID).ToList)
+               End Sub,
+               Sub(f)
+                   frage = MessageText(f)
+                   Click(f, "Yes")
+               End Sub)
+        Assert.Equal(3, nachDuplizieren.Count)
+        Dim kopie = nachDuplizieren.Single(Function(p) Not ids.Contains(p.ID))
+        Assert.Equal(PT.Forderungsänderung, kopie.PostingType)
+        Assert.Equal(1000D, kopie.Amount)
+        Assert.Contains("löschen wollen?", frage)
+    End Sub
+
+    ' Buchung als automatische Buchung anlegen on a payment of 50 EUR (01.04.2024): monthly from its
+    ' date. The instalment calculator then splits the open 1.008,47 EUR (1.050 + 8,47 interest to
+    ' 01.04. - 50) into 12 rates of 85 EUR (rounded up): 11 monthly ones and a last one of 73,47.
+    <Fact>
+    Public Sub AutomatischeBuchung_UndRatenplan()
+        Dim regel As List(Of RegularPosting) = Nothing
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   Dim z = PostingFactory.CreateAndAddJournalPosting(doc, #4/1/2024#, PT.Zahlung, 50D, 0D, Mode.None, "Rate")
+                   App.FaApplication.DocOpened(doc)
+                   Focus(main, z)
+                   main.MenuBuchungInRegelmäßigeBuchungenÜberehmenToolStripMenuItem.PerformClick()
+                   Click(AllControls(main.UcViewRegularPostings1).OfType(Of ucEditRegularPosting).Single(Function(c) c.Visible), "OK")
+                   main.UcViewRegularPostings1.btnCalcAmortization.PerformClick()
+                   regel = doc.RegularPostings.GetAllListEntries.ToList
+               End Sub,
+               Sub(f) If TypeOf f Is dxRateBerechnen Then Click(f, "Als automatische Buchungen übernehmen"))
+        Assert.Equal(3, regel.Count)
+        Assert.Equal({"Zahlung", "Zahlung", "Zahlung"}, regel.Select(Function(r) r.PostingType.ToString))
+        Assert.Equal({50D, 85D, 73.47D}, regel.Select(Function(r) r.Amount))
+        Assert.Equal(#4/1/2024#, regel(0).Repitition.NextDate)
+        Assert.Equal({1, 1, 0}, regel.Select(Function(r) r.Repitition.CycleUnits))
+        Assert.Equal(regel(1).Repitition.NextDate.AddMonths(10), regel(1).Repitition.LastDate.Value)
+        Assert.Equal(regel(1).Repitition.NextDate.AddMonths(11), regel(2).Repitition.NextDate)
+    End Sub
+
+    ' Three suggested payments (January to March 2024 of a monthly automatic payment): the one
+    ' marked alone (X) is taken over, the current one deleted, the rest taken over by the menu.
+    <Fact>
+    Public Sub VorliegendeBuchungen_UebernehmenUndLoeschen()
+        Dim schritte As New List(Of String)
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   Dim rp = PostingFactory.CreateEmptyRegularPosting(doc)
+                   rp.PostingType = PT.Zahlung : rp.Amount = 100D : rp.Text = "Rate" : rp.Date = #1/15/2024#
+                   rp.Repitition.NextDate = #1/15/2024# : rp.Repitition.Cycle = DateInterval.Month : rp.Repitition.CycleUnits = 1
+                   rp.Repitition.LastDate = #3/15/2024# : rp.Repitition.Active = True
+                   doc.RegularPostings.Add(rp)
+                   doc.CreateSuggestions(Today)
+                   App.FaApplication.DocOpened(doc)
+                   Dim stand = Sub(name As String) schritte.Add(name & ": " & String.Join(",", doc.Journal.GetAllListEntries.Where(Function(p) p.PostingType = PT.Zahlung).Select(Function(p) Format(p.Date, "MM"))) &
+                                                               " | " & String.Join(",", doc.SuggestedPostings.GetAllListEntries.Select(Function(p) Format(p.Date, "MM"))))
+                   stand("vorher")
+                   main.btnSelectNone.PerformClick()
+                   main.DataGridViewSuggestedPostings.Rows(1).Cells("Übernehmen").Value = True
+                   main.btnImportSuggestions.PerformClick()
+                   stand("X übernommen")
+                   main.DataGridViewSuggestedPostings.CurrentCell = main.DataGridViewSuggestedPostings.Rows(0).Cells("Datum")
+                   main.AktuelleBuchungLöschenToolStripMenuItem.PerformClick()
+                   stand("aktuelle gelöscht")
+                   main.MenuBuchungenVorliegendeBuchungenÜbernehmenToolStripMenuItem.PerformClick()
+                   stand("alle übernommen")
+               End Sub)
+        Assert.Equal({"vorher:  | 01,02,03", "X übernommen: 02 | 01,03", "aktuelle gelöscht: 02 | 03", "alle übernommen: 02,03 | "}, schritte)
+    End Sub
+
+    ' Alle Buchungen löschen asks first: Yes empties the journal, No keeps it.
+    <Theory>
+    <InlineData("Yes", 0)>
+    <InlineData("No", 2)>
+    Public Sub AlleBuchungenLoeschen_NachFrage(antwort As String, bleiben As Integer)
+        Dim anzahl As Integer = -1, frage As String = ""
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   main.AlleBuchungenLöschenToolStripMenuItem.PerformClick()
+                   anzahl = doc.Journal.Count
+               End Sub,
+               Sub(f)
+                   frage = MessageText(f)
+                   Click(f, antwort)
+               End Sub)
+        Assert.Equal(bleiben, anzahl)
+        Assert.Contains("alle 2 Buchungen", frage)
+    End Sub
+
+    ' Buchungen importieren: a file of a claim and a payment in the standard format (comma) and in
+    ' the special one (semicolon) adds both to the journal, after the question whether to save the
+    ' changed statement first (No). The saved import definition goes through the Jet text driver,
+    ' which Mono lacks: an error is shown and nothing is imported.
+    <Theory>
+    <InlineData("CSV", ",", 4)>
+    <InlineData("Kirmes", ";", 4)>
+    <InlineData("Importdefinition", ",", 2)>
+    Public Sub CsvImport_LandetImJournal(menu As String, trenner As String, anzahl As Integer)
+        Dim datei = Path.Combine(_dir, "buchungen.csv")
+        File.WriteAllText(datei, String.Join(vbCrLf, {"Rechnung|Schuldner|Faellig|Betrag|Zins|Art",
+                                                     "R7|Muster GmbH|01.04.2024|""300,00""|5|1",
+                                                     "Z7|Muster GmbH|15.04.2024|-80||"}).Replace("|", trenner))
+        Dim postings As List(Of JournalPosting) = Nothing, fehler As Boolean
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   Select Case menu
+                       Case "CSV" : main.CSVToolStripMenuItem.PerformClick()
+                       Case "Kirmes" : main.CSVFormatspeziellerImportToolStripMenuItem.PerformClick()
+                       Case Else : main.CSVDateiToolStripMenuItem.PerformClick()
+                   End Select
+                   postings = App.Session.ActiveDocument.Journal.GetAllListEntries.ToList
+               End Sub,
+               Sub(f)
+                   Dim namen = AllControls(f).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).ToList
+                   If AllControls(f).OfType(Of Button).Any(Function(b) b.Text.Replace("&", "") = "Open") AndAlso namen.Count > 0 Then
+                       namen(0).Text = datei
+                       Click(f, "Open")
+                   ElseIf MessageText(f).Contains("gespeichert werden?") Then
+                       Click(f, "No")
+                   Else
+                       fehler = MessageText(f).Contains("schema.ini") OrElse AllControls(f).Any(Function(c) If(c.Text, "").Contains("schema.ini"))
+                   End If
+               End Sub)
+        Assert.Equal(anzahl, postings.Count)
+        If anzahl = 4 Then
+            Assert.Equal({#4/1/2024#, #4/15/2024#}, postings.Skip(2).Select(Function(p) p.Date))
+            Assert.Equal({"Forderungsänderung", "Zahlung"}, postings.Skip(2).Select(Function(p) p.PostingType.ToString))
+            Assert.Equal(300D, postings(2).Amount)
+        Else
+            Assert.True(fehler)
+        End If
+    End Sub
+
+    ' Buchungen > Standard-Prozesskosten, value in dispute 10.000 EUR, first instance: lawyer 1,3
+    ' Verfahrensgebühr + 1,0 Terminsgebühr + 20 EUR flat rate + 19 % VAT, court 3,0 fees. Booked
+    ' today the tables of 2025 apply (single fee 652 / 283 EUR); a booking date of 01.01.2024
+    ' takes those of 2021 (614 / 266 EUR).
+    <Theory>
+    <InlineData("", 1808.32, 849)>       ' (847,60 + 652 + 20) x 1,19
+    <InlineData("01.01.2024", 1704.32, 798)>    ' (798,20 + 614 + 20) x 1,19
+    Public Sub Prozesskosten_BuchtGebuehrenNachTabelle(buchungsdatum As String, anwalt As Double, gericht As Double)
+        Dim datum As Date = If(buchungsdatum = "", Today, Date.ParseExact(buchungsdatum, "dd.MM.yyyy", CultureInfo.InvariantCulture))
+        Dim kosten As List(Of JournalPosting) = Nothing
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   main.ProzesskostenErfassenAnwaltsUGerichtsgebührenToolStripMenuItem.PerformClick()
+                   kosten = doc.Journal.GetAllListEntries.Where(Function(p) p.Text <> "Hauptforderung" AndAlso p.Text <> "Mahnkosten").ToList
+               End Sub,
+               Sub(f)
+                   Dim g = TryCast(f, frmGebuehrenErfassen)
+                   If g Is Nothing Then Exit Sub
+                   g.dtpBuchungsDatum.Value = datum
+                   g.txtStreitwert.Text = "10000"
+                   g.btnOK.PerformClick()
+               End Sub)
+        Assert.Equal({CDec(anwalt), CDec(gericht)}, kosten.Select(Function(p) p.Amount))
+        Assert.Equal({datum, datum}, kosten.Select(Function(p) p.Date))
+        Assert.Equal({"unverzinslicheKosten", "unverzinslicheKosten"}, kosten.Select(Function(p) p.PostingType.ToString))
+    End Sub
+
+    ' Automatisierte Änderungen im Journal: a claim changed without booking the journal again
+    ' (1.000 to 2.000 EUR) shows its old and new rest; a booked journal shows no change.
+    <Theory>
+    <InlineData(True, "Restschuld: 1.000,00")>
+    <InlineData(False, "nichts geändert")>
+    Public Sub AutomatisierteAenderungen_ZeigenWasDieNeuberechnungAendert(aendern As Boolean, erwartet As String)
+        Dim meldung As String = "", rest As Decimal
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   If aendern Then doc.Journal.GetAllListEntries.First.Amount = 2000D
+                   main.AutomatisierteÄnderungenToolStripMenuItem.PerformClick()
+                   rest = doc.SumOverall
+               End Sub,
+               Sub(f)
+                   meldung = MessageText(f)
+                   Click(f, "OK")
+               End Sub)
+        Assert.Contains(erwartet, meldung)
+        If aendern Then
+            Assert.Contains("Restschuld: 2.000,00", meldung)
+            Assert.Equal(2050D, rest)
+        End If
+    End Sub
+
+End Class
