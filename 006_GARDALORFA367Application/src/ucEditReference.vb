@@ -169,7 +169,7 @@ Public Class ucEditReference
                 ' CreditAc is one of the groups for which CheckEnabled disables the grid.
                 _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.General
 
-            Case PostingEnums.PostingBaseTypeEnum.Adjustment
+            Case PostingEnums.PostingBaseTypeEnum.Adjustment, PostingEnums.PostingBaseTypeEnum.Reposting
                 _Mode = FaSystem.ReferenceMode.InterestsOnly
                 _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.MainDebitInterest
 

@@ -160,6 +160,30 @@ Public Class PostingJobsTests
         Assert.Equal("100,00", zahlungen)
     End Sub
 
+    ' Buchungen > Neue Buchung > Zinstitulierung, in the editor last used for a payment on the main
+    ' claim: the allocation offers the interest groups, and the titling of the main claim's
+    ' interest is booked.
+    <Fact>
+    Public Sub Zinstitulierung_NachZahlungAufHF_BeziehtSichAufHfZinsen()
+        Dim tit As JournalPosting = Nothing, angeboten As List(Of String) = Nothing
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   main.ZahlungAufHauptforderungToolStripMenuItem.PerformClick()
+                   JournalEditor(main).btnCancel.PerformClick()
+                   main.ZinstitulierungToolStripMenuItem.PerformClick()
+                   Dim ed = JournalEditor(main)
+                   ed.dtpDatum.Value = #3/31/2024#
+                   Dim cbo = ed.UcEditReferences1.UcEditReference1.cboAccountGroup
+                   angeboten = DirectCast(cbo.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Display"))).ToList
+                   cbo.SelectedValue = CInt(Grp.MainDebitInterest)
+                   ed.btnOK.PerformClick()
+                   tit = doc.Journal.GetAllListEntries.SingleOrDefault(Function(p) p.PostingType = PT.Zinstitulierung)
+               End Sub)
+        Assert.Equal({"(auf) HF-Zinsen", "(auf) Kosten-Zinsen"}, angeboten)
+        Assert.NotNull(tit)
+        Assert.Equal(Grp.MainDebitInterest, tit.GetReferenceCluster.GetReferenceGroups(0).Group)
+    End Sub
+
     ' "Weiter" in a new posting: without a licence key the demo check refuses, shows the demo-end
     ' dialog, keeps the saved posting and closes the editor. The code behind the check, called
     ' directly, goes on with a copy of the saved posting under a new id and without text.
