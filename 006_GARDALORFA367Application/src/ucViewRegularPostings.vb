@@ -662,8 +662,8 @@ Public Class ucViewRegularPostings
     End Sub
 
     ''' <summary>
-    ''' Creating due postings is enabled only while the grid has rows. Rebinding in LoadDocument
-    ''' raises RowsAdded and RowsRemoved, which keeps this current.
+    ''' Creating due postings is enabled only while the grid has rows. LoadDocument and the grid's
+    ''' RowsAdded and RowsRemoved keep this current.
     ''' </summary>
     Private Sub checkEnabled()
         btnCreateSuggestedPostings.Enabled = (DataGridView367.RowCount > 0)
