@@ -1229,7 +1229,9 @@ Public Class Cache
 
             If dr IsNot Nothing Then
                 With itm
-                    Dim FI As New FileInfo(.Fullpath)
+                    ' The row keeps the mark set in the grid, which the record does not hold yet.
+                    If Not IsDBNull(dr("Selected")) Then .Selected = CBool(dr("Selected"))
+                    Dim FI As New FileInfo(GetDateinameFromCR(itm))
                     .FileLastWriteTime = FI.LastWriteTime
                     ' FileInfo.Length throws when the file no longer exists. That exception leaves
                     ' this method with the remaining items still queued.
@@ -1245,7 +1247,7 @@ Public Class Cache
                 ' skipped. The row is added to the table only when it is complete.
                 Dim DR1 As DataRow = dtFiles.NewRow
                 With itm
-                    Dim FI As New FileInfo(.Fullpath)
+                    Dim FI As New FileInfo(GetDateinameFromCR(itm))
                     .FileLastWriteTime = FI.LastWriteTime
                     .FileSize = FI.Length
                     .Speicherdatum = FI.LastWriteTime

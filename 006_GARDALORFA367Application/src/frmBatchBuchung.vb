@@ -80,7 +80,7 @@ Public Class frmBatchBuchung
             ' The type must be set before the interest fields. Changing it runs
             ' UpdateUIBasedOnBuchungsTyp, which re-checks chkVerzinsungWieInFA for Forderung and
             ' the cost types and reloads the editor from the document head.
-            Me.cboBuchungsTyp.SelectedValue = previousData.PostingType
+            Me.cboBuchungsTyp.SelectedValue = CInt(previousData.PostingType)
             If previousData.Amount <> 0 Then
                 Me.txtBetrag.Text = previousData.Amount.ToString("N2")
             End If
@@ -168,7 +168,7 @@ Public Class frmBatchBuchung
             ' next is compared against column 0.
             .DataSource = _allowedPostingTypes.DefaultView
             'set default posting type to Forderung
-            Me.cboBuchungsTyp.SelectedValue = PostingEnums.PostingTypeEnum.Forderungsänderung
+            Me.cboBuchungsTyp.SelectedValue = CInt(PostingEnums.PostingTypeEnum.Forderungsänderung)
         End With
 
         ' Setze Standardwerte und Sichtbarkeit
@@ -235,7 +235,7 @@ Public Class frmBatchBuchung
             Me.txtBezeichnung.Text = _lastText
             ' Errors while restoring the saved type are ignored.
             Try
-                Me.cboBuchungsTyp.SelectedValue = _lastPostingType
+                Me.cboBuchungsTyp.SelectedValue = CInt(_lastPostingType)
             Catch
             End Try
 

@@ -95,7 +95,7 @@ Public Class frmBatchRegularPosting
         ' Must run before the interest block below: changing the type fires SelectedIndexChanged,
         ' and UpdateUIBasedOnBuchungsTyp then rechecks chkVerzinsungWieInFA and reloads the
         ' template interest, which would overwrite values set earlier.
-        cboBuchungsTyp.SelectedValue = previousData.PostingType
+        cboBuchungsTyp.SelectedValue = CInt(previousData.PostingType)
 
         ' Set values and selections
         If previousData.Amount <> 0 Then
@@ -128,7 +128,7 @@ Public Class frmBatchRegularPosting
         ' Same 0 to 100 range as in Load. A CycleUnits value outside it throws
         ' ArgumentOutOfRangeException.
         numTimePeriod.Value = previousData.CycleUnits
-        cboTimeScale.SelectedValue = previousData.Cycle
+        cboTimeScale.SelectedValue = CInt(previousData.Cycle)
         If previousData.LastExecutionDate.HasValue Then
             dtpLastExecution.Checked = True
             dtpLastExecution.Value = CType(previousData.LastExecutionDate.Value, Date)
@@ -190,12 +190,12 @@ Public Class frmBatchRegularPosting
             .DataSource = _allowedPostingTypes.DefaultView
         End With
         ' Zuweisung mit real verfügbaren Typen
-        cboBuchungsTyp.SelectedValue = PostingTypeEnum.Forderungsänderung
+        cboBuchungsTyp.SelectedValue = CInt(PostingTypeEnum.Forderungsänderung)
 
         ' Füllung mit Datum Time Scale 
         Dim dt As New DataTable
-        ' The Value column is typed DateInterval so that SelectedValue compares equal to the
-        ' DateInterval values assigned later.
+        ' The Value column is typed DateInterval; SelectedValue is given the Integer value, which
+        ' matches under Mono (it keeps an enum column's values as Integer) as well as under .NET.
         dt.Columns.Add("Value", GetType(DateInterval))
         dt.Columns.Add("Display", GetType(String))
         ' Hinzufügen der Einträge
@@ -208,7 +208,7 @@ Public Class frmBatchRegularPosting
             .ValueMember = "Value"
             .DisplayMember = "Display"
             .DataSource = dt
-            .SelectedValue = DateInterval.Month
+            .SelectedValue = CInt(DateInterval.Month)
         End With
 
         ' Adjust sizes
@@ -275,7 +275,7 @@ Public Class frmBatchRegularPosting
 
             ' Buchungstyp control aufstellen
             Try
-                cboBuchungsTyp.SelectedValue = _lastPostingType
+                cboBuchungsTyp.SelectedValue = CInt(_lastPostingType)
             Catch
                 ' Type nicht in der Liste vorhanden (manuelle Änderung)
             End Try
@@ -301,7 +301,7 @@ Public Class frmBatchRegularPosting
             ' range throws ArgumentOutOfRangeException, and this line is not inside the Try.
             numTimePeriod.Value = _lastCycleUnits
             Try
-                cboTimeScale.SelectedValue = _lastCycle
+                cboTimeScale.SelectedValue = CInt(_lastCycle)
             Catch
                 ' Type nicht in der Liste vorhanden - bleibt leer
             End Try
