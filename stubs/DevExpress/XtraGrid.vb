@@ -370,6 +370,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property HideSelectionRow As New AppearanceObject
         Public ReadOnly Property SelectedRow As New AppearanceObject
     End Class
+    ''' <summary>Colours the handler sets for one row; the grid paints the row's cells with them.</summary>
+    Public Class RowStyleEventArgs
+        Inherits EventArgs
+        Public Sub New(rowHandle As Integer)
+            Me.RowHandle = rowHandle
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Appearance As New AppearanceObject
+    End Class
     Public Class GridViewPrintAppearances
         Public ReadOnly Property EvenRow As New AppearanceObject
         Public ReadOnly Property OddRow As New AppearanceObject
@@ -424,6 +433,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs)
         Public Event PrintInitialize(sender As Object, e As PrintInitializeEventArgs)
         Public Event BeforePrintRow(sender As Object, e As PrintRowEventArgs)
+        Public Event RowStyle(sender As Object, e As RowStyleEventArgs)
 
         Public Sub New()
             Columns.Added = Sub(c)
@@ -564,6 +574,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
         Friend Sub FormatCell(e As DataGridViewCellFormattingEventArgs)
             Dim dc = Grid.Columns(e.ColumnIndex), c = TryCast(dc.Tag, GridColumn)
+            Dim rs As New RowStyleEventArgs(e.RowIndex)
+            RaiseEvent RowStyle(Me, rs)
+            Style(e.CellStyle, rs.Appearance)
             If c Is Nothing OrElse Not TypeOf dc Is DataGridViewTextBoxColumn OrElse e.Value Is Nothing OrElse IsDBNull(e.Value) Then Return
             If c.DisplayFormat.FormatString.Contains("{") Then
                 e.Value = c.DisplayFormat.Format(e.Value) : e.FormattingApplied = True
