@@ -129,19 +129,28 @@ Public Module Actions
 #Region "Documents"
 
     ''' <summary>
+    ''' The template of the last dunning letter. A run over several files (not SingleAction)
+    ''' asks for it at the first file (askFilename) only; the others take it.
+    ''' </summary>
+    Public Property MahnschreibenVorlage As String = ""
+
+    ''' <summary>
     ''' A dunning letter from a Word template the user picks, stored next to the statement file
     ''' and opened.
     ''' </summary>
     Public Sub MahnschreibenErstellen(session As Session, doc As Document, askFilename As Boolean, posting As PostingData, DoRefresh As Boolean, SingleAction As Boolean)
-        Dim vorlage As String
-        Using dlg As New OpenFileDialog
-            dlg.Title = "Vorlage für das Mahnschreiben auswählen"
-            dlg.Filter = "Word-Dokumente und -Vorlagen (*.doc;*.docx;*.dot;*.dotx)|*.doc;*.docx;*.dot;*.dotx|Alle Dateien (*.*)|*.*"
-            dlg.InitialDirectory = My.Application.DefaultFolder
-            If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
-            vorlage = dlg.FileName
-        End Using
-        Dim mahnung As Documents.Mahnschreiben = doc.Dokumente.Mahnungen.NeueMahnung(vorlage)
+        If askFilename OrElse SingleAction Then
+            MahnschreibenVorlage = ""
+            Using dlg As New OpenFileDialog
+                dlg.Title = "Vorlage für das Mahnschreiben auswählen"
+                dlg.Filter = "Word-Dokumente und -Vorlagen (*.doc;*.docx;*.dot;*.dotx)|*.doc;*.docx;*.dot;*.dotx|Alle Dateien (*.*)|*.*"
+                dlg.InitialDirectory = My.Application.MahnvorlagenFolder
+                If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+                MahnschreibenVorlage = dlg.FileName
+            End Using
+        End If
+        If MahnschreibenVorlage = "" Then Exit Sub
+        Dim mahnung As Documents.Mahnschreiben = doc.Dokumente.Mahnungen.NeueMahnung(MahnschreibenVorlage)
         If mahnung Is Nothing Then Exit Sub
         SaveDoc(session, doc)
         Process.Start(mahnung.Dateiname)

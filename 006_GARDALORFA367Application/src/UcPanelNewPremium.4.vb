@@ -123,7 +123,7 @@ Partial Public Class UcPanelNewPremium
         SendCurrentMailTo(EmpfaengerEnum.Schuldner)
     End Sub
 
-    Private Sub MahnschreibenErstellenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MahnschreibenErstellenToolStripMenuItem.Click
+    Private Sub MahnschreibenErstellenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MahnschreibenErstellenToolStripMenuItem.Click, MahnschreibenErstellenToolStripMenuItem1.Click
         SendMahnschreibenTo(EmpfaengerEnum.Schuldner)
     End Sub
 
@@ -548,7 +548,7 @@ Partial Public Class UcPanelNewPremium
 
     End Sub
 
-    Private Sub ListeNeuAufbauenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListeNeuAufbauenToolStripMenuItem.Click
+    Private Sub ListeNeuAufbauenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListeNeuAufbauenToolStripMenuItem.Click, ListeNeuAufbauenToolStripMenuItem1.Click
         ReCreateCache()
     End Sub
 

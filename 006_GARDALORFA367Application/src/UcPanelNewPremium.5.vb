@@ -22,12 +22,12 @@ Partial Public Class UcPanelNewPremium
         Dim oItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
 
         ' Items whose Tag is missing, not a String, empty or "Standard" do nothing. Any other
-        ' Tag saves the current widths; SaveFMColumns keeps one saved set, not one per view.
+        ' Tag saves the current widths as the view of that letter.
         If Not oItem.Tag Is Nothing AndAlso
         TypeOf oItem.Tag Is String AndAlso
         CType(oItem.Tag, String) <> "" AndAlso
         CType(oItem.Tag, String) <> "Standard" Then
-            SaveFMColumns(False)
+            SaveFMColumns(False, CStr(oItem.Tag))
         End If
     End Sub
 

@@ -514,7 +514,7 @@ Partial Public Class ucPanelNewPremium
     ''' With a cache, the file list is re-read first, down to FM_MaxSubDirs levels. Without one,
     ''' only ShowList runs.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnReload.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnReload.Click, ListeAktualisierenToolStripMenuItem.Click
         If Me._Cache Is Nothing Then
             Me.ShowList()
         Else

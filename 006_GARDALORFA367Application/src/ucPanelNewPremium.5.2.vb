@@ -383,7 +383,7 @@ Partial Public Class ucPanelNewPremium
         DoActionToCurrent(AddressOf Actions.AddPosting, Posting, , False, True)
     End Sub
 
-    Private Sub ShowPrereleaseInfo(Optional Action As Actions.ActionDelegate = Nothing)
+    Private Sub ShowPrereleaseInfo(Optional Action As Actions.ActionDelegate = Nothing, Optional AllMarked As Boolean = False)
 
         ' In the demo licence every guarded function stops here and opens the order form instead.
         If My.Application.License.LicenseVersion = LicenseCheck.LicenseVersionEnum.Demo Then
@@ -396,6 +396,9 @@ Partial Public Class ucPanelNewPremium
 
         If Action Is Nothing Then
             MsgBox("Diese Funktion ist in der Vorabversion leider noch nicht umgesetzt. Bitte verwenden Sie ein Update, sobald dieses verfügbar ist. Dies wird voraussichtlich Ende Februar der Fall sein.")
+        ElseIf AllMarked Then
+            ' The template is asked for the first marked file only.
+            DoActionToAllVisible(Action, Nothing, True, , , True)
         Else
             Dim R As DataRowView = Nothing
 

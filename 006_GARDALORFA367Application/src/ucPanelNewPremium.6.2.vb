@@ -463,9 +463,10 @@ Partial Public Class ucPanelNewPremium
     ''' gives column 0 a width of 120 and column 1 a width of 80. Column 2 keeps its width, and the
     ''' 200 is ignored. Data without any ";" is ignored entirely.
     ''' </summary>
-    Private Sub LoadFMColumns(Optional Standard As Boolean = False)
+    Private Sub LoadFMColumns(Optional Standard As Boolean = False, Optional View As String = "")
         Dim data As String = My.Settings.FMColumns
         If Standard Then data = My.Settings.FMColumnsStandard
+        If View <> "" AndAlso Not FMColumnsViews().TryGetValue(View, data) Then data = ""
         If Not data.Trim = "" AndAlso data.Contains(";") Then
             Dim d() As String = Split(data, ";")
             If Not d Is Nothing AndAlso d.Count > 0 Then
@@ -490,7 +491,7 @@ Partial Public Class ucPanelNewPremium
         SaveAutoWidthSettings()
     End Sub
 
-    Private Sub SaveFMColumns(Optional Standard As Boolean = False)
+    Private Sub SaveFMColumns(Optional Standard As Boolean = False, Optional View As String = "")
         Dim data As String = ""
         ' Every width is followed by ";", so widths 120 and 80 give "120;80;". A single column
         ' still passes the Contains(";") check in LoadFMColumns.
@@ -501,7 +502,11 @@ Partial Public Class ucPanelNewPremium
                 data &= (dxGridViewFiles.Columns.Item(i).Width & ";")
             End If
         Next
-        If Standard Then
+        If View <> "" Then
+            Dim views = FMColumnsViews()
+            views(View) = data
+            My.Settings.FMColumnsViews = String.Join("|", views.Select(Function(v) v.Key & ":" & v.Value))
+        ElseIf Standard Then
             My.Settings.FMColumnsStandard = data
         Else
             My.Settings.FMColumns = data

@@ -254,6 +254,22 @@ Namespace My
         End Property
 
         ''' <summary>
+        ''' The file list's archive and its templates of dunning letters, below the document folder;
+        ''' the file list reads no folder whose name starts with ".".
+        ''' </summary>
+        Public ReadOnly Property ArchiveFolder As String
+            Get
+                Return Folder(DefaultFolder, ".Archiv")
+            End Get
+        End Property
+
+        Public ReadOnly Property MahnvorlagenFolder As String
+            Get
+                Return Folder(DefaultFolder, ".Vorlagen")
+            End Get
+        End Property
+
+        ''' <summary>
         ''' The payment import works in these folders below the document folder.
         ''' </summary>
         Public ReadOnly Property ImportFolder As String

@@ -187,6 +187,34 @@ Namespace My
             End Set
         End Property
 
+        ''' <summary>
+        ''' The column widths of the file list's saved views, e.g. "A:24;70;180;|B:24;0;200;".
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public Property FMColumnsViews() As String
+            Get
+                Return CType(Me("FMColumnsViews"), String)
+            End Get
+            Set
+                Me("FMColumnsViews") = Value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The file list's root folders used last, newest first, separated by "|".
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public Property FM_FolderMRU() As String
+            Get
+                Return CType(Me("FM_FolderMRU"), String)
+            End Get
+            Set
+                Me("FM_FolderMRU") = Value
+            End Set
+        End Property
+
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("True")>  _
