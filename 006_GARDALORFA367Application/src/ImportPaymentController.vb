@@ -206,7 +206,7 @@ Public Class ImportPaymentController
                 Dim emptyScore = QuoteValue("", True)
 
                 ' CSV-Zeile erstellen
-                Dim csvLine As String = $"{QuoteValue(transactionDate.ToString("yyyy-MM-dd"), True)};{empfaengerAuftraggeber};{iban};{verwendungszweck};{betrag};{Empty};{Empty};{emptyScore};{Empty};{emptyScore}"
+                Dim csvLine As String = $"{QuoteValue(transactionDate.ToString("yyyy-MM-dd"), True)};{empfaengerAuftraggeber};{verwendungszweck};{iban};{betrag};{Empty};{Empty};{emptyScore};{Empty};{emptyScore}"
 
                 filteredLines.Add(csvLine)
 
@@ -256,10 +256,10 @@ Public Class ImportPaymentController
             ' Append is False, so the file is replaced. Encoding.UTF8 makes StreamWriter write a
             ' byte-order mark.
             Using writer As New StreamWriter(importPrepareFilename, False, Text.Encoding.UTF8)
-                ' These ten names must stay in the same order as the fields built for each row:
-                ' date, payer, IBAN, purpose, amount, then AutoImport and two file/score pairs
-                ' left empty for later filling.
-                writer.WriteLine($"""Datum"";""Auftraggeber"";""IBAN"";""Verwendungszweck"";""Betrag"";""AutoImport"";""FirstFindFile"";""FirstScore"";""SecondFindFile"";""SecondScore""")
+                ' These ten names must stay in the same order as the fields built for each row and
+                ' read by ImportPaymentMatchFile.LoadFromCsv: date, payer, purpose, IBAN, amount,
+                ' then AutoImport and two file/score pairs left empty for later filling.
+                writer.WriteLine($"""Datum"";""Auftraggeber"";""Verwendungszweck"";""IBAN"";""Betrag"";""AutoImport"";""FirstFindFile"";""FirstScore"";""SecondFindFile"";""SecondScore""")
                 For Each line In filteredLines
                     writer.WriteLine(line)
                 Next
@@ -475,6 +475,41 @@ Public Class ImportPaymentController
         Return definition
     End Function
 
+
+    ''' <summary>
+    ''' Prepares the bank statement (in place), matches its payments to the statements of the file
+    ''' list and books each one matched; returns how many were booked.
+    ''' </summary>
+    Public Shared Function ImportAndBook(filename As String, definition As ImportPaymentDefinition, textTemplate As String) As Integer
+        FetchImport(filename, definition, False)
+        Dim prepared As String = Path.Combine(My.Application.ImportProcessFolder, $"import-{Path.GetFileName(filename)}")
+        Return BookMatches(StartMatchingProcessWithLock(prepared), textTemplate)
+    End Function
+
+    ''' <summary>
+    ''' Books each payment that found its statement (AutoImport) there, with the posting type of the
+    ''' scores and the text of the template ("{ Auftraggeber }", "{ Verwendungszweck }", "{ IBAN }"
+    ''' and the date placeholders filled in); returns how many were booked.
+    ''' </summary>
+    Public Shared Function BookMatches(matchFile As ImportPaymentMatchFile, textTemplate As String) As Integer
+        Dim booked As Integer = 0
+        AddHandler Actions.DocumentSaved, AddressOf Actions.ActionDocumentSaved
+        Try
+            For Each rec As ImportPaymentMatchRecord In matchFile.Records
+                If Not rec.AutoImport.GetValueOrDefault() OrElse rec.Matches Is Nothing OrElse Not rec.Betrag.HasValue OrElse Not rec.Datum.HasValue Then Continue For
+                Dim best = rec.Matches.Where(Function(m) m.Score.HasValue).OrderByDescending(Function(m) m.Score.Value).FirstOrDefault()
+                If best Is Nothing Then Continue For
+                Dim session As DocServer.Session = DocServer.Server.NewSession(False)
+                Dim doc As DocServer.Document = session.Open(If(best.CacheRecord Is Nothing, best.FindFile, FManager.Cache.GetDateinameFromCR(best.CacheRecord)), "", False, False)
+                Dim text As String = Regex.Replace(If(textTemplate, ""), "\{\s*(Auftraggeber|Verwendungszweck|IBAN)\s*\}", Function(m) CStr(CallByName(rec, m.Groups(1).Value, CallType.Get)), RegexOptions.IgnoreCase)
+                Actions.AddPosting(session, doc, False, New PostingData With {.PostingType = matchFile.scores.PostingType, .InterestType = InterestValue.InterestModeEnum.None, .Datum = rec.Datum.Value, .Amount = rec.Betrag.Value, .Text = doc.RenderBuchungstext(text.Trim, rec.Datum.Value)}, False, False)
+                booked += 1
+            Next
+        Finally
+            RemoveHandler Actions.DocumentSaved, AddressOf Actions.ActionDocumentSaved
+        End Try
+        Return booked
+    End Function
 
     ''' <summary>
     ''' Startet den Matching-Ablauf mit File-Locking zum Schutz vor Mehrfachbearbeitung.
