@@ -353,14 +353,6 @@ Namespace DevExpress.XtraEditors
                 _tip = value : ToolTipController.DefaultController.SetToolTip(Me, value)
             End Set
         End Property
-        Public Property IsOn As Boolean
-            Get
-                Return Checked
-            End Get
-            Set(value As Boolean)
-                Checked = value
-            End Set
-        End Property
         Friend Sub ShowState()
             Text = If(Checked, Properties.OnText, Properties.OffText)
         End Sub
