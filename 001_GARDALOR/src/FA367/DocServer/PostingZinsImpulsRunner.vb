@@ -46,7 +46,9 @@ Namespace FA367.DocServer
 
     ''' <summary>
     ''' Interest days divided by a basis: 360 by default, 365 for act_365, and 365 or 366 for
-    ''' act_act depending on the year of EndDate. Example: 90 days at act_365 gives 90/365 ≈ 0.2466.
+    ''' act_act depending on the year of the period's last day (EndDate itself is not counted, so a
+    ''' year's period ending on 1 January takes the basis of that year). Example: 90 days at act_365
+    ''' gives 90/365 ≈ 0.2466.
     ''' </summary>
     Public Function InterestFactor(ByVal PreviousDate As Date, ByVal EndDate As Date) As Double
       Dim Tage As Long
@@ -54,7 +56,7 @@ Namespace FA367.DocServer
       Tage = _doc367.Head.InterestDaysFunction().Invoke(PreviousDate, EndDate)
       If Me._Zinstage = Kopfdaten.Zinsmethode.act_act Then
         Basis = 365
-        If Schaltjahr(EndDate) Then Basis = 366
+        If Schaltjahr(EndDate.AddDays(-1)) Then Basis = 366
       ElseIf Me._Zinstage = Kopfdaten.Zinsmethode.act_365 Then
         Basis = 365
       End If
