@@ -67,12 +67,11 @@ Public Class frmKopfDatenStep4Finale
                 End If
             End If
             txtRegister.Text = .Aktenzeichen
-            ' The object, contract and tenant numbers are only loaded in "FENVODOR" mode.
-            If My.Settings.VX27ID = "FENVODOR" Then
-                txtMieterNummer.Text = .Mieternummer
-                txtFENVODORNr.Text = .FenvodorNr
-                txtVaNr.Text = .VaNr
-            End If
+            ' Loaded in every mode, because SaveData writes them back in every mode; outside
+            ' "FENVODOR" they are only hidden.
+            txtMieterNummer.Text = .Mieternummer
+            txtFENVODORNr.Text = .FenvodorNr
+            txtVaNr.Text = .VaNr
         End With
     End Sub
 

@@ -275,6 +275,9 @@ Partial Public Class frmMain
                txtZinstage.Text = ""
                txtZinssatzHF.Text = ""
                txtZinssatzFestgKosten.Text = ""
+               txtObjekt.Text = ""
+               txtMieternummer.Text = ""
+               txtVertragsnummer.Text = ""
 
            Else
                With head367
@@ -289,6 +292,9 @@ Partial Public Class frmMain
                    txtZinstage.Text = .ZinsMethodeDisplay(False)
                    txtZinssatzHF.Text = .Hauptforderung.InterestRateLongDisplay(False)
                    txtZinssatzFestgKosten.Text = .festgesetzteKosten.InterestRateLongDisplay(False)
+                   txtObjekt.Text = .Objekt
+                   txtMieternummer.Text = .Mieternummer
+                   txtVertragsnummer.Text = .VertragsNummer
 
                    'Aktepfad aus fa367 anzeigen
                    ShowAktePfad()

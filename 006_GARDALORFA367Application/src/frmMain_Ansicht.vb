@@ -1,0 +1,193 @@
+''' <summary>
+''' The Daten menu (creditor, debtors, file data, interest of the main claim and of the costs,
+''' day-count method and interest day).
+''' </summary>
+Partial Public Class frmMain
+
+#Region "Daten: Gläubiger, Schuldner, Akten-Daten"
+
+    ''' <summary>
+    ''' The creditor presets are the creditors the configuration holds under these short names
+    ''' (GläubigerEnum); the menu shows those it has.
+    ''' </summary>
+    Private Function GläubigerPresets() As Dictionary(Of ToolStripMenuItem, String)
+        Return New Dictionary(Of ToolStripMenuItem, String) From {
+            {MenuDatenGläubigerFENVODORToolStripMenuItem, GläubigerEnum.FENVODOR.ToString},
+            {MenuDatenGläubigerBvSToolStripMenuItem, GläubigerEnum.EvraFen.ToString}}
+    End Function
+
+    ''' <summary>
+    ''' The check marks of the Daten menu follow the open statement.
+    ''' </summary>
+    Private Sub MenuDatenToolStripMenuItem_DropDownOpening(sender As Object, e As EventArgs) Handles MenuDatenToolStripMenuItem.DropDownOpening
+        If _session.ActiveDocument Is Nothing Then Exit Sub
+        Dim head As Kopfdaten = _session.ActiveDocument.Head
+        Dim preset As Boolean = False
+        For Each p In GläubigerPresets()
+            p.Key.Visible = Configuration.Adressen.ContainsKey(p.Value)
+            p.Key.Enabled = p.Key.Available
+            p.Key.Checked = p.Key.Available AndAlso head.Gläubiger.Kurzname = p.Value
+            preset = preset Or p.Key.Available
+        Next
+        MenuDatenGläubigerBenutzerdefiniertToolStripMenuItem2.Visible = preset
+        MenuDatenGläubigerBenutzerdefiniertToolStripMenuItem2.Checked = Not (MenuDatenGläubigerFENVODORToolStripMenuItem.Checked Or MenuDatenGläubigerBvSToolStripMenuItem.Checked)
+        ShowVerzinsungChecks()
+        ZinstageActAct365ToolStripMenuItem.Checked = (head.Zinstage = Kopfdaten.Zinsmethode.act_act)
+        Zinstage360ToolStripMenuItem.Checked = (head.Zinstage = Kopfdaten.Zinsmethode.kfm_30_360)
+        ZinstageAct360ToolStripMenuItem.Checked = (head.Zinstage = Kopfdaten.Zinsmethode.act_360)
+        ZinstageAct365ToolStripMenuItem.Checked = (head.Zinstage = Kopfdaten.Zinsmethode.act_365)
+        TagDerFälligkeitToolStripMenuItem.Checked = (head.Verzinsungstag = Configuration.VerzinsungsTag.TagDerFaelligkeit)
+        TagDerZahlungToolStripMenuItem.Checked = (head.Verzinsungstag = Configuration.VerzinsungsTag.TagDerZahlung)
+    End Sub
+
+    ''' <summary>
+    ''' Without presets in the configuration the Gläubiger item edits the creditor in the address
+    ''' form. Its (hidden) sub-menu keeps the menu open, so the menu is closed first.
+    ''' </summary>
+    Private Sub MenuDatenGläubigerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuDatenGläubigerToolStripMenuItem.Click
+        If MenuDatenGläubigerBenutzerdefiniertToolStripMenuItem2.Available Then Exit Sub
+        MenuDatenToolStripMenuItem.HideDropDown()
+        EditAdresse(False)
+    End Sub
+
+    ''' <summary>
+    ''' A preset fills the creditor with the configured creditor of that short name.
+    ''' </summary>
+    Private Sub MenuDatenGläubigerPreset_Click(sender As Object, e As EventArgs) Handles MenuDatenGläubigerFENVODORToolStripMenuItem.Click, MenuDatenGläubigerBvSToolStripMenuItem.Click
+        With _session.ActiveDocument.Head.Gläubiger
+            .LoadFrom(Configuration.GetGläubiger(GläubigerPresets()(DirectCast(sender, ToolStripMenuItem))), "")
+            .RaiseEventChanged()
+        End With
+        displayHeaderData(_session.ActiveDocument.Head)
+    End Sub
+
+    Private Sub MenuDatenGläubigerBenutzerdefiniertToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles MenuDatenGläubigerBenutzerdefiniertToolStripMenuItem2.Click
+        EditAdresse(False)
+    End Sub
+
+    Private Sub MenuDatenSchuldnerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuDatenSchuldnerToolStripMenuItem.Click
+        EditAdresse(True)
+    End Sub
+
+    ''' <summary>
+    ''' The forms of a new statement on the open one: creditor and debtor, then the file data;
+    ''' Übernehmen on the first ends after it, Zurück on the second goes back to the first.
+    ''' </summary>
+    Private Sub DatenImFormularBearbeiten_Click(sender As Object, e As EventArgs) Handles MenuDatenImFormularBearbeitenToolStripMenuItem.Click, KopfdatenImFormularBearbeitenToolStripMenuItem.Click
+        Dim result As DialogResult
+        Do
+            Using frm As New frmWizardLayoutTest(_session)
+                result = frm.ShowDialog(Me)
+                If result = DialogResult.OK OrElse result = DialogResult.Yes Then frm.SaveData()
+            End Using
+            If result <> DialogResult.OK Then Exit Do
+        Loop While EditAktenDaten() = Interfaces.ResultButton.btnPrevious
+        displayHeaderData(_session.ActiveDocument.Head)
+    End Sub
+
+    Private Sub MenuDatenFENVODORDatenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuDatenFENVODORDatenToolStripMenuItem.Click
+        EditAktenDaten()
+        displayHeaderData(_session.ActiveDocument.Head)
+    End Sub
+
+    ''' <summary>
+    ''' The file data (In Sachen, Aktenzeichen, ...) in the wizard's last step, which saves them on
+    ''' OK and on Zurück.
+    ''' </summary>
+    Private Function EditAktenDaten() As Interfaces.ResultButton
+        Using frm As New frmKopfDatenStep4Finale(_session)
+            frm.ShowDialog(Me)
+            Return frm.FormResult
+        End Using
+    End Function
+
+#End Region
+
+#Region "Daten: Verzinsung, Zinsmethode, Verzinsungstag"
+
+    ''' <summary>
+    ''' 5, 8 and 9 points over the base rate are checked as such; any other interest is
+    ''' user-defined.
+    ''' </summary>
+    Private Sub ShowVerzinsungChecks() Handles MenuDatenZinsmethodeToolStripMenuItem.Click, HauptforderungToolStripMenuItem.Click, VerzinslicheKostenToolStripMenuItem.Click
+        If _session.ActiveDocument Is Nothing Then Exit Sub
+        For Each z In New Dictionary(Of InterestValue, ToolStripMenuItem()) From {
+                {_session.ActiveDocument.Head.Hauptforderung, {HFÜberBasiszins5ProzentToolStripMenuItem, HFÜberBasiszins8ProzentToolStripMenuItem, HFÜberBasiszins9ProzentToolStripMenuItem, HFVerzinsungBenutzerdefiniertToolStripMenuItem}},
+                {_session.ActiveDocument.Head.festgesetzteKosten, {FKÜberBasiszins5ProzentToolStripMenuItem, FKÜberBasiszins8ProzentToolStripMenuItem, FKÜberBasiszins9ProzentToolStripMenuItem, FKVerzinsungBenutzerdefiniertToolStripMenuItem}}}
+            Dim ezb As Boolean = (z.Key.InterestType = InterestValue.InterestModeEnum.EZB)
+            z.Value(0).Checked = ezb AndAlso z.Key.InterestRateValue = 5D
+            z.Value(1).Checked = ezb AndAlso z.Key.InterestRateValue = 8D
+            z.Value(2).Checked = ezb AndAlso z.Key.InterestRateValue = 9D
+            z.Value(3).Checked = z.Key.InterestType <> InterestValue.InterestModeEnum.None AndAlso Not (z.Value(0).Checked Or z.Value(1).Checked Or z.Value(2).Checked)
+        Next
+    End Sub
+
+    Private Sub HFÜberBasiszins_Click(sender As Object, e As EventArgs) Handles HFÜberBasiszins5ProzentToolStripMenuItem.Click, HFÜberBasiszins8ProzentToolStripMenuItem.Click, HFÜberBasiszins9ProzentToolStripMenuItem.Click, HFVerzinsungBenutzerdefiniertToolStripMenuItem.Click
+        SetVerzinsung(_session.ActiveDocument.Head.Hauptforderung, Array.IndexOf({HFÜberBasiszins5ProzentToolStripMenuItem, HFÜberBasiszins8ProzentToolStripMenuItem, HFÜberBasiszins9ProzentToolStripMenuItem}, sender),
+                      "Verzinsung Hauptforderung", PostingEnums.PostingTypeEnum.Forderungsänderung)
+    End Sub
+
+    Private Sub FKÜberBasiszins_Click(sender As Object, e As EventArgs) Handles FKÜberBasiszins5ProzentToolStripMenuItem.Click, FKÜberBasiszins8ProzentToolStripMenuItem.Click, FKÜberBasiszins9ProzentToolStripMenuItem.Click, FKVerzinsungBenutzerdefiniertToolStripMenuItem.Click
+        SetVerzinsung(_session.ActiveDocument.Head.festgesetzteKosten, Array.IndexOf({FKÜberBasiszins5ProzentToolStripMenuItem, FKÜberBasiszins8ProzentToolStripMenuItem, FKÜberBasiszins9ProzentToolStripMenuItem}, sender),
+                      "Verzinsung verzinsliche Kosten", PostingEnums.PostingTypeEnum.festgesetzteKosten, PostingEnums.PostingTypeEnum.verzinsteKosten)
+    End Sub
+
+    ''' <summary>
+    ''' The statement's interest of the main claim or of the interest-bearing costs: 5, 8 or 9
+    ''' points over the base rate (index 0 to 2), or, for "Benutzerdefiniert" (-1), what the user
+    ''' sets in the interest form of the posting editor. The postings of those types take it over
+    ''' and the statement is recomputed.
+    ''' </summary>
+    Private Sub SetVerzinsung(zins As JournalPosting, index As Integer, titel As String, ParamArray types() As PostingEnums.PostingTypeEnum)
+        Dim doc As Document = _session.ActiveDocument
+        If index >= 0 Then
+            zins.SetVariableInterestRate({5D, 8D, 9D}(index))
+        Else
+            Using frm As New Form With {.Text = titel, .FormBorderStyle = FormBorderStyle.FixedDialog, .StartPosition = FormStartPosition.CenterParent,
+                                       .MinimizeBox = False, .MaximizeBox = False, .ShowInTaskbar = False, .BackColor = Me.BackColor}
+                Dim uc As New ucEditInterestChange With {.Title = titel, .Location = New Point(6, 6)}
+                Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(uc.Width - 168, uc.Bottom + 6)}
+                Dim cancel As New Button With {.Text = "Abbrechen", .DialogResult = DialogResult.Cancel, .Location = New Point(uc.Width - 84, uc.Bottom + 6)}
+                frm.Controls.AddRange(New Control() {uc, ok, cancel})
+                frm.AcceptButton = ok
+                frm.CancelButton = cancel
+                frm.ClientSize = New Size(uc.Right + 6, ok.Bottom + 6)
+                uc.Initialize(doc, zins)
+                If frm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+                uc.SaveData(zins)
+            End Using
+        End If
+        For Each p As JournalPosting In doc.Journal.GetAllListEntries
+            If types.Contains(p.PostingType) Then p.LoadValue(zins)
+        Next
+        Neuberechnet()
+    End Sub
+
+    Private Sub Zinstage_Click(sender As Object, e As EventArgs) Handles ZinstageActAct365ToolStripMenuItem.Click, Zinstage360ToolStripMenuItem.Click, ZinstageAct360ToolStripMenuItem.Click, ZinstageAct365ToolStripMenuItem.Click
+        Dim methode As Kopfdaten.Zinsmethode = Kopfdaten.Zinsmethode.act_act
+        If sender Is Zinstage360ToolStripMenuItem Then methode = Kopfdaten.Zinsmethode.kfm_30_360
+        If sender Is ZinstageAct360ToolStripMenuItem Then methode = Kopfdaten.Zinsmethode.act_360
+        If sender Is ZinstageAct365ToolStripMenuItem Then methode = Kopfdaten.Zinsmethode.act_365
+        ' The session recalculates the statement when the method changes.
+        _session.ActiveDocument.Head.Zinstage = methode
+        Neuberechnet()
+    End Sub
+
+    Private Sub Verzinsungstag_Click(sender As Object, e As EventArgs) Handles TagDerFälligkeitToolStripMenuItem.Click, TagDerZahlungToolStripMenuItem.Click
+        ' The document resorts and recalculates its journal when the interest day changes.
+        _session.ActiveDocument.Head.Verzinsungstag = If(sender Is TagDerFälligkeitToolStripMenuItem, Configuration.VerzinsungsTag.TagDerFaelligkeit, Configuration.VerzinsungsTag.TagDerZahlung)
+        Neuberechnet()
+    End Sub
+
+    ''' <summary>
+    ''' Recomputes the statement and shows it again in the view the user is in.
+    ''' </summary>
+    Private Sub Neuberechnet()
+        Dim mode As DisplayMode = _DisplayMode
+        Neuberechnen()
+        SetDisplayMode(mode)
+    End Sub
+
+#End Region
+
+End Class
