@@ -245,14 +245,15 @@ Partial Public Class frmMain
                 view = UcViewAccountOverview1
             Case DisplayMode.ExpirationInterestHF, DisplayMode.ExpirationInterestCosts
                 view = UcViewInterestExpiration1
+                UcViewInterestExpiration1.ShowGroup(mode = DisplayMode.ExpirationInterestCosts)
             Case DisplayMode.RegularPostings, DisplayMode.PaymentPlan
                 view = UcViewRegularPostings1
         End Select
         For Each c As Control In SplitContainerMain.Panel1.Controls
             c.Visible = c Is view
         Next
-        SplitContainerAlles.Panel1Collapsed = (mode = DisplayMode.None)
-        SplitContainerMain.Panel2Collapsed = (mode = DisplayMode.None)
+        SplitContainerAlles.Panel1Collapsed = (mode = DisplayMode.None) OrElse _kopfdatenAusgeblendet
+        SplitContainerMain.Panel2Collapsed = (mode = DisplayMode.None) OrElse _infosAusgeblendet
         If mode = DisplayMode.DocumentsView Then ShowInfos(True, True)
         setMenuItemsEnabled()
     End Sub
@@ -262,7 +263,8 @@ Partial Public Class frmMain
     ''' documents. With both False the area is collapsed.
     ''' </summary>
     Friend Sub ShowInfos(ByVal Infos As Boolean, ByVal Documents As Boolean)
-        SplitContainerMain.Panel2Collapsed = Not (Infos Or Documents)
+        _infosAusgeblendet = Not (Infos Or Documents)
+        SplitContainerMain.Panel2Collapsed = _infosAusgeblendet
         If Infos Or Documents Then
             SplitContainerInfoDocuments.Panel1Collapsed = Not Infos
             SplitContainerInfoDocuments.Panel2Collapsed = Not Documents

@@ -1,8 +1,15 @@
 ''' <summary>
 ''' The Daten menu (creditor, debtors, file data, interest of the main claim and of the costs,
-''' day-count method and interest day).
+''' day-count method and interest day), the Ansicht menus and the header's context menu, the close
+''' pictures of header and memo.
 ''' </summary>
 Partial Public Class frmMain
+
+    ''' <summary>
+    ''' What the user hid stays hidden when another view is chosen (SetDisplayMode).
+    ''' </summary>
+    Private _kopfdatenAusgeblendet As Boolean
+    Private _infosAusgeblendet As Boolean
 
 #Region "Daten: Gläubiger, Schuldner, Akten-Daten"
 
@@ -186,6 +193,122 @@ Partial Public Class frmMain
         Dim mode As DisplayMode = _DisplayMode
         Neuberechnen()
         SetDisplayMode(mode)
+    End Sub
+
+#End Region
+
+#Region "Ansicht"
+
+    Private Sub Journal_Click(sender As Object, e As EventArgs) Handles MenuAnsichtJournalToolStripMenuItem.Click, JournalToolStripMenuItem.Click
+        SetAnsicht(DisplayMode.Journal)
+    End Sub
+
+    Private Sub ForderungsKonten_Click(sender As Object, e As EventArgs) Handles MenuAnsichtForderungsKontenToolStripMenuItem.Click, ForderungsUZinskontenZinsverjährungToolStripMenuItem.Click
+        SetAnsicht(DisplayMode.AccountOverview)
+    End Sub
+
+    Private Sub ZinsverjährungHF_Click(sender As Object, e As EventArgs) Handles MenuAnsichtZinsverjährungToolStripMenuItem.Click, ZinsverjährungHFToolStripMenuItem.Click
+        SetAnsicht(DisplayMode.ExpirationInterestHF)
+    End Sub
+
+    Private Sub ZinsverjährungKosten_Click(sender As Object, e As EventArgs) Handles MenuAnsichtZinsverjährungKostenToolStripMenuItem.Click, ZinsverjährungKostenToolStripMenuItem.Click
+        SetAnsicht(DisplayMode.ExpirationInterestCosts)
+    End Sub
+
+    Private Sub AutomatischeBuchungen_Click(sender As Object, e As EventArgs) Handles MenuAnsichtAutomatischeBuchungenToolStripMenuItem.Click, AutomatischeBuchungenZahlungsplanToolStripMenuItem.Click
+        SetAnsicht(DisplayMode.RegularPostings)
+    End Sub
+
+    ''' <summary>
+    ''' A view shows the open statement; without one the start panel stays (as for the other view
+    ''' items below).
+    ''' </summary>
+    Private Sub SetAnsicht(mode As DisplayMode)
+        If _session.ActiveDocument IsNot Nothing Then SetDisplayMode(mode)
+    End Sub
+
+    ''' <summary>
+    ''' The linked documents beside the infos, or hidden again.
+    ''' </summary>
+    Private Sub MenuAnsichtDokumenteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuAnsichtDokumenteToolStripMenuItem.Click
+        If _session.ActiveDocument Is Nothing Then Exit Sub
+        If DokumenteAngezeigt() Then
+            ShowInfos(InfosAngezeigt(), False)
+        Else
+            SetAnsicht(DisplayMode.DocumentsView)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Infos (suggested postings and memo) shown or hidden, from the Ansicht menu and the context
+    ''' menus of journal, header and infos.
+    ''' </summary>
+    Private Sub Infos_Click(sender As Object, e As EventArgs) Handles MenuAnsichtInfosToolStripMenuItem.Click, InfosAnzeigenToolStripMenuItem.Click, InfosVorliegendeBuchungenMemoToolStripMenuItem.Click, InfosToolStripMenuItem.Click
+        If _session.ActiveDocument Is Nothing Then Exit Sub
+        SplitContainerInfos.Panel2Collapsed = False
+        ShowInfos(Not InfosAngezeigt(), DokumenteAngezeigt())
+    End Sub
+
+    Private Function InfosAngezeigt() As Boolean
+        Return Not SplitContainerMain.Panel2Collapsed AndAlso Not SplitContainerInfoDocuments.Panel1Collapsed
+    End Function
+
+    Private Function DokumenteAngezeigt() As Boolean
+        Return Not SplitContainerMain.Panel2Collapsed AndAlso Not SplitContainerInfoDocuments.Panel2Collapsed
+    End Function
+
+    Private Sub KopfdatenAnzeigen_Click(sender As Object, e As EventArgs) Handles MenuAnsichtKopfdatenAnzeigenToolStripMenuItem.Click, KopfdatenAnzeigenToolStripMenuItem.Click, KopfdatenAnzeigenToolStripMenuItem1.Click
+        If _session.ActiveDocument IsNot Nothing Then ShowKopfdaten(SplitContainerAlles.Panel1Collapsed)
+    End Sub
+
+    Private Sub picClose_Click(sender As Object, e As EventArgs) Handles picClose.Click
+        ShowKopfdaten(False)
+    End Sub
+
+    Private Sub ShowKopfdaten(show As Boolean)
+        _kopfdatenAusgeblendet = Not show
+        SplitContainerAlles.Panel1Collapsed = Not show
+    End Sub
+
+    ''' <summary>
+    ''' Closes the memo; without suggested postings beside it the infos go with it.
+    ''' </summary>
+    Private Sub picCloseMemo_Click(sender As Object, e As EventArgs) Handles picCloseMemo.Click
+        If SplitContainerInfos.Panel1Collapsed Then
+            ShowInfos(False, DokumenteAngezeigt())
+        Else
+            SplitContainerInfos.Panel2Collapsed = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Amounts of claims and payments in the journal shown positive, or with their sign.
+    ''' </summary>
+    Private Sub MenuAnsichtPositiveVerrechnungenAnzeigenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuAnsichtPositiveVerrechnungenAnzeigenToolStripMenuItem.Click
+        UcViewJournal1.PositiveVerrechnungen = MenuAnsichtPositiveVerrechnungenAnzeigenToolStripMenuItem.Checked
+        UcViewJournal1.LoadDocument(_session.ActiveDocument)
+    End Sub
+
+    ''' <summary>
+    ''' The check marks of the view menus follow what the window shows.
+    ''' </summary>
+    Private Sub ShowAnsichtChecks() Handles MenuAnsichtToolStripMenuItem.DropDownOpening, AnsichtToolStripMenuItem1.Click, cmsHeader.Opening, cmsJournal.Opening, cmsInfos.Opening
+        Dim view As New Dictionary(Of ToolStripMenuItem, DisplayMode) From {
+            {MenuAnsichtJournalToolStripMenuItem, DisplayMode.Journal}, {JournalToolStripMenuItem, DisplayMode.Journal},
+            {MenuAnsichtForderungsKontenToolStripMenuItem, DisplayMode.AccountOverview}, {ForderungsUZinskontenZinsverjährungToolStripMenuItem, DisplayMode.AccountOverview},
+            {MenuAnsichtZinsverjährungToolStripMenuItem, DisplayMode.ExpirationInterestHF}, {ZinsverjährungHFToolStripMenuItem, DisplayMode.ExpirationInterestHF},
+            {MenuAnsichtZinsverjährungKostenToolStripMenuItem, DisplayMode.ExpirationInterestCosts}, {ZinsverjährungKostenToolStripMenuItem, DisplayMode.ExpirationInterestCosts},
+            {MenuAnsichtAutomatischeBuchungenToolStripMenuItem, DisplayMode.RegularPostings}, {AutomatischeBuchungenZahlungsplanToolStripMenuItem, DisplayMode.RegularPostings}}
+        For Each v In view
+            v.Key.Checked = (v.Value = _DisplayMode) OrElse (v.Value = DisplayMode.Journal AndAlso _DisplayMode = DisplayMode.DocumentsView)
+        Next
+        For Each item In {MenuAnsichtKopfdatenAnzeigenToolStripMenuItem, KopfdatenAnzeigenToolStripMenuItem, KopfdatenAnzeigenToolStripMenuItem1}
+            item.Checked = Not SplitContainerAlles.Panel1Collapsed
+        Next
+        For Each item In {MenuAnsichtInfosToolStripMenuItem, InfosAnzeigenToolStripMenuItem, InfosVorliegendeBuchungenMemoToolStripMenuItem, InfosToolStripMenuItem}
+            item.Checked = InfosAngezeigt()
+        Next
+        MenuAnsichtDokumenteToolStripMenuItem.Checked = DokumenteAngezeigt()
     End Sub
 
 #End Region

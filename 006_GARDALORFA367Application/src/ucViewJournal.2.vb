@@ -14,6 +14,11 @@ Partial Public Class ucViewJournal
     Private WithEvents _EdtBuch As ucEditBuchung
     Private WithEvents _Journal As Journal(Of JournalPosting)
 
+    ''' <summary>
+    ''' Claims and payments, which the journal shows negative, shown positive (Ansicht menu).
+    ''' </summary>
+    Friend PositiveVerrechnungen As Boolean
+
 #End Region
 
     ''' <summary>
@@ -216,7 +221,7 @@ Partial Public Class ucViewJournal
                 DR("Verzinsung") = ""
                 DR("Zinssatz") = ""
             End If
-            DR("ForderungZahlung") = Display.AmountDebitPaymentDisplay(buch, False)
+            DR("ForderungZahlung") = Display.AmountDebitPaymentDisplay(buch, PositiveVerrechnungen)
             DR("Kosten") = Display.BetragKostenDisplay(buch, False)
             DR("Rest") = Display.FormatDec(.RestList.Sum, False, False)
         End With
