@@ -2612,6 +2612,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
+        Me.KeyPreview = True
         Me.Name = "frmMain"
         Me.Text = "Forderungsaufstellung 367 - ..."
         Me.MenuStrip1.ResumeLayout(False)

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The Daten menu (creditor, debtors, file data, interest of the main claim and of the costs,
 ''' day-count method and interest day), the Ansicht menus and the header's context menu, the close
-''' pictures of header and memo.
+''' pictures of header and memo, and the keys and size of the main window.
 ''' </summary>
 Partial Public Class frmMain
 
@@ -309,6 +309,51 @@ Partial Public Class frmMain
             item.Checked = InfosAngezeigt()
         Next
         MenuAnsichtDokumenteToolStripMenuItem.Checked = DokumenteAngezeigt()
+    End Sub
+
+#End Region
+
+#Region "Fenster"
+
+    ''' <summary>
+    ''' The main menus carry shortcut keys (Daten Alt+T, Extras Alt+Z, ...) that a menu strip does
+    ''' not apply to items with a sub-menu: the key opens that menu, once the keys are let go (a
+    ''' menu opened while Alt is held breaks Mono's handling of the released Alt key).
+    ''' </summary>
+    Private Sub frmMain_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        Dim item As ToolStripMenuItem = MenuStrip1.Items.OfType(Of ToolStripMenuItem)().FirstOrDefault(Function(i) i.ShortcutKeys = e.KeyData AndAlso i.HasDropDownItems)
+        If item Is Nothing Then Exit Sub
+        e.SuppressKeyPress = True
+        Dim öffnen As EventHandler = Nothing
+        öffnen = Sub()
+                     If Control.ModifierKeys <> Keys.None Then Exit Sub
+                     RemoveHandler System.Windows.Forms.Application.Idle, öffnen
+                     item.ShowDropDown()
+                 End Sub
+        AddHandler System.Windows.Forms.Application.Idle, öffnen
+    End Sub
+
+    ''' <summary>
+    ''' The height of the lower area (infos, documents) as the user set it with the splitter.
+    ''' </summary>
+    Private Sub SplitContainerMain_SplitterMoved(sender As Object, e As SplitterEventArgs) Handles SplitContainerMain.SplitterMoved
+        If Not _applyingMainLayout Then _splitterObenSplitPosition = SplitContainerMain.Panel2.Height
+    End Sub
+
+    ''' <summary>
+    ''' A window made too small squeezes the lower area; back at a size where it fits, it gets the
+    ''' height the user gave it again. A minimized window is left as it is.
+    ''' </summary>
+    Private Sub frmMain_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+        If Me.WindowState = FormWindowState.Minimized OrElse _splitterObenSplitPosition <= 0 Then Exit Sub
+        With SplitContainerMain
+            Dim distance As Integer = .Height - .SplitterWidth - _splitterObenSplitPosition
+            If Not .Panel2Collapsed AndAlso distance >= .Panel1MinSize AndAlso distance <> .SplitterDistance Then
+                _applyingMainLayout = True
+                .SplitterDistance = distance
+                _applyingMainLayout = False
+            End If
+        End With
     End Sub
 
 #End Region
