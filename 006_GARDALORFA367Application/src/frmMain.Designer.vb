@@ -2611,6 +2611,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
+        Me.KeyPreview = True
         Me.Name = "frmMain"
         Me.Text = "Forderungsaufstellung 367 - ..."
         Me.MenuStrip1.ResumeLayout(False)
