@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft Word's interop assembly (Word is a host program that can't be had here),
 ' written from the project's callers. A document is an in-memory list of cells: text typed through
 ' Selection.TypeText goes into the current cell, wdCell/wdLine moves step from cell to cell, and
-' bookmarks remember a cell. Open reads no file.
+' bookmarks remember a cell, variables hold what Variables.Add stored. Open reads no file.
 Imports System.Collections
 Imports System.Collections.Generic
 
@@ -155,14 +155,24 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Value As String
     End Class
 
-    ''' <summary>Document variables by name. Nothing sets any here (Open reads no file, and no caller
-    ''' adds one), so every name is missing and throws, as Word does for a variable the document lacks.</summary>
+    ''' <summary>Document variables by name, as Add stores them (Open reads no file, so an opened document
+    ''' has none); a missing name throws, as Word does for a variable the document lacks.</summary>
     Public Class Variables
+        Private ReadOnly _list As New Dictionary(Of String, Variable)(Global.System.StringComparer.OrdinalIgnoreCase)
+
         Default Public ReadOnly Property Item(Index As Object) As Variable
             Get
+                Dim v As Variable = Nothing
+                If _list.TryGetValue(CStr(Index), v) Then Return v
                 Throw New Global.System.Runtime.InteropServices.COMException("The requested member of the collection does not exist: " & CStr(Index))
             End Get
         End Property
+
+        Public Function Add(Name As String, Optional Value As Object = Nothing) As Variable
+            Dim v As New Variable With {.Value = CStr(Value)}
+            _list(Name) = v
+            Return v
+        End Function
     End Class
 
 End Namespace
