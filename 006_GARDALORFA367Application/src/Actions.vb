@@ -175,7 +175,7 @@ Public Module Actions
     ''' The print dialog's choices as saved in the settings, for the whole statement as of now;
     ''' what the settings do not hold is taken as the dialog's defaults.
     ''' </summary>
-    Private Function StoredPrintOptions(doc As Document) As PrintPrepareDecorator
+    Friend Function StoredPrintOptions(doc As Document) As PrintPrepareDecorator
         Dim s = My.Settings
         Dim ppd As New PrintPrepareDecorator With {
             .fa367 = doc,

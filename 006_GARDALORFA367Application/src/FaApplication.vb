@@ -128,7 +128,7 @@ Public Class FaApplication
         End With
     End Function
 
-    Private Function Write(filename As String, saveAs As Boolean) As Boolean
+    Friend Function Write(filename As String, saveAs As Boolean) As Boolean
         Dim doc As Document = _Session.ActiveDocument
         Try
             DocServer.Session.XmlWrite(filename, doc)
@@ -149,6 +149,8 @@ Public Class FaApplication
     ''' changes, Cancel (or a failed save) keeps it.
     ''' </summary>
     Private Sub _Session_DocDirtySaveQuestion(Sender As Session, e As DocServer.Session.SessionCheckDirtyEventArgs) Handles _Session.DocDirtySaveQuestion
+        ' A silent command-line run asks nothing: it saves the document at its end.
+        If My.Application.Silent Then Exit Sub
         Select Case MsgBox("Die Forderungsaufstellung wurde geändert. Sollen die Änderungen gespeichert werden?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, My.Application.Info.Title)
             Case MsgBoxResult.Yes
                 e.Cancel = Not FileSave()

@@ -105,32 +105,53 @@ Partial Public Class frmMain
                Console.WriteLine(helpText)
            End If
 
+           RunCommandLine()
+
+           ' End stops the process at once, without Dispose, Finalize or any form closing code.
+           ' Silent runs never reach the message loop.
+           If My.Application.Silent Then
+               End
+           End If
+       End Sub
+
+       ''' <summary>
+       ''' The statement file the command line names is opened first. The batch actions work on
+       ''' it and leave it saved: under the -saveas name, else in its own file when it changed.
+       ''' </summary>
+       Friend Sub RunCommandLine()
+           If My.Application.Action_File <> "" AndAlso My.Application.Session.ActiveDocument Is Nothing Then
+               _application.OpenFile(My.Application.Action_File, FaApplication.openMergeEnum.Open)
+           End If
            ' Batch actions are considered only when a document is already open.
            If My.Application.Session.ActiveDocument IsNot Nothing Then
                If My.Application.Action_Merge Then
                    If My.Application.Action_MergeFile <> "" Then
                        If Not IO.File.Exists(My.Application.Action_MergeFile) Then
+                           Console.WriteLine("Fehler: Die Datei '" & My.Application.Action_MergeFile & "' ist nicht vorhanden.")
+                       Else
+                           _application.OpenFile(My.Application.Action_MergeFile, FaApplication.openMergeEnum.Merge)
                        End If
                    Else
                        Console.WriteLine("Fehler: Der Befehl Merge braucht eine vorhandene Datei als folgenden Parameter, Bsp: qualalia.exe -merge '<dateiname>'")
                    End If
                End If
                If My.Application.Action_Import Then
+                   _session.ImportCSV(My.Application.Action_ImportFile)
                End If
                If My.Application.Action_DoPosting Then
+                   AddPostingLine(My.Application.Action_Posting)
                End If
                If My.Application.Action_SaveAs Then
+                   _application.Write(My.Application.Action_SaveAsFile, True)
+               ElseIf My.Application.Action_Merge Or My.Application.Action_Import Or My.Application.Action_DoPosting Then
+                   _application.FileSave()
                End If
                If My.Application.Action_Export Then
+                   ExportCsv(My.Application.Action_ExportFile)
                End If
                If My.Application.Action_PrintPDF Then
+                   PrintPdf(My.Application.Action_PrintPDFFile)
                End If
-           End If
-
-           ' End stops the process at once, without Dispose, Finalize or any form closing code.
-           ' Silent runs never reach the message loop.
-           If My.Application.Silent Then
-               End
            End If
        End Sub
 

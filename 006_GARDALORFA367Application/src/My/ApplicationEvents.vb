@@ -52,9 +52,10 @@ Namespace My
         ''' <summary>
         ''' exe &lt;file.367&gt; [-merge f][-import f.csv][-posting '…'][-saveas f][-export f.csv]
         ''' [-printpdf f.pdf [/config.ini]], or -h[elp] or /? for the help text. Any of the batch
-        ''' actions makes the run silent; help alone keeps the window.
+        ''' actions makes the run silent; help alone keeps the window. The first other argument is
+        ''' the statement file. Friend: the tests read a command line too.
         ''' </summary>
-        Private Sub ReadCommandLine(args As IList(Of String))
+        Friend Sub ReadCommandLine(args As IList(Of String))
             Dim i As Integer = 0
             While i < args.Count
                 Select Case args(i).ToLower
@@ -65,21 +66,23 @@ Namespace My
                         _Action_MergeFile = NextValue(args, i)
                     Case "-import"
                         _Action_Import = True
-                        NextValue(args, i)
+                        _Action_ImportFile = NextValue(args, i)
                     Case "-posting"
                         _Action_DoPosting = True
-                        NextValue(args, i)
+                        _Action_Posting = NextValue(args, i)
                     Case "-saveas"
                         _Action_SaveAs = True
-                        NextValue(args, i)
+                        _Action_SaveAsFile = NextValue(args, i)
                     Case "-export"
                         _Action_Export = True
-                        NextValue(args, i)
+                        _Action_ExportFile = NextValue(args, i)
                     Case "-printpdf"
                         _Action_PrintPDF = True
-                        NextValue(args, i)
-                        ' An optional /config.ini follows the PDF name.
+                        _Action_PrintPDFFile = NextValue(args, i)
+                        ' An optional /config.ini follows the PDF name; no code reads it.
                         If i + 1 < args.Count AndAlso args(i + 1).StartsWith("/") AndAlso args(i + 1) <> "/?" Then i += 1
+                    Case Else
+                        If _Action_File = "" AndAlso Not args(i).StartsWith("-") Then _Action_File = args(i)
                 End Select
                 i += 1
             End While
@@ -110,10 +113,19 @@ Namespace My
         Public ReadOnly Property Action_Merge As Boolean
         Public ReadOnly Property Action_MergeFile As String = ""
         Public ReadOnly Property Action_Import As Boolean
+        Public ReadOnly Property Action_ImportFile As String = ""
         Public ReadOnly Property Action_DoPosting As Boolean
+        Public ReadOnly Property Action_Posting As String = ""
         Public ReadOnly Property Action_SaveAs As Boolean
+        Public ReadOnly Property Action_SaveAsFile As String = ""
         Public ReadOnly Property Action_Export As Boolean
+        Public ReadOnly Property Action_ExportFile As String = ""
         Public ReadOnly Property Action_PrintPDF As Boolean
+        Public ReadOnly Property Action_PrintPDFFile As String = ""
+        ''' <summary>
+        ''' The statement file the command line names; the batch actions work on it.
+        ''' </summary>
+        Public ReadOnly Property Action_File As String = ""
 
         ''' <summary>
         ''' There is no splash screen form; with one, it is hidden so it cannot cover a dialog.
