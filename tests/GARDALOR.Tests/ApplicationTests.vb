@@ -22,7 +22,7 @@ Public Class ApplicationTests
             Sub(s, e)
                 For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
                     If TypeOf f Is frmLizenz Then DirectCast(f, frmLizenz).cmdOK.PerformClick()
-                    If TypeOf f Is frmMain AndAlso f.Visible AndAlso main Is Nothing Then
+                    If TypeOf f Is frmMain AndAlso f.Visible AndAlso Not f.InvokeRequired AndAlso main Is Nothing Then
                         main = DirectCast(f, frmMain)
                         isMainForm = Global.GARDALOR.FA367.Application.My.MyProject.Application.ApplicationContext.MainForm Is main
                         menu.AddRange(From item As ToolStripItem In main.MainMenuStrip.Items Select item.Text.Replace("&", ""))
