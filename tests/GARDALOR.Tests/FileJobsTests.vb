@@ -11,6 +11,10 @@ Imports PT = GARDALOR.FA367.DocServer.PostingEnums.PostingTypeEnum
 Imports Mode = GARDALOR.FA367.DocServer.InterestValue.InterestModeEnum
 Imports WinApp = System.Windows.Forms.Application
 
+' Forms made on several threads at once crash Mono's GDI+ text layout (pango is not thread-safe),
+' so the test classes run one after the other.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Part 006, the main window's file jobs: frmMain is made on an STA thread of its own (My.Application
 ''' is per thread) and driven through its menu items and the methods its handlers call; the dialogs
