@@ -4,7 +4,8 @@ Imports GARDALOR.EVVONEX.DocServer
 Imports GARDALOR.FA367.Application
 Imports Xunit
 
-' The program's state is shared (settings, the web data, the open forms): test classes run one after another.
+' The program's state is shared (settings, the web data, the open forms) and forms made on several
+' threads at once crash Mono's text layout: test classes run one after another.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -25,7 +26,7 @@ Public Class ApplicationTests
             Sub(s, e)
                 For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
                     If TypeOf f Is frmLizenz Then DirectCast(f, frmLizenz).cmdOK.PerformClick()
-                    If TypeOf f Is frmMain AndAlso f.Visible AndAlso main Is Nothing Then
+                    If TypeOf f Is frmMain AndAlso f.Visible AndAlso Not f.InvokeRequired AndAlso main Is Nothing Then
                         main = DirectCast(f, frmMain)
                         isMainForm = Global.GARDALOR.FA367.Application.My.MyProject.Application.ApplicationContext.MainForm Is main
                         menu.AddRange(From item As ToolStripItem In main.MainMenuStrip.Items Select item.Text.Replace("&", ""))
