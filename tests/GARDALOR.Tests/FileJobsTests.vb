@@ -338,10 +338,10 @@ Public Class FileJobsTests
     <InlineData("ZahlungHF, 01.04.2025, 511.00", PT.ZahlungAufHF, 511, 0, Mode.None, "Zahlung auf Hauptforderung")>
     <InlineData("ZinsänderungHF, 01.04.2025, 9.00%", PT.Zinsänderung, 0, 9, Mode.Fixed, "Zinsänderung")>
     Public Sub Kommandozeile_PostingSaveAsExport(zeile As String, typ As PT, betrag As Double, zins As Double, art As Mode, text As String)
-        Dim f = Statement("a.367"), kopie = Path.Combine(_dir, "b.367"), csv = Path.Combine(_dir, "b.csv")
+        Dim f = Statement("a.367"), kopie = Path.Combine(_dir, "b.367"), csv = Path.Combine(_dir, "b.csv"), pdf = Path.Combine(_dir, "b.pdf")
         Dim args As New List(Of String) From {f, "-posting"}
         args.AddRange(("'" & zeile & "'").Split(" "c))
-        args.AddRange({"-saveas", kopie, "-export", csv})
+        args.AddRange({"-saveas", kopie, "-export", csv, "-printpdf", pdf})
         Dim neu As JournalPosting = Nothing, original As Integer
         OnMain(Sub(main)
                    App.ReadCommandLine(args)
@@ -359,6 +359,8 @@ Public Class FileJobsTests
         Assert.Equal(3, original)
         ' Header and the four saved postings (the fifth line is the temporary interest to today).
         Assert.Equal(5, File.ReadAllLines(csv).Count(Function(l) Not l.Contains("Zinsen bis heute")))
+        ' The PDF of the statement lists the new posting's day.
+        Assert.Contains("01.04.2025", OutputTests.PdfText(pdf))
     End Sub
 
 End Class

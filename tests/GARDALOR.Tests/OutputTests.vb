@@ -97,7 +97,7 @@ Public Class OutputTests
     ''' <summary>
     ''' The text of the PDF with every run of blanks and line breaks as one blank.
     ''' </summary>
-    Private Shared Function PdfText(pdf As String) As String
+    Friend Shared Function PdfText(pdf As String) As String
         Dim start As New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
         Using p As Process = Process.Start(start)
