@@ -102,6 +102,17 @@ Public Class DocServerTests
         Assert.Equal(CDec(zinsen), Balance(doc, Grp.MainDebitInterest))
     End Sub
 
+    ' act/act up to the first of January: 10.000 EUR at 8 % fixed from 01.07.2024, interest to
+    ' 01.01.2025 are the 184 days of the leap year 2024 over 366 (402,186).
+    <Fact>
+    Public Sub ActAct_BisJahresendeMitDemJahrDerZinstage()
+        Dim doc = NewDoc()
+        Post(doc, #7/1/2024#, PT.Forderungsänderung, 10000D, 8D, Mode.Fixed)
+        Post(doc, #1/1/2025#, PT.ZinsenBisHeute, 0D)
+
+        Assert.Equal(402.19D, doc.SumOfInterests())
+    End Sub
+
     ' 1.000 EUR at 10 % and 50 EUR costs on 01.03.2024, payment on 31.03.2024 (30 days: 8,20 EUR
     ' interest). § 367 BGB: costs, then interest, then principal; the rest is an overpayment.
     ' On 10.04.2024 30 EUR costs follow: interest for 10 days on what is open, an overpayment
