@@ -3,7 +3,6 @@ Imports System.Globalization
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports System.Windows.Forms
 Imports GARDALOR.EVVONEX.DocServer
@@ -16,18 +15,10 @@ Imports Mode = GARDALOR.FA367.DocServer.InterestValue.InterestModeEnum
 Imports AppMy = GARDALOR.FA367.Application.My
 
 ''' <summary>
-''' Not run beside other tests: base rates, web data and settings are shared by the whole process.
-''' </summary>
-<CollectionDefinition("Extras", DisableParallelization:=True)>
-Public Class ExtrasCollection
-End Class
-
-''' <summary>
 ''' Part 006, Extras and Hilfe: base rates, the update check against the web API stand-in, the web
 ''' links and the dialogs of the menus and the status line. The main window is frmMain's default
 ''' instance of an STA thread, not shown; a dialog it opens is closed from Application.Idle.
 ''' </summary>
-<Collection("Extras")>
 Public Class ExtrasTests
 
     ' 10.000 EUR at 5 points over the base rate from 15.05.2023, interest to 15.09.2023 (TagDerZahlung:
@@ -119,8 +110,7 @@ Public Class ExtrasTests
         docServer("api_url_videos") = Path.Combine(folder, "videos")
         AppMy.MySettings.Default.BasiszinssaetzeBundesbankURL = Path.Combine(folder, "bundesbank")
         Try
-            Dim dialog As String = Nothing
-            OnSta(Sub() dialog = DialogOpenedBy(DirectCast(ControlOf(item), ToolStripItem)))
+            Dim dialog As String = DialogOpenedBy(item)
             Assert.Null(dialog)
             Dim waited As Integer = 0
             While Not File.Exists(opened) AndAlso waited < 10000
@@ -148,77 +138,24 @@ Public Class ExtrasTests
     <InlineData("ToolStripStatusUpdateSupportDays", "frmOrder")>
     <InlineData("btnTeamviewer", "MessageBoxForm Fernwartung")>
     Public Sub ItemOpensItsDialog(item As String, dialog As String)
-        Dim opened As String = Nothing
-        OnSta(
-            Sub()
-                Dim control As Object = ControlOf(item)
-                If TypeOf control Is Button Then
-                    ' A button of a window not shown takes no PerformClick; its Click is raised as a click would.
-                    opened = DialogOpenedBy(Sub() GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty}))
-                Else
-                    opened = DialogOpenedBy(DirectCast(control, ToolStripItem))
-                End If
-            End Sub)
+        Dim opened As String = DialogOpenedBy(item)
         Assert.Equal(dialog, opened)
     End Sub
 
 #Region "Helpers"
 
     ''' <summary>
-    ''' Runs body on a new STA thread, as the program's own thread is, with a main window of its
-    ''' own; an exception of body is thrown here.
+    ''' Clicks the menu item, status label or button of that name of a main window of a new STA thread
+    ''' and closes the dialog the click opens; its type name (a message box with its title), or Nothing
+    ''' when none opened.
     ''' </summary>
-    Private Shared Sub OnSta(body As Action)
-        Dim failure As ExceptionDispatchInfo = Nothing
-        Dim t As New Thread(
-            Sub()
-                Try
-                    body()
-                Catch ex As Exception
-                    failure = ExceptionDispatchInfo.Capture(ex)
-                Finally
-                    AppMy.MyProject.Forms.frmMain = Nothing
-                End Try
-            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        Assert.True(t.Join(TimeSpan.FromMinutes(2)), "the test did not end")
-        failure?.Throw()
-    End Sub
-
-    Private Shared Function DialogOpenedBy(item As ToolStripItem) As String
-        Return DialogOpenedBy(AddressOf item.PerformClick)
-    End Function
-
-    ''' <summary>
-    ''' Clicks and closes the dialog the click opens; its type name (a message box with its title),
-    ''' or Nothing when none opened.
-    ''' </summary>
-    Private Shared Function DialogOpenedBy(click As Action) As String
+    Private Shared Function DialogOpenedBy(item As String) As String
         Dim opened As String = Nothing
-        Dim hook As EventHandler =
-            Sub(s, e)
-                For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
-                    If f.Modal AndAlso opened Is Nothing Then
-                        opened = f.GetType().Name & If(f.GetType().Name = "MessageBoxForm", " " & f.Text, "")
-                        f.Close()
-                    End If
-                Next
-            End Sub
-        AddHandler System.Windows.Forms.Application.Idle, hook
-        Try
-            click()
-        Finally
-            RemoveHandler System.Windows.Forms.Application.Idle, hook
-        End Try
+        OnSta(Sub() ClickItem(ControlOf(AppMy.MyProject.Forms.frmMain, item)),
+              Sub(f)
+                  If f.Modal AndAlso opened Is Nothing Then opened = f.GetType().Name & If(f.GetType().Name = "MessageBoxForm", " " & f.Text, "")
+              End Sub)
         Return opened
-    End Function
-
-    ''' <summary>
-    ''' The menu item, status label or button of that name of the main window.
-    ''' </summary>
-    Private Shared Function ControlOf(name As String) As Object
-        Return GetType(frmMain).GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(AppMy.MyProject.Forms.frmMain)
     End Function
 
     ''' <summary>

@@ -9,7 +9,6 @@ Imports WdUnits = Microsoft.Office.Interop.Word.WdUnits
 Imports Xunit
 Imports PT = GARDALOR.FA367.DocServer.PostingEnums.PostingTypeEnum
 Imports Mode = GARDALOR.FA367.DocServer.InterestValue.InterestModeEnum
-Imports WinApp = System.Windows.Forms.Application
 
 ''' <summary>
 ''' Part 006, the main window's file jobs: frmMain is made on an STA thread of its own (My.Application
@@ -34,12 +33,6 @@ Public Class FileJobsTests
         Directory.Delete(_dir, True)
     End Sub
 
-    Private Shared ReadOnly Property App As Global.GARDALOR.FA367.Application.My.MyApplication
-        Get
-            Return Global.GARDALOR.FA367.Application.My.MyProject.Application
-        End Get
-    End Property
-
     ''' <summary>A saved statement written by the program's own classes.</summary>
     Private Function Statement(name As String) As String
         Dim doc As Document = Server.NewSession(False).NewActiveDocument()
@@ -63,59 +56,6 @@ Public Class FileJobsTests
     Private Shared Function Saved(doc As Document) As List(Of JournalPosting)
         Return doc.Postings.Where(Function(p) Not p.IsTemporary).ToList()
     End Function
-
-    ''' <summary>
-    ''' Runs job on a new frmMain; answer sees each other visible form while the job waits in a
-    ''' dialog. Without answer, a dialog is unexpected: it is closed and fails the test.
-    ''' </summary>
-    Private Shared Sub OnMain(job As Action(Of frmMain), Optional answer As Action(Of Form) = Nothing)
-        Dim failure As Exception = Nothing
-        Dim unexpected As New List(Of String)
-        Dim hook As EventHandler =
-            Sub(s, e)
-                For Each f As Form In WinApp.OpenForms.Cast(Of Form).ToList()
-                    ' Forms of other tests' threads are theirs.
-                    If Not f.Visible OrElse f.InvokeRequired OrElse TypeOf f Is frmMain Then Continue For
-                    If answer IsNot Nothing Then
-                        answer(f)
-                    Else
-                        unexpected.Add(f.Text)
-                        f.Close()
-                    End If
-                Next
-            End Sub
-        Dim t As New Thread(
-            Sub()
-                Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
-                AddHandler WinApp.Idle, hook
-                Try
-                    Using main As New frmMain()
-                        job(main)
-                    End Using
-                Catch ex As Exception
-                    failure = ex
-                End Try
-                RemoveHandler WinApp.Idle, hook
-            End Sub) With {.IsBackground = True}
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        Assert.True(t.Join(TimeSpan.FromMinutes(2)), "a dialog stayed open")
-        If failure IsNot Nothing Then Throw New Exception("job failed", failure)
-        Assert.Empty(unexpected)
-    End Sub
-
-    ''' <summary>Clicks the button of f whose text is one of names (Mono's message box is English).</summary>
-    Private Shared Sub Click(f As Form, ParamArray names As String())
-        Dim all As New List(Of Control)
-        Dim walk As Action(Of Control) = Sub(c)
-                                             all.Add(c)
-                                             For Each child As Control In c.Controls
-                                                 walk(child)
-                                             Next
-                                         End Sub
-        walk(f)
-        all.OfType(Of Button)().First(Function(b) names.Contains(b.Text.Replace("&", ""))).PerformClick()
-    End Sub
 
     ' Datei > Neue Forderungsaufstellung, creditor and debtor typed into the wizard, Übernehmen.
     <Fact>

@@ -9,14 +9,6 @@ Imports PT = GARDALOR.FA367.DocServer.PostingEnums.PostingTypeEnum
 Imports Mode = GARDALOR.FA367.DocServer.InterestValue.InterestModeEnum
 
 ''' <summary>
-''' The file-list cache is one per process and the settings are the program's own, so these tests
-''' run alone.
-''' </summary>
-<CollectionDefinition("FileList", DisableParallelization:=True)>
-Public Class FileListCollection
-End Class
-
-''' <summary>
 ''' Part 006: the file-list panel of frmMain (Forderungsmanager) on a folder of statements written
 ''' by 001. frmMain shows the panel only behind the Forderungsmanager licence, which no test has:
 ''' the tests call what frmMain.Load calls behind that gate (PanelNewPremium.ShowList) and then use
@@ -24,7 +16,6 @@ End Class
 ''' Statements: A-1 Meier, 1.000 EUR at 10 % from 01.03.2024; A-2 Schulze, the same and 200 EUR
 ''' paid on 31.03.2024; B-3 Lehmann, the same and a monthly rent of 300 EUR due for three months.
 ''' </summary>
-<Collection("FileList")>
 Public Class FileListTests
     Implements IDisposable
 
@@ -94,15 +85,12 @@ Public Class FileListTests
     ''' on an STA thread; body runs once the rows are read.
     ''' </summary>
     Private Sub MitListe(body As Action(Of UcPanelNewPremium))
-        Dim failure As Exception = Nothing
-        Dim t As New Thread(
+        OnSta(
             Sub()
                 ' Mono posts a BackgroundWorker's end to the thread that first made a control in
                 ' this process (an earlier test's); the cache's worker ends on the pool instead.
                 WindowsFormsSynchronizationContext.AutoInstall = False
                 SynchronizationContext.SetSynchronizationContext(New SynchronizationContext())
-                Dim idle As EventHandler = AddressOf Antworten
-                AddHandler System.Windows.Forms.Application.Idle, idle
                 Dim main As frmMain = Nothing
                 Try
                     ' The default instance, as the program runs it: My.Application.FM_Cache is its list's.
@@ -110,30 +98,13 @@ Public Class FileListTests
                     main.Show()
                     main.PanelNewPremium.ShowList()
                     main.SetDisplayMode(frmMain.DisplayMode.None)
-                    Warten(Function() Zeilen(main.PanelNewPremium).Count = 3 AndAlso Zeilen(main.PanelNewPremium).All(Function(r) CStr(r("Gläubiger")) <> ""))
+                    WaitFor(Function() Zeilen(main.PanelNewPremium).Count = 3 AndAlso Zeilen(main.PanelNewPremium).All(Function(r) CStr(r("Gläubiger")) <> ""))
                     body(main.PanelNewPremium)
-                Catch ex As Exception
-                    failure = ex
                 Finally
                     main?.Close()
-                    Global.GARDALOR.FA367.Application.My.MyProject.Forms.frmMain = Nothing
-                    RemoveHandler System.Windows.Forms.Application.Idle, idle
                     WindowsFormsSynchronizationContext.AutoInstall = True
                 End Try
-            End Sub) With {.IsBackground = True}
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        Assert.True(t.Join(TimeSpan.FromMinutes(3)), "the file list did not finish")
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
-    Private Shared Sub Warten(condition As Func(Of Boolean))
-        Dim until = Date.Now.AddSeconds(60)
-        Do Until condition()
-            If Date.Now > until Then Throw New TimeoutException("the file list did not show what was expected")
-            System.Windows.Forms.Application.DoEvents()
-            Thread.Sleep(20)
-        Loop
+            End Sub, AddressOf Antworten)
     End Sub
 
     ''' <summary>The rows the grid shows.</summary>
@@ -149,10 +120,8 @@ Public Class FileListTests
         p.dxGridViewFiles.FocusedRowHandle = Zeilen(p).IndexOf(Zeile(p, az))
     End Sub
 
-    Private Sub Antworten(sender As Object, e As EventArgs)
-        For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
-            If f.Visible AndAlso Not _answered.Contains(f) AndAlso _answers.Any(Function(a) a(f)) Then _answered.Add(f)
-        Next
+    Private Sub Antworten(f As Form)
+        If _answers.Any(Function(a) a(f)) Then _answered.Add(f)
     End Sub
 
     ''' <summary>Message boxes are answered with the first of the buttons named that they have.</summary>
@@ -176,18 +145,14 @@ Public Class FileListTests
     ''' <summary>The open-file dialog gets the file typed into its name box.</summary>
     Private Sub DateiWaehlen(file As String)
         _answers.Add(Function(f)
-                         Dim name = Alle(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                         Dim open = Alle(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+                         Dim name = AllControls(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                         Dim open = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
                          If name Is Nothing OrElse open Is Nothing Then Return False
                          name.Text = file
                          open.PerformClick()
                          Return True
                      End Function)
     End Sub
-
-    Private Shared Function Alle(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Alle(x)))
-    End Function
 
 #End Region
 
@@ -225,7 +190,7 @@ Public Class FileListTests
                 Assert.False(p.Folder_MRU3ToolStripMenuItem.Visible)
 
                 p.Folder_MRU1ToolStripMenuItem.PerformClick()
-                Warten(Function() Zeilen(p).Count = 1 AndAlso CStr(Zeilen(p)(0)("Gläubiger")) = "Neu KG")
+                WaitFor(Function() Zeilen(p).Count = 1 AndAlso CStr(Zeilen(p)(0)("Gläubiger")) = "Neu KG")
 
                 Assert.Equal(other, _settings.DocumentFolder)
                 Assert.Equal({other, _folder}, _settings.FM_FolderMRU.Split("|"c))
@@ -302,11 +267,11 @@ Public Class FileListTests
                 p.dtpSimulationDate.Value = #3/31/2024#
                 p.btnSimulateDate.PerformClick()
                 ' A-2: 1.000 x 10 % x 30/366 up to the payment on 31.03.2024.
-                Warten(Function() Zeile(p, "A-2") IsNot Nothing AndAlso Math.Abs(CDbl(Zeile(p, "A-2")("Zinsen")) - 8.2) < 0.005)
+                WaitFor(Function() Zeile(p, "A-2") IsNot Nothing AndAlso Math.Abs(CDbl(Zeile(p, "A-2")("Zinsen")) - 8.2) < 0.005)
                 Assert.True(zinsen() < live)
 
                 p.toggleSimulateDate.IsOn = False
-                Warten(Function() Zeilen(p).Count = 3 AndAlso Math.Abs(zinsen() - live) < 0.005)
+                WaitFor(Function() Zeilen(p).Count = 3 AndAlso Math.Abs(zinsen() - live) < 0.005)
                 Assert.Null(p.Cache.GetSimulationDate())
             End Sub)
     End Sub
@@ -379,7 +344,7 @@ Public Class FileListTests
                 For Each az In {"A-1", "B-3"}
                     Assert.DoesNotContain(Oeffnen(Datei(az)).Journal.GetAllListEntries(), Function(j) j.PostingType = PT.Zahlung)
                 Next
-                Warten(Function() CDbl(Zeile(p, "A-2")("Restschuld")) < vorher - 99)
+                WaitFor(Function() CDbl(Zeile(p, "A-2")("Restschuld")) < vorher - 99)
             End Sub)
     End Sub
 

@@ -70,19 +70,11 @@ Public Class Hauptfenster
 End Class
 
 ''' <summary>
-''' Mono runs one program's windows at a time: these tests run when no other test runs.
-''' </summary>
-<CollectionDefinition("Hauptfenster", DisableParallelization:=True)>
-Public Class HauptfensterCollection
-End Class
-
-''' <summary>
 ''' Part 006, the main window's Daten and Ansicht menus on a statement the program shows: creditor
 ''' and debtor, interest of claim and costs, day-count method and interest day, the views, header and
 ''' memo, keys and size. Interest figures as in DocServerTests: base rate 1,62 % to 30.06.2023 and
 ''' 3,12 % from 01.07.2023 (paid on 01.07., TagDerZahlung: from 30.06.).
 ''' </summary>
-<Collection("Hauptfenster")>
 Public Class HeaderViewTests
     Implements IClassFixture(Of Hauptfenster)
 
@@ -118,43 +110,12 @@ Public Class HeaderViewTests
     End Function
 
     Private Function Item(name As String) As ToolStripItem
-        Return CType(GetType(frmMain).GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Main), ToolStripItem)
+        Return Feld(Of ToolStripItem)(name)
     End Function
 
     Private Function Feld(Of T)(name As String) As T
-        Return CType(GetType(frmMain).GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Main), T)
+        Return CType(ControlOf(Main, name), T)
     End Function
-
-    ''' <summary>
-    ''' Clicks the item and answers the dialogs it opens (closed from Application.Idle, as a user
-    ''' would close them).
-    ''' </summary>
-    Private Shared Sub MitDialogen(klick As Action, ParamArray antworten() As Func(Of Form, Boolean))
-        Dim offen As New List(Of Form)
-        Dim hook As EventHandler =
-            Sub(s, e)
-                For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
-                    If f.Visible AndAlso f.Modal AndAlso Not offen.Contains(f) Then
-                        For Each a In antworten
-                            If a(f) Then
-                                offen.Add(f)
-                                Exit For
-                            End If
-                        Next
-                    End If
-                Next
-            End Sub
-        AddHandler System.Windows.Forms.Application.Idle, hook
-        Try
-            klick()
-        Finally
-            RemoveHandler System.Windows.Forms.Application.Idle, hook
-        End Try
-    End Sub
-
-    Private Shared Sub Klick(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     ' Job 1: a creditor preset of the configuration fills the creditor and the header.
     <Fact>
@@ -189,13 +150,12 @@ Public Class HeaderViewTests
     Public Sub Adressformular_GespeichertesStehtImKopf(menu As String, kopffeld As String)
         _p.Ui(Sub()
                   Aufstellung()
-                  MitDialogen(Sub() Item(menu).PerformClick(),
-                              Function(f)
-                                  If TypeOf f IsNot frmAdresse Then Return False
-                                  DirectCast(f, frmAdresse).txtName.Text = "Neuer Name"
-                                  DirectCast(f, frmAdresse).btnOK.PerformClick()
-                                  Return True
-                              End Function)
+                  Answering(Sub() Item(menu).PerformClick(),
+                            Sub(f)
+                                If TypeOf f IsNot frmAdresse Then Return
+                                DirectCast(f, frmAdresse).txtName.Text = "Neuer Name"
+                                DirectCast(f, frmAdresse).btnOK.PerformClick()
+                            End Sub)
                   Assert.Equal("Neuer Name", Feld(Of TextBox)(kopffeld).Text)
               End Sub)
     End Sub
@@ -206,19 +166,16 @@ Public Class HeaderViewTests
     Public Sub DatenImFormular_GlaeubigerUndAktenzeichen()
         _p.Ui(Sub()
                   Dim doc = Aufstellung()
-                  MitDialogen(Sub() Item("KopfdatenImFormularBearbeitenToolStripMenuItem").PerformClick(),
-                              Function(f)
-                                  If TypeOf f IsNot frmWizardLayoutTest Then Return False
-                                  DirectCast(f, frmWizardLayoutTest).txtName.Text = "Muster AG"
-                                  DirectCast(f, frmWizardLayoutTest).btnNext.PerformClick()
-                                  Return True
-                              End Function,
-                              Function(f)
-                                  If TypeOf f IsNot frmKopfDatenStep4Finale Then Return False
-                                  DirectCast(f, frmKopfDatenStep4Finale).txtRegister.Text = "12 C 345/26"
-                                  DirectCast(f, frmKopfDatenStep4Finale).btnNext.PerformClick()
-                                  Return True
-                              End Function)
+                  Answering(Sub() Item("KopfdatenImFormularBearbeitenToolStripMenuItem").PerformClick(),
+                            Sub(f)
+                                If TypeOf f Is frmWizardLayoutTest Then
+                                    DirectCast(f, frmWizardLayoutTest).txtName.Text = "Muster AG"
+                                    DirectCast(f, frmWizardLayoutTest).btnNext.PerformClick()
+                                ElseIf TypeOf f Is frmKopfDatenStep4Finale Then
+                                    DirectCast(f, frmKopfDatenStep4Finale).txtRegister.Text = "12 C 345/26"
+                                    DirectCast(f, frmKopfDatenStep4Finale).btnNext.PerformClick()
+                                End If
+                            End Sub)
                   Assert.Equal("Muster AG", doc.Head.Gläubiger.Name)
                   Assert.Equal("12 C 345/26", Feld(Of TextBox)("txtAktenzeichen").Text)
                   Assert.Equal("Muster AG", Feld(Of TextBox)("txtGläubiger").Text)
@@ -254,16 +211,15 @@ Public Class HeaderViewTests
         _p.Ui(Sub()
                   Dim doc = Aufstellung({#5/15/2023#, PT.Forderungsänderung, 10000, 5, Mode.EZB},
                                         {#9/15/2023#, PT.ZinsenBisHeute, 0, 0, Mode.None})
-                  MitDialogen(Sub() Item("HFVerzinsungBenutzerdefiniertToolStripMenuItem").PerformClick(),
-                              Function(f)
-                                  Dim uc = f.Controls.OfType(Of ucEditInterestChange).FirstOrDefault()
-                                  If uc Is Nothing Then Return False
-                                  uc.radZinsenUserDefined.Checked = True
-                                  uc.chkZinsenEZB.Checked = False
-                                  uc.numZinsenPercentage.Value = 4
-                                  DirectCast(f.AcceptButton, Button).PerformClick()
-                                  Return True
-                              End Function)
+                  Answering(Sub() Item("HFVerzinsungBenutzerdefiniertToolStripMenuItem").PerformClick(),
+                            Sub(f)
+                                Dim uc = f.Controls.OfType(Of ucEditInterestChange).FirstOrDefault()
+                                If uc Is Nothing Then Return
+                                uc.radZinsenUserDefined.Checked = True
+                                uc.chkZinsenEZB.Checked = False
+                                uc.numZinsenPercentage.Value = 4
+                                DirectCast(f.AcceptButton, Button).PerformClick()
+                            End Sub)
                   Assert.Equal(134.79D, doc.SumOfInterests())
                   Assert.Equal("4,00", Feld(Of TextBox)("txtZinssatzHF").Text)
               End Sub)
@@ -348,8 +304,8 @@ Public Class HeaderViewTests
     Public Sub Kopfdaten_Infos_PositiveVerrechnungen()
         _p.Ui(Sub()
                   Aufstellung({#5/15/2023#, PT.Forderungsänderung, 10000, 5, Mode.EZB})
-                  Klick(Main.picClose)
-                  Klick(Main.picCloseMemo)
+                  ClickItem(Main.picClose)
+                  ClickItem(Main.picCloseMemo)
                   Item("MenuAnsichtForderungsKontenToolStripMenuItem").PerformClick()
                   Assert.True(Main.SplitContainerAlles.Panel1Collapsed)
                   Assert.True(Main.SplitContainerMain.Panel2Collapsed)

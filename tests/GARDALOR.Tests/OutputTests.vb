@@ -49,32 +49,10 @@ Public Class OutputTests
     End Function
 
     ''' <summary>
-    ''' Runs the steps on an STA thread in German, as the program's forms run; a message box on the
-    ''' way (no default program for a file) is closed as a user closes it.
+    ''' A message box on the way (no default program for a file) is closed as a user closes it.
     ''' </summary>
-    Private Shared Sub OnUiThread(steps As Action)
-        Dim failure As Exception = Nothing
-        Dim closeBoxes As EventHandler =
-            Sub(s, e)
-                For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
-                    If f.GetType().Name = "MessageBoxForm" Then f.Close()
-                Next
-            End Sub
-        Dim t As New Thread(
-            Sub()
-                Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
-                AddHandler System.Windows.Forms.Application.Idle, closeBoxes
-                Try
-                    steps()
-                Catch ex As Exception
-                    failure = ex
-                End Try
-                RemoveHandler System.Windows.Forms.Application.Idle, closeBoxes
-            End Sub) With {.IsBackground = True}
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        Assert.True(t.Join(TimeSpan.FromMinutes(1)), "the steps did not end")
-        If failure IsNot Nothing Then Throw New Exception("failed on the UI thread", failure)
+    Private Shared Sub CloseMessageBox(f As Form)
+        If f.GetType().Name = "MessageBoxForm" Then f.Close()
     End Sub
 
     ''' <summary>
@@ -82,7 +60,7 @@ Public Class OutputTests
     ''' </summary>
     Private Function PrintWithDialog(doc As Document, choose As Action(Of frmPrintPrepare)) As DialogResult
         Dim result As DialogResult
-        OnUiThread(
+        OnSta(
             Sub()
                 Using frm As New frmPrintPrepare(_session, doc)
                     frm.Show()
@@ -90,7 +68,7 @@ Public Class OutputTests
                     frm.btnOK.PerformClick()
                     result = frm.DialogResult
                 End Using
-            End Sub)
+            End Sub, AddressOf CloseMessageBox)
         Return result
     End Function
 
@@ -191,7 +169,7 @@ Public Class OutputTests
         End Using
         Dim shownAgain As New List(Of Object)
         Try
-            OnUiThread(
+            OnSta(
                 Sub()
                     Using frm As New frmPrintPrepare(_session, doc)
                         frm.Show()
@@ -211,7 +189,7 @@ Public Class OutputTests
                     Using frm As New frmPrintPrepare(_session, doc)
                         shownAgain.AddRange({frm.radHochformat.Checked, frm.txtZusatztext.Text, frm.chkUseLogo.Checked, frm.txtLogoFilename.Text, frm.radRechtsUnten.Checked, frm.numBreite.Value})
                     End Using
-                End Sub)
+                End Sub, AddressOf CloseMessageBox)
 
             With Global.GARDALOR.FA367.Application.My.Settings
                 Assert.Equal(logo, .Logo_Filename)
@@ -232,7 +210,7 @@ Public Class OutputTests
         Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         Dim before = Directory.GetFiles(folder, "*_FA367_Mail.eml")
 
-        OnUiThread(AddressOf olMail.CreateEmpfehlung)
+        OnSta(AddressOf olMail.CreateEmpfehlung, AddressOf CloseMessageBox)
 
         Dim eml As String = Directory.GetFiles(folder, "*_FA367_Mail.eml").Except(before).Single()
         Try
@@ -262,7 +240,7 @@ Public Class OutputTests
         Dim offered As New List(Of String)
         Dim subject As String = Nothing, body As String = Nothing
         Try
-            OnUiThread(
+            OnSta(
                 Sub()
                     Using editor As New frmCreateEditMailTemplate(EmailTemplates.ReceipientType.Schuldner)
                         editor.Show()
@@ -282,7 +260,7 @@ Public Class OutputTests
                         subject = choice.lblSubject.Text
                         body = choice.txtBody.Text
                     End Using
-                End Sub)
+                End Sub, AddressOf CloseMessageBox)
         Finally
             settings.DocumentFolder = documentFolder
         End Try

@@ -1,7 +1,6 @@
 Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
-Imports System.Threading
 Imports System.Windows.Forms
 Imports GARDALOR.EVVONEX.DocServer
 Imports GARDALOR.FA367.Application
@@ -10,15 +9,6 @@ Imports Xunit
 Imports PT = GARDALOR.FA367.DocServer.PostingEnums.PostingTypeEnum
 Imports Mode = GARDALOR.FA367.DocServer.InterestValue.InterestModeEnum
 Imports Grp = GARDALOR.EVVONEX.DocServer.AccountGroup.AccountGroupEnum
-Imports WinApp = System.Windows.Forms.Application
-
-''' <summary>
-''' Not run beside other tests: each test runs a main window with its dialogs, and the forms of all
-''' threads share one list of open forms.
-''' </summary>
-<CollectionDefinition("PostingJobs", DisableParallelization:=True)>
-Public Class PostingJobsCollection
-End Class
 
 ''' <summary>
 ''' Part 006, the posting jobs of the main window: frmMain is made and shown on an STA thread of its
@@ -28,7 +18,6 @@ End Class
 ''' and 50 EUR costs of the same day; 30 days to 31.03.2024 give 8,20 EUR interest (1.000 x 10 % x
 ''' 30/366), 31 days to 01.04.2024 give 8,47 EUR.
 ''' </summary>
-<Collection("PostingJobs")>
 Public Class PostingJobsTests
     Implements IDisposable
 
@@ -42,49 +31,6 @@ Public Class PostingJobsTests
         Directory.Delete(_dir, True)
     End Sub
 
-    Private Shared ReadOnly Property App As Global.GARDALOR.FA367.Application.My.MyApplication
-        Get
-            Return Global.GARDALOR.FA367.Application.My.MyProject.Application
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' Runs job on a new, shown frmMain; answer sees each other visible form of the thread (once)
-    ''' while the job waits in a dialog, and a modal form it leaves open is closed.
-    ''' </summary>
-    Private Shared Sub OnMain(job As Action(Of frmMain), Optional answer As Action(Of Form) = Nothing)
-        Dim failure As Exception = Nothing
-        Dim seen As New HashSet(Of Form)
-        Dim hook As EventHandler =
-            Sub(s, e)
-                For Each f As Form In WinApp.OpenForms.Cast(Of Form).ToList()
-                    ' Only forms of this thread: other test classes run their own programs alongside.
-                    If f.Visible AndAlso Not f.InvokeRequired AndAlso Not TypeOf f Is frmMain AndAlso seen.Add(f) Then
-                        If answer IsNot Nothing Then answer(f)
-                        If f.Visible AndAlso f.Modal Then f.Close()
-                    End If
-                Next
-            End Sub
-        Dim t As New Thread(
-            Sub()
-                Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
-                AddHandler WinApp.Idle, hook
-                Try
-                    Using main As New frmMain()
-                        main.Show()
-                        job(main)
-                    End Using
-                Catch ex As Exception
-                    failure = ex
-                End Try
-                RemoveHandler WinApp.Idle, hook
-            End Sub) With {.IsBackground = True}
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        Assert.True(t.Join(TimeSpan.FromMinutes(2)), "a dialog stayed open")
-        If failure IsNot Nothing Then Throw New Exception("job failed", failure)
-    End Sub
-
     ''' <summary>
     ''' A new statement with the claim and the costs, shown as the wizard's Übernehmen shows it.
     ''' </summary>
@@ -95,23 +41,6 @@ Public Class PostingJobsTests
         App.FaApplication.DocOpened(doc)
         Return doc
     End Function
-
-    Private Shared Function AllControls(root As Control) As List(Of Control)
-        Dim all As New List(Of Control)
-        Dim walk As Action(Of Control) = Sub(c)
-                                             all.Add(c)
-                                             For Each child As Control In c.Controls
-                                                 walk(child)
-                                             Next
-                                         End Sub
-        walk(root)
-        Return all
-    End Function
-
-    ''' <summary>Clicks the button of root whose text is one of names (Mono's message box is English).</summary>
-    Private Shared Sub Click(root As Control, ParamArray names As String())
-        AllControls(root).OfType(Of Button)().First(Function(b) b.Visible AndAlso names.Contains(b.Text.Replace("&", "").Trim)).PerformClick()
-    End Sub
 
     ''' <summary>The text a message box shows (Mono keeps it in a field of its form).</summary>
     Private Shared Function MessageText(f As Form) As String
@@ -151,7 +80,7 @@ Public Class PostingJobsTests
                    z = doc.Journal.GetAllListEntries.Single(Function(p) p.PostingType = PT.Zahlung)
                    zeilen = main.UcViewJournal1.DataGridView367.Rows.Count
                    zahlungen = main.UcViewJournal1.txtZahlungen.Text
-               End Sub)
+               End Sub, shown:=True)
         Assert.Equal(100D, z.Amount)
         Assert.Equal(50D, z.ConsumptionList.Value(Grp.Costs).Credit)
         Assert.Equal(8.2D, z.ConsumptionList.Value(Grp.MainDebitInterest).Credit)
@@ -178,7 +107,7 @@ Public Class PostingJobsTests
                    cbo.SelectedValue = CInt(Grp.MainDebitInterest)
                    ed.btnOK.PerformClick()
                    tit = doc.Journal.GetAllListEntries.SingleOrDefault(Function(p) p.PostingType = PT.Zinstitulierung)
-               End Sub)
+               End Sub, shown:=True)
         Assert.Equal({"(auf) HF-Zinsen", "(auf) Kosten-Zinsen"}, angeboten)
         Assert.NotNull(tit)
         Assert.Equal(Grp.MainDebitInterest, tit.GetReferenceCluster.GetReferenceGroups(0).Group)
@@ -214,7 +143,7 @@ Public Class PostingJobsTests
                Sub(f)
                    dialoge.Add(f.GetType.Name)
                    If TypeOf f Is frmDemoEndModern Then f.Close() Else Click(f, "OK")
-               End Sub)
+               End Sub, shown:=True)
         Assert.Equal(250D, gespeichert.Amount)
         Assert.Equal(#4/1/2024#, gespeichert.Date)
         If hinterDerSperre Then
@@ -250,7 +179,7 @@ Public Class PostingJobsTests
                Sub(f)
                    frage = MessageText(f)
                    Click(f, "Yes")
-               End Sub)
+               End Sub, shown:=True)
         Assert.Equal(3, nachDuplizieren.Count)
         Dim kopie = nachDuplizieren.Single(Function(p) Not ids.Contains(p.ID))
         Assert.Equal(PT.Forderungsänderung, kopie.PostingType)
@@ -274,7 +203,9 @@ Public Class PostingJobsTests
                    main.UcViewRegularPostings1.btnCalcAmortization.PerformClick()
                    regel = doc.RegularPostings.GetAllListEntries.ToList
                End Sub,
-               Sub(f) If TypeOf f Is dxRateBerechnen Then Click(f, "Als automatische Buchungen übernehmen"))
+               Sub(f)
+                   If TypeOf f Is dxRateBerechnen Then Click(f, "Als automatische Buchungen übernehmen")
+               End Sub, shown:=True)
         Assert.Equal(3, regel.Count)
         Assert.Equal({"Zahlung", "Zahlung", "Zahlung"}, regel.Select(Function(r) r.PostingType.ToString))
         Assert.Equal({50D, 85D, 73.47D}, regel.Select(Function(r) r.Amount))
@@ -310,7 +241,7 @@ Public Class PostingJobsTests
                    stand("aktuelle gelöscht")
                    main.MenuBuchungenVorliegendeBuchungenÜbernehmenToolStripMenuItem.PerformClick()
                    stand("alle übernommen")
-               End Sub)
+               End Sub, shown:=True)
         Assert.Equal({"vorher:  | 01,02,03", "X übernommen: 02 | 01,03", "aktuelle gelöscht: 02 | 03", "alle übernommen: 02,03 | "}, schritte)
     End Sub
 
@@ -328,7 +259,7 @@ Public Class PostingJobsTests
                Sub(f)
                    frage = MessageText(f)
                    Click(f, antwort)
-               End Sub)
+               End Sub, shown:=True)
         Assert.Equal(bleiben, anzahl)
         Assert.Contains("alle 2 Buchungen", frage)
     End Sub
@@ -366,7 +297,7 @@ Public Class PostingJobsTests
                    Else
                        fehler = MessageText(f).Contains("schema.ini") OrElse AllControls(f).Any(Function(c) If(c.Text, "").Contains("schema.ini"))
                    End If
-               End Sub)
+               End Sub, shown:=True)
         Assert.Equal(anzahl, postings.Count)
         If anzahl = 4 Then
             Assert.Equal({#4/1/2024#, #4/15/2024#}, postings.Skip(2).Select(Function(p) p.Date))
@@ -398,7 +329,7 @@ Public Class PostingJobsTests
                    g.dtpBuchungsDatum.Value = datum
                    g.txtStreitwert.Text = "10000"
                    g.btnOK.PerformClick()
-               End Sub)
+               End Sub, shown:=True)
         Assert.Equal({CDec(anwalt), CDec(gericht)}, kosten.Select(Function(p) p.Amount))
         Assert.Equal({datum, datum}, kosten.Select(Function(p) p.Date))
         Assert.Equal({"unverzinslicheKosten", "unverzinslicheKosten"}, kosten.Select(Function(p) p.PostingType.ToString))
@@ -420,7 +351,7 @@ Public Class PostingJobsTests
                Sub(f)
                    meldung = MessageText(f)
                    Click(f, "OK")
-               End Sub)
+               End Sub, shown:=True)
         Assert.Contains(erwartet, meldung)
         If aendern Then
             Assert.Contains("Restschuld: 2.000,00", meldung)
