@@ -179,9 +179,9 @@ Public Class ucEditReference
                     _Mode = FaSystem.ReferenceMode.AllPlusGeneral
                     _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.General
                 Else
-                    ' Rückzahlung von Kosten: Gutschrift auf Kosten
+                    ' Zahlung auf die Hauptforderung: Gutschrift auf die Hauptforderung
                     _Mode = FaSystem.ReferenceMode.PaymentOnMainDebit
-                    _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.MainDebitInterest
+                    _DefaultValueReferenceGroup = AccountGroup.AccountGroupEnum.MainDebit
                     ' Forcing FirstTime reloads the group list and takes the preselection from the
                     ' posting's saved reference groups on every call in CreditCost mode.
                     FirstTime = True

@@ -89,6 +89,29 @@ Public Class PostingJobsTests
         Assert.Equal("100,00", zahlungen)
     End Sub
 
+    ' Buchungen > Neue Buchung > Zahlung auf Hauptforderung, 100 EUR on 31.03.2024, before a payment
+    ' of 30.04.2024: the allocation offers the main claim and the payment settles it alone; the
+    ' 30 days after it bear interest on the 900 EUR left (900 x 10 % x 30/366 = 7,38).
+    <Fact>
+    Public Sub ZahlungAufHF_MindertHauptforderungUndZinsen()
+        Dim z As JournalPosting = Nothing, spaeter As JournalPosting = Nothing, gruppe As Object = Nothing
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   spaeter = PostingFactory.CreateAndAddJournalPosting(doc, #4/30/2024#, PT.Zahlung, 10D, 0D, Mode.None, "Rate")
+                   main.ZahlungAufHauptforderungToolStripMenuItem.PerformClick()
+                   Dim ed = JournalEditor(main)
+                   gruppe = ed.UcEditReferences1.UcEditReference1.cboAccountGroup.SelectedValue
+                   ed.dtpDatum.Value = #3/31/2024#
+                   ed.txtBetrag.Text = "100"
+                   ed.btnOK.PerformClick()
+                   z = doc.Journal.GetAllListEntries.Single(Function(p) p.PostingType = PT.ZahlungAufHF)
+               End Sub, shown:=True)
+        Assert.Equal(Grp.MainDebit, CType(gruppe, Grp))
+        Assert.Equal(100D, z.ConsumptionList.Value(Grp.MainDebit).Credit)
+        Assert.Equal(0D, z.ConsumptionList.Value(Grp.Costs).Credit)
+        Assert.Equal(7.38D, spaeter.NewInterests.Value(Grp.MainDebitInterest).Debit)
+    End Sub
+
     ' Buchungen > Neue Buchung > Zinstitulierung, in the editor last used for a payment on the main
     ' claim: the allocation offers the interest groups, and the titling of the main claim's
     ' interest is booked.
