@@ -452,6 +452,9 @@ Public Class ucEditReference
             ' Reordering by the user changes DisplayIndex, not Index, so that check still holds.
             With colAttach
                 .Width = 20
+                ' Read-only, so a click does not tick the cell itself (Mono's check box cell ticks
+                ' itself even in an EditProgrammatically grid and writes that back to the row).
+                .ReadOnly = True
                 .DataPropertyName = "Selected" 'Das DataPropertyName wird dazu benutzt, um den entsprechenden Wert aus der Datenquelle auszulesen.
             End With
 
@@ -705,8 +708,8 @@ Public Class ucEditReference
         Dim dr As DataRow
         Dim acc As Account
 
-        ' Column 0 is the tick column. The grid is EditProgrammatically, so the checkbox never
-        ' toggles by itself, and the tick is flipped here on the bound DataRow instead.
+        ' Column 0 is the tick column. It is read-only, so the checkbox never toggles by itself,
+        ' and the tick is flipped here on the bound DataRow instead.
         If e.ColumnIndex = 0 Then
             dr = ActiveDataRow()
 

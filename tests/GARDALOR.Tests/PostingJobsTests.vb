@@ -112,6 +112,46 @@ Public Class PostingJobsTests
         Assert.Equal(7.38D, spaeter.NewInterests.Value(Grp.MainDebitInterest).Debit)
     End Sub
 
+    ' A payment of 100 EUR allocated in its editor to the chosen claim (the claim ticked in the
+    ' allocation grid, clicked as a mouse click raises it, then OK) settles that claim instead of
+    ' the costs; Info on the claim lists the payment, and its button removes the allocation.
+    <Fact>
+    Public Sub Zahlung_AufGewaehlteForderung_InfoListetSie()
+        Dim z As JournalPosting = Nothing, hf As Decimal, gelistet As New List(Of String), danach As Integer = -1
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   Dim claim = doc.Journal.GetAllListEntries.First
+                   main.ZahlungToolStripMenuItem.PerformClick()
+                   Dim ed = JournalEditor(main)
+                   ed.dtpDatum.Value = #3/31/2024#
+                   ed.txtBetrag.Text = "100"
+                   Dim ref = ed.UcEditReferences1.UcEditReference1
+                   ref.cboAccountGroup.SelectedValue = CInt(Grp.MainDebit)
+                   ref.DataGridView1.Focus()
+                   For Each klick In {"OnCellClick", "OnCellContentClick"}
+                       GetType(DataGridView).GetMethod(klick, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ref.DataGridView1, {New DataGridViewCellEventArgs(0, 0)})
+                   Next
+                   ed.btnOK.Focus()
+                   ed.btnOK.PerformClick()
+                   z = doc.Journal.GetAllListEntries.Single(Function(p) p.PostingType = PT.Zahlung)
+                   hf = z.ConsumptionList.Value(Grp.MainDebit).Credit
+                   Focus(main, claim)
+                   main.UcViewJournal1.InfoToolStripMenuItem.PerformClick()
+                   danach = doc.AccountManager.GetExplicitJournalReferencesTo(claim).Count
+               End Sub,
+               Sub(f)
+                   If TypeOf f Is frmBuchungVerrechnung Then
+                       gelistet.AddRange(DirectCast(f, frmBuchungVerrechnung).DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Text").Value)))
+                       Click(f, "Alle ausdrücklichen Verrechnungen löschen")
+                   Else
+                       Click(f, "OK")
+                   End If
+               End Sub, shown:=True)
+        Assert.Equal(100D, hf)
+        Assert.Equal({z.Text}, gelistet)
+        Assert.Equal(0, danach)
+    End Sub
+
     ' Buchungen > Neue Buchung > Zinstitulierung, in the editor last used for a payment on the main
     ' claim: the allocation offers the interest groups, and the titling of the main claim's
     ' interest is booked.
