@@ -754,12 +754,17 @@ Public Class ucEditBuchung
         Dim p2 = btnCalc.Location
         Dim p3 = New System.Drawing.Point
         ' The offsets are relative to the main form's client area and are converted to screen
-        ' coordinates. If the conversion fails, the calculator keeps its default position.
+        ' coordinates. If the conversion fails, or the system has no user32 (not Windows), the
+        ' calculator keeps its default position.
         p3.X = p.X + p2.X + 26
         p3.Y = p.Y + p2.Y + 136
-        If ClientToScreen(My.Forms.frmMain.Handle, p3) Then
-            f.Location = New Point(p3.X, p3.Y)
-        End If
+        Try
+            If ClientToScreen(My.Forms.frmMain.Handle, p3) Then
+                f.Location = New Point(p3.X, p3.Y)
+            End If
+        Catch ex As DllNotFoundException
+        Catch ex As EntryPointNotFoundException
+        End Try
         f.txtNumber.Text = txtBetrag.Text
         f.StartValue = txtBetrag.Text
         f.ShowDialog()
