@@ -232,7 +232,7 @@ Partial Public Class ucViewJournal
     ''' </summary>
     Private Sub displaySums(ByVal Fa As Document)
         If Fa Is Nothing Then
-            For Each t As TextBox In New TextBox() {txtForderungen, txtZahlungen, txtZinsen, txtKosten, txtRestSchuld, txtUeberzahlung, txtErsteBuchung, txtLetzteBuchung}
+            For Each t As TextBox In New TextBox() {txtForderungen, txtZahlungen, txtZinsen, txtTituliert, txtKosten, txtRestSchuld, txtUeberzahlung, txtErsteBuchung, txtLetzteBuchung}
                 t.Text = ""
             Next
             txtUeberzahlung.Visible = False
@@ -244,6 +244,8 @@ Partial Public Class ucViewJournal
         txtForderungen.Text = Format(Fa.SumOfDebits, DocServer.Configuration.FormatBetrag)
         txtZahlungen.Text = Format(Fa.SumOfPayments, DocServer.Configuration.FormatBetrag)
         txtZinsen.Text = Format(Fa.SumOfInterests, DocServer.Configuration.FormatBetrag)
+        ' As the statement's "Davon tituliert": all credits of the accounts less the payments.
+        txtTituliert.Text = Format(Fa.AccountManager.Sum(AccountGroup.AccountGroupEnum.All, False).Credit - Fa.SumOfPayments, DocServer.Configuration.FormatBetrag)
         txtKosten.Text = Format(Fa.SumOfCosts, DocServer.Configuration.FormatBetrag)
         Dim rest As Decimal = Fa.AccountManager.OverallBalanceWithoutOverpay
         txtRestSchuld.Text = Format(rest, DocServer.Configuration.FormatBetrag)
