@@ -368,12 +368,15 @@ Partial Public Class ucViewJournal
     End Sub
 
     ''' <summary>
-    ''' A new posting is added to the journal; an edited one is already changed in place. Either
-    ''' way the document is recalculated and the grid reloaded. A Cancel after "Next" only reloads.
+    ''' A new posting is added to the journal; an edited one is already changed in place and is
+    ''' sorted in by its date. Either way the document is recalculated and the grid reloaded.
     ''' </summary>
     Private Sub _EdtBuch_SavedBuchung(sender As Object, e As ucEditBuchung.EditBuchungEventArg) Handles _EdtBuch.SavedBuchung
         If Not e.Cancel AndAlso e.editMode = Interfaces.EditMode.New Then
             _Session.ActiveDocument.Journal.Add(e.Buchung, PostingEnums.PostingAddFlags.NORMAL)
+        Else
+            ' An edited date may move the posting: it is sorted in as Journal.Add sorts a new one.
+            _Session.ActiveDocument.Journal.Sort()
         End If
         _Session.ActiveDocument.Recalculate()
         LoadDocument(_Session.ActiveDocument)

@@ -152,6 +152,27 @@ Public Class PostingJobsTests
         Assert.Equal(0, danach)
     End Sub
 
+    ' Buchung bearbeiten on the payment of 31.05.2024 (50 EUR), its date moved to 31.03.2024: the
+    ' journal shows it before the payment of 30.04.2024 (100 EUR), each rest booked in that order:
+    ' 1.050 + 8,20 interest - 50 = 1.008,20, then + 8,20 interest - 100 = 916,40.
+    <Fact>
+    Public Sub Bearbeiten_DatumVerschoben_JournalSortiertUndNeuBerechnet()
+        Dim zeilen As List(Of String) = Nothing
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   PostingFactory.CreateAndAddJournalPosting(doc, #4/30/2024#, PT.Zahlung, 100D, 0D, Mode.None, "Rate April")
+                   Dim z = PostingFactory.CreateAndAddJournalPosting(doc, #5/31/2024#, PT.Zahlung, 50D, 0D, Mode.None, "Rate Mai")
+                   App.FaApplication.DocOpened(doc)
+                   Focus(main, z)
+                   main.MenuBuchungBearbeitenToolStripMenuItem.PerformClick()
+                   Dim ed = JournalEditor(main)
+                   ed.dtpDatum.Value = #3/31/2024#
+                   ed.btnOK.PerformClick()
+                   zeilen = main.UcViewJournal1.DataGridView367.Rows.Cast(Of DataGridViewRow).Skip(2).Select(Function(r) CStr(r.Cells("Bezeichnung").Value) & " " & CStr(r.Cells("Rest").Value)).ToList
+               End Sub, shown:=True)
+        Assert.Equal({"Rate Mai 1.008,20", "Rate April 916,40"}, zeilen)
+    End Sub
+
     ' Buchungen > Neue Buchung > Zinstitulierung, in the editor last used for a payment on the main
     ' claim: the allocation offers the interest groups, and the titling of the main claim's
     ' interest is booked.
