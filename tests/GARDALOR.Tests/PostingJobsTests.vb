@@ -89,6 +89,90 @@ Public Class PostingJobsTests
         Assert.Equal("100,00", zahlungen)
     End Sub
 
+    ' Buchungen > Neue Buchung > Zahlung auf Hauptforderung, 100 EUR on 31.03.2024, before a payment
+    ' of 30.04.2024: the allocation offers the main claim and the payment settles it alone; the
+    ' 30 days after it bear interest on the 900 EUR left (900 x 10 % x 30/366 = 7,38).
+    <Fact>
+    Public Sub ZahlungAufHF_MindertHauptforderungUndZinsen()
+        Dim z As JournalPosting = Nothing, spaeter As JournalPosting = Nothing, gruppe As Object = Nothing
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   spaeter = PostingFactory.CreateAndAddJournalPosting(doc, #4/30/2024#, PT.Zahlung, 10D, 0D, Mode.None, "Rate")
+                   main.ZahlungAufHauptforderungToolStripMenuItem.PerformClick()
+                   Dim ed = JournalEditor(main)
+                   gruppe = ed.UcEditReferences1.UcEditReference1.cboAccountGroup.SelectedValue
+                   ed.dtpDatum.Value = #3/31/2024#
+                   ed.txtBetrag.Text = "100"
+                   ed.btnOK.PerformClick()
+                   z = doc.Journal.GetAllListEntries.Single(Function(p) p.PostingType = PT.ZahlungAufHF)
+               End Sub, shown:=True)
+        Assert.Equal(Grp.MainDebit, CType(gruppe, Grp))
+        Assert.Equal(100D, z.ConsumptionList.Value(Grp.MainDebit).Credit)
+        Assert.Equal(0D, z.ConsumptionList.Value(Grp.Costs).Credit)
+        Assert.Equal(7.38D, spaeter.NewInterests.Value(Grp.MainDebitInterest).Debit)
+    End Sub
+
+    ' A payment of 100 EUR allocated in its editor to the chosen claim (the claim ticked in the
+    ' allocation grid, clicked as a mouse click raises it, then OK) settles that claim instead of
+    ' the costs; Info on the claim lists the payment, and its button removes the allocation.
+    <Fact>
+    Public Sub Zahlung_AufGewaehlteForderung_InfoListetSie()
+        Dim z As JournalPosting = Nothing, hf As Decimal, gelistet As New List(Of String), danach As Integer = -1
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   Dim claim = doc.Journal.GetAllListEntries.First
+                   main.ZahlungToolStripMenuItem.PerformClick()
+                   Dim ed = JournalEditor(main)
+                   ed.dtpDatum.Value = #3/31/2024#
+                   ed.txtBetrag.Text = "100"
+                   Dim ref = ed.UcEditReferences1.UcEditReference1
+                   ref.cboAccountGroup.SelectedValue = CInt(Grp.MainDebit)
+                   ref.DataGridView1.Focus()
+                   For Each klick In {"OnCellClick", "OnCellContentClick"}
+                       GetType(DataGridView).GetMethod(klick, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ref.DataGridView1, {New DataGridViewCellEventArgs(0, 0)})
+                   Next
+                   ed.btnOK.Focus()
+                   ed.btnOK.PerformClick()
+                   z = doc.Journal.GetAllListEntries.Single(Function(p) p.PostingType = PT.Zahlung)
+                   hf = z.ConsumptionList.Value(Grp.MainDebit).Credit
+                   Focus(main, claim)
+                   main.UcViewJournal1.InfoToolStripMenuItem.PerformClick()
+                   danach = doc.AccountManager.GetExplicitJournalReferencesTo(claim).Count
+               End Sub,
+               Sub(f)
+                   If TypeOf f Is frmBuchungVerrechnung Then
+                       gelistet.AddRange(DirectCast(f, frmBuchungVerrechnung).DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Text").Value)))
+                       Click(f, "Alle ausdrücklichen Verrechnungen löschen")
+                   Else
+                       Click(f, "OK")
+                   End If
+               End Sub, shown:=True)
+        Assert.Equal(100D, hf)
+        Assert.Equal({z.Text}, gelistet)
+        Assert.Equal(0, danach)
+    End Sub
+
+    ' Buchung bearbeiten on the payment of 31.05.2024 (50 EUR), its date moved to 31.03.2024: the
+    ' journal shows it before the payment of 30.04.2024 (100 EUR), each rest booked in that order:
+    ' 1.050 + 8,20 interest - 50 = 1.008,20, then + 8,20 interest - 100 = 916,40.
+    <Fact>
+    Public Sub Bearbeiten_DatumVerschoben_JournalSortiertUndNeuBerechnet()
+        Dim zeilen As List(Of String) = Nothing
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   PostingFactory.CreateAndAddJournalPosting(doc, #4/30/2024#, PT.Zahlung, 100D, 0D, Mode.None, "Rate April")
+                   Dim z = PostingFactory.CreateAndAddJournalPosting(doc, #5/31/2024#, PT.Zahlung, 50D, 0D, Mode.None, "Rate Mai")
+                   App.FaApplication.DocOpened(doc)
+                   Focus(main, z)
+                   main.MenuBuchungBearbeitenToolStripMenuItem.PerformClick()
+                   Dim ed = JournalEditor(main)
+                   ed.dtpDatum.Value = #3/31/2024#
+                   ed.btnOK.PerformClick()
+                   zeilen = main.UcViewJournal1.DataGridView367.Rows.Cast(Of DataGridViewRow).Skip(2).Select(Function(r) CStr(r.Cells("Bezeichnung").Value) & " " & CStr(r.Cells("Rest").Value)).ToList
+               End Sub, shown:=True)
+        Assert.Equal({"Rate Mai 1.008,20", "Rate April 916,40"}, zeilen)
+    End Sub
+
     ' Buchungen > Neue Buchung > Zinstitulierung, in the editor last used for a payment on the main
     ' claim: the allocation offers the interest groups, and the titling of the main claim's
     ' interest is booked.
