@@ -1357,6 +1357,9 @@ Public Class Cache
             documentToShow = documentOrigin
         Else
             documentToShow = Session.CreateSecondaryDocument(_SimulationDate.Value, documentOrigin)
+            ' The copy gets the temporary "Zinsen bis heute" posting at the simulation date, as an
+            ' open statement has it at today, so its sums hold the interest up to that date.
+            If documentToShow.Journal.Count > 0 Then documentToShow.Journal.Add(New DocServer.JournalPosting(documentToShow, True) With {.Date = _SimulationDate.Value}, DocServer.PostingEnums.PostingAddFlags.NORMAL)
         End If
         With CR
             Try

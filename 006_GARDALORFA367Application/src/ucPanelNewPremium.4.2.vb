@@ -536,9 +536,14 @@ Partial Public Class ucPanelNewPremium
         End If
     End Sub
 
+    ''' <summary>
+    ''' RefreshedList comes on a pool thread, at times before the cache has pushed its new rows: the
+    ''' sums are made on the UI thread, in turn with the DoFilter that shows the new rows, so sums
+    ''' of the rows before do not overwrite theirs.
+    ''' </summary>
     Private Sub _Cache_RefreshedList(sender As Object, e As EventArgs) Handles _Cache.RefreshedList
         Me.SetButtonEnabled()
-        Me.DoSum()
+        If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf DoSum))
     End Sub
 
 #End Region

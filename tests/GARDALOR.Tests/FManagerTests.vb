@@ -133,13 +133,13 @@ Public Class FManagerTests
     End Sub
 
     ' With a simulation date each file is recalculated as it stood that day (postings up to
-    ' then): A-1 1.000 + 50 (no posting after 01.03. carries interest), A-2 1.000 + 8,20 - 200,
+    ' then, interest up to that day): A-1 1.000 + 50 + 8,20, A-2 1.000 + 8,20 - 200,
     ' A-3 1.000 + 20 + 8,20 - 100. Without it the live balances come back.
     <Fact>
     Public Sub Simulationsdatum_RechnetSaldenZumStichtag()
         Dim c = Cache.Create(_folder, True)
         Dim live = Spalte(Of Double)(Rows(c, AddressOf Gelesen), "Restschuld")
-        Dim stichtag = {1050.0, 808.2, 928.2}
+        Dim stichtag = {1058.2, 808.2, 928.2}
 
         c.SetSimulationDate(#3/31/2024#)
         Dim r = Rows(c, Function(x) Spalte(Of Double)(x, "Restschuld").SequenceEqual(stichtag))
