@@ -427,12 +427,14 @@ Partial Public Class ucPanelNewPremium
             ' is deleted.
             If CDbl(R.Item("Restschuld")) <> 0 Then
                 If MsgBox("Sind Sie ganz sicher? Die Forderungsaufstellung enthält Daten und die Restschuld ist nicht getilgt!", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    DeleteFA(CStr(R.Item("Fullpath")))
+                    DeleteFA(Cache.GetDateinameFromDRV(R))
                 End If
             Else
-                DeleteFA(CStr(R.Item("Fullpath")))
+                DeleteFA(Cache.GetDateinameFromDRV(R))
             End If
         End If
+        ' The sums follow the rows left, as after moving a file into the archive.
+        DoSum()
     End Sub
 
 #If False Then ' repeats: DeleteFA to CheckCache are built from UcPanelNewPremium.4.vb
