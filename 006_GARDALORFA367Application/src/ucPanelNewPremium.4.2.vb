@@ -511,16 +511,12 @@ Partial Public Class ucPanelNewPremium
     End Sub
 
     ''' <summary>
-    ''' With a cache, the file list is re-read first, down to FM_MaxSubDirs levels. Without one,
-    ''' only ShowList runs.
+    ''' ShowList re-reads the folder's files (Cache.Create refreshes with ForceLoadFiles) and starts
+    ''' the one calculation that shows them. A refresh started before it would keep the cache's
+    ''' worker busy until this click returns, and Cache.StartWork would drop ShowList's.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnReload.Click, ListeAktualisierenToolStripMenuItem.Click
-        If Me._Cache Is Nothing Then
-            Me.ShowList()
-        Else
-            Me._Cache.RefreshList(My.Settings.FM_MaxSubDirs)
-            Me.ShowList()
-        End If
+        Me.ShowList()
     End Sub
 
     ''' <summary>
