@@ -365,7 +365,14 @@ Partial Public Class ucPanelNewPremium
         ' This acts only on rows that are visible, marked and have pending claims, and only after
         ' the user confirms.
         If MsgBox("Sollen jetzt alle vorliegenden Forderungen aller sichtbaren und markierten Forderungsaufstellungen übernommen werden?", vbOKCancel) = MsgBoxResult.Ok Then
-            DoActionToAllVisible(AddressOf Actions.VorliegendeBuchungenUebernehmen, Posting, True, , True)
+            ' The rows of the saved files are brought up to date, as for all visible files.
+            AddHandler Actions.DocumentSaved, AddressOf ActionDocumentSaved
+            Try
+                DoActionToAllVisible(AddressOf Actions.VorliegendeBuchungenUebernehmen, Posting, True, , True)
+            Finally
+                RemoveHandler Actions.DocumentSaved, AddressOf ActionDocumentSaved
+            End Try
+            DoSum()
         End If
 
     End Sub
@@ -379,8 +386,15 @@ Partial Public Class ucPanelNewPremium
         Posting.Datum = dtpZahlung.Value
         Posting.Text = txtZahlungText.Text
 
-        ' This books only onto the focused row; marking is not required.
-        DoActionToCurrent(AddressOf Actions.AddPosting, Posting, , False, True)
+        ' This books only onto the focused row; marking is not required. The row shows the new
+        ' balance once the file is saved.
+        AddHandler Actions.DocumentSaved, AddressOf ActionDocumentSaved
+        Try
+            DoActionToCurrent(AddressOf Actions.AddPosting, Posting, , False, True)
+        Finally
+            RemoveHandler Actions.DocumentSaved, AddressOf ActionDocumentSaved
+        End Try
+        DoSum()
     End Sub
 
     Private Sub ShowPrereleaseInfo(Optional Action As Actions.ActionDelegate = Nothing, Optional AllMarked As Boolean = False)
