@@ -153,7 +153,11 @@ Public Module Actions
         Dim mahnung As Documents.Mahnschreiben = doc.Dokumente.Mahnungen.NeueMahnung(MahnschreibenVorlage)
         If mahnung Is Nothing Then Exit Sub
         SaveDoc(session, doc)
-        Process.Start(mahnung.Dateiname)
+        Try
+            Process.Start(mahnung.Dateiname)
+        Catch ex As Exception
+            MsgBox("Das Mahnschreiben konnte nicht geöffnet werden: " & vbCrLf & mahnung.Dateiname & vbCrLf & ex.Message)
+        End Try
     End Sub
 
     ''' <summary>

@@ -355,7 +355,11 @@ Partial Public Class ucPanelNewPremium
 
         ' The export is opened right away with the program registered for .xls files.
         dxGridViewFiles.ExportToXls(NewName)
-        Process.Start(NewName)
+        Try
+            Process.Start(NewName)
+        Catch ex As Exception
+            MsgBox("Die exportierte Liste konnte nicht geöffnet werden: " & vbCrLf & NewName & vbCrLf & ex.Message)
+        End Try
 
     End Sub
 

@@ -321,7 +321,11 @@ Partial Public Class ucPanelNewPremium
         ' The export must finish before Process.Start, which opens the file with the default PDF
         ' handler.
         dxGridViewFiles.ExportToPdf(ZielPfadDatei)
-        Process.Start(ZielPfadDatei)
+        Try
+            Process.Start(ZielPfadDatei)
+        Catch ex As Exception
+            MsgBox("Die PDF-Datei der Liste konnte nicht geöffnet werden: " & vbCrLf & ZielPfadDatei & vbCrLf & ex.Message)
+        End Try
 
     End Sub
 
