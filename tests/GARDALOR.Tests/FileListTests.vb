@@ -257,6 +257,21 @@ Public Class FileListTests
             End Sub)
     End Sub
 
+    ' A file whose name has capitals is deleted (the cache keeps the path lower-cased) and leaves
+    ' the list.
+    <Fact>
+    Public Sub Loeschen_EntferntDateiUndZeile()
+        Bestaetigen("Yes")
+        MitListe(
+            Sub(p)
+                Fokus(p, "B-3")
+                p.LöschenToolStripMenuItem.PerformClick()
+
+                Assert.False(File.Exists(Datei("B-3")))
+                Assert.Equal({"A-1", "A-2"}, Zeilen(p).Select(Function(r) CStr(r("Aktenzeichen"))).OrderBy(Function(x) x))
+            End Sub)
+    End Sub
+
     ' Computing up to a date before today gives less interest; switching off restores the balances.
     <Fact>
     Public Sub Simulationsdatum_RechnetBisZumStichtagUndZurueck()
@@ -273,6 +288,34 @@ Public Class FileListTests
                 p.toggleSimulateDate.IsOn = False
                 WaitFor(Function() Zeilen(p).Count = 3 AndAlso Math.Abs(zinsen() - live) < 0.005)
                 Assert.Null(p.Cache.GetSimulationDate())
+            End Sub)
+    End Sub
+
+    ' With no posting after the simulation date, the interest runs up to that date; the sums follow.
+    <Fact>
+    Public Sub Simulationsdatum_ZinsenBisZumStichtag()
+        MitListe(
+            Sub(p)
+                p.dtpSimulationDate.Value = #5/31/2024#
+                p.btnSimulateDate.PerformClick()
+                ' A-1: 1.000 x 10 % x 91/366 from 01.03.2024.
+                WaitFor(Function() Zeile(p, "A-1") IsNot Nothing AndAlso Math.Abs(CDbl(Zeile(p, "A-1")("Restschuld")) - 1024.86) < 0.005)
+                WaitFor(Function() p.txtSummeRestschuld.Text = Format(Zeilen(p).Sum(Function(r) CDbl(r("Restschuld"))), "#,##0.00"))
+            End Sub)
+    End Sub
+
+    ' A quick payment on the focused file shows in its row once the file is saved.
+    <Fact>
+    Public Sub Zahlungseingang_ZeileZeigtNeueRestschuld()
+        MitListe(
+            Sub(p)
+                Dim vorher = CDbl(Zeile(p, "A-1")("Restschuld"))
+                Fokus(p, "A-1")
+                p.txtBoxBetrag.Text = "200,00"
+                p.txtZahlungText.Text = "Zahlung"
+                p.btnZahlungseingangBuchen.PerformClick()
+
+                Assert.Equal(vorher - 200, CDbl(Zeile(p, "A-1")("Restschuld")), 2)
             End Sub)
     End Sub
 
