@@ -355,7 +355,11 @@ Partial Public Class ucPanelNewPremium
 
         ' The export is opened right away with the program registered for .xls files.
         dxGridViewFiles.ExportToXls(NewName)
-        Process.Start(NewName)
+        Try
+            Process.Start(NewName)
+        Catch ex As Exception
+            MsgBox("Die exportierte Liste konnte nicht geöffnet werden: " & vbCrLf & NewName & vbCrLf & ex.Message)
+        End Try
 
     End Sub
 
@@ -365,7 +369,14 @@ Partial Public Class ucPanelNewPremium
         ' This acts only on rows that are visible, marked and have pending claims, and only after
         ' the user confirms.
         If MsgBox("Sollen jetzt alle vorliegenden Forderungen aller sichtbaren und markierten Forderungsaufstellungen übernommen werden?", vbOKCancel) = MsgBoxResult.Ok Then
-            DoActionToAllVisible(AddressOf Actions.VorliegendeBuchungenUebernehmen, Posting, True, , True)
+            ' The rows of the saved files are brought up to date, as for all visible files.
+            AddHandler Actions.DocumentSaved, AddressOf ActionDocumentSaved
+            Try
+                DoActionToAllVisible(AddressOf Actions.VorliegendeBuchungenUebernehmen, Posting, True, , True)
+            Finally
+                RemoveHandler Actions.DocumentSaved, AddressOf ActionDocumentSaved
+            End Try
+            DoSum()
         End If
 
     End Sub
@@ -379,8 +390,15 @@ Partial Public Class ucPanelNewPremium
         Posting.Datum = dtpZahlung.Value
         Posting.Text = txtZahlungText.Text
 
-        ' This books only onto the focused row; marking is not required.
-        DoActionToCurrent(AddressOf Actions.AddPosting, Posting, , False, True)
+        ' This books only onto the focused row; marking is not required. The row shows the new
+        ' balance once the file is saved.
+        AddHandler Actions.DocumentSaved, AddressOf ActionDocumentSaved
+        Try
+            DoActionToCurrent(AddressOf Actions.AddPosting, Posting, , False, True)
+        Finally
+            RemoveHandler Actions.DocumentSaved, AddressOf ActionDocumentSaved
+        End Try
+        DoSum()
     End Sub
 
     Private Sub ShowPrereleaseInfo(Optional Action As Actions.ActionDelegate = Nothing, Optional AllMarked As Boolean = False)
@@ -427,12 +445,14 @@ Partial Public Class ucPanelNewPremium
             ' is deleted.
             If CDbl(R.Item("Restschuld")) <> 0 Then
                 If MsgBox("Sind Sie ganz sicher? Die Forderungsaufstellung enthält Daten und die Restschuld ist nicht getilgt!", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    DeleteFA(CStr(R.Item("Fullpath")))
+                    DeleteFA(Cache.GetDateinameFromDRV(R))
                 End If
             Else
-                DeleteFA(CStr(R.Item("Fullpath")))
+                DeleteFA(Cache.GetDateinameFromDRV(R))
             End If
         End If
+        ' The sums follow the rows left, as after moving a file into the archive.
+        DoSum()
     End Sub
 
 #If False Then ' repeats: DeleteFA to CheckCache are built from UcPanelNewPremium.4.vb
