@@ -418,6 +418,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Implements ISupportInitialize
         Private Const Invalid As Integer = Integer.MinValue
         Private _control As GridControl, _init As Integer, _syncing, _pending As Boolean, _focused As Integer = Invalid
+        Private _list As IBindingList, _footerPending As Boolean
         Public ReadOnly Property Columns As New GridColumnCollection
         Public ReadOnly Property GroupSummary As New Collection(Of GridGroupSummaryItem)
         Public ReadOnly Property Appearance As New GridViewAppearances
@@ -481,12 +482,24 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If g.BindingContext Is Nothing Then g.BindingContext = New BindingContext()
                 SyncColumns()
                 g.DataSource = ds
+                If _list IsNot Nothing Then RemoveHandler _list.ListChanged, AddressOf ListChanged
+                _list = TryCast(If(ds Is Nothing, Nothing, ListBindingHelper.GetList(ds)), IBindingList)
+                If _list IsNot Nothing Then AddHandler _list.ListChanged, AddressOf ListChanged
             Finally
                 _syncing = False
             End Try
             If g.CurrentCell Is Nothing AndAlso g.Rows.Count > 0 Then FocusedRowHandle = 0
             UpdateFooter()
             CheckFocus()
+        End Sub
+        ''' <summary>The footer's summaries follow rows changed in the data source.</summary>
+        Private Sub ListChanged(sender As Object, e As ListChangedEventArgs)
+            If _footerPending OrElse _control Is Nothing OrElse Not _control.IsHandleCreated Then Return
+            _footerPending = True
+            _control.BeginInvoke(New MethodInvoker(Sub()
+                                                       _footerPending = False
+                                                       UpdateFooter()
+                                                   End Sub))
         End Sub
         Friend Sub ColumnChanged()
             If _control IsNot Nothing AndAlso _control.IsHandleCreated Then
