@@ -53,7 +53,9 @@ Public MustInherit Class PdfOut
             _UseLogo = True
             If _LogoFile Is Nothing AndAlso System.IO.File.Exists(My.Settings.Logo_Filename) Then
                 ' wir lesen das Logo nur einmal, falls eins gefunden wurde.
-                _LogoFile = System.Drawing.Image.FromFile(My.Settings.Logo_Filename)
+                ' As a 32-bit copy: PdfSharp draws no indexed image under Mono (a palette PNG or
+                ' GIF, a grey JPEG).
+                _LogoFile = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(My.Settings.Logo_Filename))
             End If
         End If
 

@@ -205,6 +205,35 @@ Public Class OutputTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' With the logo on, the PDF's page holds the logo as an image.
+    ''' </summary>
+    <Fact>
+    Public Sub PdfWithTheLogoOnHoldsTheImage()
+        Dim doc = Statement()
+        ' A GIF, as a palette PNG or a grey JPEG, is read as an indexed image.
+        Dim logo As String = Path.Combine(_dir, "logo.gif")
+        Using bmp As New Bitmap(40, 20)
+            bmp.Save(logo, Imaging.ImageFormat.Gif)
+        End Using
+        Try
+            PrintWithDialog(doc,
+                Sub(frm)
+                    frm.chkUseLogo.Checked = True
+                    frm.txtLogoFilename.Text = logo
+                End Sub)
+        Finally
+            Global.GARDALOR.FA367.Application.My.Settings.Logo_Filename = ""
+            Global.GARDALOR.FA367.Application.My.Settings.Save()
+        End Try
+
+        Dim page = PdfSharp.Pdf.IO.PdfReader.Open(Path.Combine(_dir, "Schmidt.pdf"), PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)
+        Dim xObjects = page.Resources.Elements.GetDictionary("/XObject")
+        Assert.NotNull(xObjects)
+        Dim image = DirectCast(DirectCast(xObjects.Elements.Values.Single(), PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfDictionary)
+        Assert.Equal("/Image", image.Elements.GetName("/Subtype"))
+    End Sub
+
     <Fact>
     Public Sub RecommendationMailIsWrittenAsEml()
         Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
