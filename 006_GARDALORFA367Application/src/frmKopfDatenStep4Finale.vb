@@ -86,6 +86,8 @@ Public Class frmKopfDatenStep4Finale
             txtFENVODORNr.Visible = False
             txtVaNr.Visible = False
         End If
+        ' The buttons go below the file data.
+        LayoutAbschliessen(GroupBox3.Bottom)
         ' Focus is set here because a control can only take focus once the form is visible, so a
         ' SetFocus call must come before showing.
         If Not _focusControl Is Nothing Then

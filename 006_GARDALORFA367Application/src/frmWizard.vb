@@ -37,7 +37,7 @@ Public Class frmWizard
     Public Function LayoutAbschliessen(ByVal inhaltUnterkante As Integer) As Integer
         ' The client height becomes content bottom + 12 + button height + 12. For example, 454 +
         ' 12 + 29 + 12 = 507.
-        Dim abstandDlg As Integer = LogicalToDeviceUnits(12)
+        Dim abstandDlg As Integer = Geraeteeinheiten(12)
         Dim knopfOberkante As Integer = inhaltUnterkante + abstandDlg
         WizardLayoutLog.Protokolliere(Me, "LayoutAbschliessen - vorher", "Parameter inhaltUnterkante : " & _
             inhaltUnterkante.ToString & vbNewLine & "Abstand (12 logisch)       : " & abstandDlg.ToString & vbNewLine & _
@@ -53,8 +53,8 @@ Public Class frmWizard
         Me.btnApply.Top = knopfOberkante
         Me.btnCancel.Top = knopfOberkante
 
-        Dim abstandRaender As Integer = LogicalToDeviceUnits(12)
-        Dim abstandKnoepfe As Integer = LogicalToDeviceUnits(1)  ' nur noch Grauzone zwischen beiden hohen Knöpfen
+        Dim abstandRaender As Integer = Geraeteeinheiten(12)
+        Dim abstandKnoepfe As Integer = Geraeteeinheiten(1)  ' nur noch Grauzone zwischen beiden hohen Knöpfen
         ' wenn etwas die Form "breiter" macht, dann sollten die Buttons unbedingt mitwandern!
         Dim inhaltRechueberRand As Integer = InhaltRechteKante()
         ' With no visible content (maximum right edge 0), the buttons align to the client width
@@ -74,6 +74,20 @@ Public Class frmWizard
         WizardLayoutLog.Protokolliere(Me, "LayoutAbschliessen - nachher", "Bezugskante rechts         : " & inhaltRechueberRand.ToString)
 
         Return knopfOberkante
+    End Function
+
+    ' LogicalToDeviceUnits, which Mono lacks: there the logical units stay as they are. The call
+    ' sits in a method of its own, as Mono throws when it compiles the method that holds it.
+    Private Function Geraeteeinheiten(ByVal logisch As Integer) As Integer
+        Try
+            Return LogischZuGeraet(logisch)
+        Catch ex As MissingMethodException
+            Return logisch
+        End Try
+    End Function
+
+    Private Function LogischZuGeraet(ByVal logisch As Integer) As Integer
+        Return LogicalToDeviceUnits(logisch)
     End Function
 
     Private Function InhaltRechteKante() As Integer
