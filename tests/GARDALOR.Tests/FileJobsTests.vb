@@ -303,4 +303,25 @@ Public Class FileJobsTests
         Assert.Contains("01.04.2025", OutputTests.PdfText(pdf))
     End Sub
 
+    ' The command line: -import of payments out of date order, then -export. The running totals
+    ' follow the dates (the payment of 05.01. comes before the claim) and match the export of the
+    ' statement the run saved.
+    <Fact>
+    Public Sub Kommandozeile_ImportExport_SaldenInDatumsfolge()
+        Dim f = Statement("a.367"), import = Path.Combine(_dir, "zahlungen.csv"), csv = Path.Combine(_dir, "a.csv"), gespeichert = Path.Combine(_dir, "b.csv")
+        File.WriteAllLines(import, {"Rechnung,Schuldner,Faellig,Betrag,Zins,Art", "Z2,Beispielmann,10.04.2025,-250,,", "Z1,Beispielmann,05.01.2025,-50,,"})
+        OnMain(Sub(main)
+                   App.ReadCommandLine({f, "-import", import, "-export", csv})
+                   main.RunCommandLine()
+               End Sub)
+        OnMain(Sub(main)
+                   App.FaApplication.OpenFile(f, FaApplication.openMergeEnum.Open)
+                   main.ExportCsv(gespeichert)
+               End Sub)
+        Dim lines = File.ReadAllLines(csv)
+        Assert.Matches("^""05\.01\.2025"";.*;""-50,00""$", lines(1))
+        Assert.Matches("^""15\.01\.2025"";.*;""1\.450,00""$", lines(2))
+        Assert.Equal(File.ReadAllLines(gespeichert), lines)
+    End Sub
+
 End Class

@@ -335,6 +335,9 @@ Public Class Session
                 RemoveHandler GARDALOR.EVVONEX.DocServer.import.Progress, AddressOf HandleProgress
             Catch ex As Exception
             End Try
+            ' The imported postings are sorted in and booked, as a merge's are.
+            doc.Journal.Sort(PostingEnums.PostingAddFlags.NORMAL)
+            doc.AccountManager.ProcessSortedJournal(doc.Journal, doc.RegularPostings)
             LoadDocument(doc)
             e.document = doc
             RaiseEvent DocOpened(Me, e)
