@@ -139,7 +139,11 @@ Partial Public Class frmMain
                    _session.ImportCSV(My.Application.Action_ImportFile)
                End If
                If My.Application.Action_DoPosting Then
-                   AddPostingLine(My.Application.Action_Posting)
+                   Try
+                       AddPostingLine(My.Application.Action_Posting)
+                   Catch ex As Exception
+                       Console.WriteLine("Fehler: Die Buchungszeile '" & My.Application.Action_Posting & "' ist fehlerhaft: " & ex.Message)
+                   End Try
                End If
                If My.Application.Action_SaveAs Then
                    _application.Write(My.Application.Action_SaveAsFile, True)
@@ -160,7 +164,12 @@ Partial Public Class frmMain
                ' Starts the file in a new process. With the .NET Framework default of shell
                ' execution, a document opens in its associated program.
                .StartInfo.FileName = filename
-               .Start()
+               ' Where no program opens it (Mono opens no folder or document), the user is told.
+               Try
+                   .Start()
+               Catch ex As Exception
+                   MsgBox("Die Datei bzw. der Ordner '" & filename & "' konnte nicht geöffnet werden! " & vbCrLf & ex.Message)
+               End Try
            End With
        End Sub
 
