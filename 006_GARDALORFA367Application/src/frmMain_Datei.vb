@@ -22,6 +22,21 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
+    ''' The statement written to another file; the open statement keeps its file name and its
+    ''' unsaved state.
+    ''' </summary>
+    Private Sub KopieSpeichernUnterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopieSpeichernUnterToolStripMenuItem.Click
+        If _session.ActiveDocument Is Nothing Then Exit Sub
+        With SaveFileDialog1
+            .Filter = "Forderungsaufstellungen (*.367)|*.367"
+            .DefaultExt = "367"
+            .FileName = ""
+            .InitialDirectory = If(_session.DocPath, My.Application.DefaultFolder)
+            If .ShowDialog(Me) = DialogResult.OK Then DocServer.Session.XmlWrite(.FileName, _session.ActiveDocument, saveCopyAs:=True)
+        End With
+    End Sub
+
+    ''' <summary>
     ''' The title bar names the file of the active document, or the new statement's case title.
     ''' </summary>
     Private Sub ShowTitle()
@@ -93,6 +108,54 @@ Partial Public Class frmMain
         ' Closed first, so the session does not ask to save what is to be dropped.
         _session.CloseDocument()
         _application.OpenFile(doc.Filename, FaApplication.openMergeEnum.Open)
+    End Sub
+
+#End Region
+
+#Region "Recent files"
+
+    ''' <summary>
+    ''' The statements opened or saved last, newest first, at most nine.
+    ''' </summary>
+    Private Function FileMRU() As List(Of String)
+        Return My.Settings.FileMRU.Split("|"c).Where(Function(f) f <> "").Take(9).ToList()
+    End Function
+
+    ''' <summary>
+    ''' The statement opened or saved goes first in the list.
+    ''' </summary>
+    Private Sub _session_DocOpenedSaved(sender As Session, e As Session.SessionFileEventArgs) Handles _session.DocOpened, _session.DocSaved, _session.DocSavedAs
+        If e.document Is Nothing OrElse String.IsNullOrEmpty(e.document.Filename) Then Exit Sub
+        Dim mru As List(Of String) = FileMRU()
+        mru.RemoveAll(Function(f) String.Equals(f, e.document.Filename, StringComparison.OrdinalIgnoreCase))
+        mru.Insert(0, e.document.Filename)
+        My.Settings.FileMRU = String.Join("|", mru.Take(9))
+        SettingsHelper.SafeSave(My.Settings)
+    End Sub
+
+    Private Sub MenuDateiZuletztGeöffnetToolStripMenuItem_DropDownOpening(sender As Object, e As EventArgs) Handles MenuDateiZuletztGeöffnetToolStripMenuItem.DropDownOpening
+        Dim mru As List(Of String) = FileMRU()
+        Dim items() As ToolStripMenuItem = {MRU1ToolStripMenuItem, MRU2ToolStripMenuItem, MRU3ToolStripMenuItem, MRU4ToolStripMenuItem, MRU5ToolStripMenuItem, MRU6ToolStripMenuItem, MRU7ToolStripMenuItem, MRU8ToolStripMenuItem, MRU9ToolStripMenuItem}
+        For i As Integer = 0 To items.Length - 1
+            items(i).Visible = i < mru.Count
+            If i < mru.Count Then
+                items(i).Text = mru(i)
+                items(i).Tag = mru(i)
+            End If
+        Next
+        ListeLöscheToolStripMenuItem.Enabled = mru.Count > 0
+    End Sub
+
+    ''' <summary>
+    ''' Opened as Datei > Öffnen opens it: a changed statement is offered for saving first.
+    ''' </summary>
+    Private Sub MRU1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MRU1ToolStripMenuItem.Click, MRU2ToolStripMenuItem.Click, MRU3ToolStripMenuItem.Click, MRU4ToolStripMenuItem.Click, MRU5ToolStripMenuItem.Click, MRU6ToolStripMenuItem.Click, MRU7ToolStripMenuItem.Click, MRU8ToolStripMenuItem.Click, MRU9ToolStripMenuItem.Click
+        _application.OpenFile(CStr(DirectCast(sender, ToolStripMenuItem).Tag), FaApplication.openMergeEnum.Open)
+    End Sub
+
+    Private Sub ListeLöscheToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListeLöscheToolStripMenuItem.Click
+        My.Settings.FileMRU = ""
+        SettingsHelper.SafeSave(My.Settings)
     End Sub
 
 #End Region

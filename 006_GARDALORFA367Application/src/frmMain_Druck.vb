@@ -10,6 +10,13 @@ Partial Public Class frmMain
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The statement typed into a new Word document, as the file list's Drucken (Word) does.
+    ''' </summary>
+    Private Sub DruckenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DruckenToolStripMenuItem.Click
+        Actions.PrintToWord(_session, _session.ActiveDocument, False, Nothing, False, True)
+    End Sub
+
     Private Sub PerEMailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PerEMailToolStripMenuItem.Click
         olMail.CreateEmpfehlung()
     End Sub

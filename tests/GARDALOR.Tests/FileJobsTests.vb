@@ -235,6 +235,55 @@ Public Class FileJobsTests
         Assert.False(dirty)
     End Sub
 
+    ' Datei > Kopie speichern unter: the copy holds the postings; the open statement keeps its file
+    ' and its unsaved posting.
+    <Fact>
+    Public Sub KopieSpeichernUnter_KopieMitDenBuchungen()
+        Dim f = Statement("a.367"), kopie = Path.Combine(_dir, "kopie.367")
+        Dim ids As List(Of String) = Nothing, kopieIds As List(Of String) = Nothing, name As String = "", dirty As Boolean
+        OnMain(Sub(main)
+                   App.FaApplication.OpenFile(f, FaApplication.openMergeEnum.Open)
+                   main.AddPostingLine("Zahlung, 01.04.2025, 100.00")
+                   main.KopieSpeichernUnterToolStripMenuItem.PerformClick()
+                   ids = Saved(App.Session.ActiveDocument).Select(Function(p) p.ID).ToList()
+                   name = App.Session.ActiveDocument.Filename
+                   dirty = App.Session.ActiveDocument.isDirty
+                   kopieIds = Saved(Server.NewSession(False).Open(kopie, "", True, True)).Select(Function(p) p.ID).ToList()
+               End Sub,
+               Sub(dlg)
+                   AllControls(dlg).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = kopie
+                   Click(dlg, "Save")
+               End Sub)
+        Assert.Equal(4, kopieIds.Count)
+        Assert.Equal(ids, kopieIds)
+        Assert.Equal(f, name)
+        Assert.True(dirty)
+    End Sub
+
+    ' Datei > Zuletzt geöffnet: a saved statement comes first and opens from there; Liste löschen
+    ' empties the list.
+    <Fact>
+    Public Sub ZuletztGeoeffnet_GespeicherteOeffnetSichListeLoeschen()
+        Dim f = Statement("a.367"), kopie = Path.Combine(_dir, "b.367")
+        Dim erster As String = "", geoeffnet As String = "", danach As Boolean = True
+        OnMain(Sub(main)
+                   App.FaApplication.OpenFile(f, FaApplication.openMergeEnum.Open)
+                   App.FaApplication.Write(kopie, True)
+                   App.Session.CloseDocument()
+                   main.MenuDateiZuletztGeöffnetToolStripMenuItem.ShowDropDown()
+                   erster = main.MRU1ToolStripMenuItem.Text
+                   main.MRU1ToolStripMenuItem.PerformClick()
+                   geoeffnet = App.Session.ActiveDocument.Filename
+                   main.ListeLöscheToolStripMenuItem.PerformClick()
+                   main.MenuDateiZuletztGeöffnetToolStripMenuItem.HideDropDown()
+                   main.MenuDateiZuletztGeöffnetToolStripMenuItem.ShowDropDown()
+                   danach = main.MRU1ToolStripMenuItem.Available
+               End Sub, shown:=True)
+        Assert.Equal(kopie, erster)
+        Assert.Equal(kopie, geoeffnet)
+        Assert.False(danach)
+    End Sub
+
     ' Datei > Beispiel öffnen: the example the build puts beside the program.
     <Fact>
     Public Sub BeispielOeffnen_ForderungKostenZahlung()

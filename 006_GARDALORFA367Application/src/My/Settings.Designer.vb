@@ -230,6 +230,21 @@ Namespace My
             End Set
         End Property
 
+        ''' <summary>
+        ''' The statements opened or saved last (Datei > Zuletzt geöffnet), newest first, separated
+        ''' by "|".
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public Property FileMRU() As String
+            Get
+                Return CType(Me("FileMRU"), String)
+            End Get
+            Set
+                Me("FileMRU") = Value
+            End Set
+        End Property
+
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("True")>  _
