@@ -45,6 +45,7 @@ Partial Public Class frmMain
         ZinstageAct365ToolStripMenuItem.Checked = (head.Zinstage = Kopfdaten.Zinsmethode.act_365)
         TagDerFälligkeitToolStripMenuItem.Checked = (head.Verzinsungstag = Configuration.VerzinsungsTag.TagDerFaelligkeit)
         TagDerZahlungToolStripMenuItem.Checked = (head.Verzinsungstag = Configuration.VerzinsungsTag.TagDerZahlung)
+        ToolStripTextBoxWVL.Text = If(head.WVL.HasValue, Format(head.WVL.Value, "dd.MM.yyyy"), "")
     End Sub
 
     ''' <summary>
@@ -184,6 +185,24 @@ Partial Public Class frmMain
         ' The document resorts and recalculates its journal when the interest day changes.
         _session.ActiveDocument.Head.Verzinsungstag = If(sender Is TagDerFälligkeitToolStripMenuItem, Configuration.VerzinsungsTag.TagDerFaelligkeit, Configuration.VerzinsungsTag.TagDerZahlung)
         Neuberechnet()
+    End Sub
+
+    ''' <summary>
+    ''' Return stores the date of the box as the statement's resubmission date, an empty box
+    ''' removes it; a text that is no date is not taken. Mono's menu hands Return to the box as a
+    ''' Click; a click of the mouse into the box stores nothing.
+    ''' </summary>
+    Private Sub ToolStripTextBoxWVL_KeyDown(sender As Object, e As EventArgs) Handles ToolStripTextBoxWVL.KeyDown, ToolStripTextBoxWVL.Click
+        If TypeOf e Is MouseEventArgs OrElse (TypeOf e Is KeyEventArgs AndAlso DirectCast(e, KeyEventArgs).KeyCode <> Keys.Return) Then Exit Sub
+        Dim wvl As Date
+        If ToolStripTextBoxWVL.Text.Trim = "" Then
+            _session.ActiveDocument.Head.WVL = Nothing
+        ElseIf Date.TryParse(ToolStripTextBoxWVL.Text, wvl) Then
+            _session.ActiveDocument.Head.WVL = wvl
+        Else
+            Exit Sub
+        End If
+        MenuDatenToolStripMenuItem.HideDropDown()
     End Sub
 
     ''' <summary>
