@@ -45,8 +45,38 @@ Partial Public Class frmMain
         checkEzbInterestChangeOverdue()
     End Sub
 
+    ''' <summary>
+    ''' The interest day new statements start with (Configuration.DefaultVerzinsungsTag), kept in
+    ''' EZB.247.
+    ''' </summary>
+    Private Sub ZinstagGrundeinstellungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ZinstagGrundeinstellungToolStripMenuItem.Click
+        Dim jetzt As String = If(Configuration.DefaultVerzinsungsTag = Configuration.VerzinsungsTag.TagDerZahlung, "Tag der Zahlung", "Tag der Fälligkeit")
+        Select Case MsgBox("Verzinsungstag neuer Forderungsaufstellungen (zurzeit: " & jetzt & "):" & vbCrLf & vbCrLf & "Ja = Tag der Zahlung" & vbCrLf & "Nein = Tag der Fälligkeit", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "Zinstag (Grundeinstellung)")
+            Case MsgBoxResult.Yes
+                Configuration.DefaultVerzinsungsTag = Configuration.VerzinsungsTag.TagDerZahlung
+            Case MsgBoxResult.No
+                Configuration.DefaultVerzinsungsTag = Configuration.VerzinsungsTag.TagDerFaelligkeit
+            Case Else
+                Exit Sub
+        End Select
+        Configuration.XMLWriteEZB(Configuration.EzbFileName)
+    End Sub
+
+    Private Sub NeuberechnenDebuggingToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeuberechnenDebuggingToolStripMenuItem.Click
+        Neuberechnen(True)
+    End Sub
+
     Private Sub OptionenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OptionenToolStripMenuItem.Click
         Using frm As New frmOptions
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The program configuration: FaConfig.247 and the folders the statements are kept in.
+    ''' </summary>
+    Private Sub AnwaltsdatenSpeicherortToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnwaltsdatenSpeicherortToolStripMenuItem.Click
+        Using frm As New frmFaConfig247
             frm.ShowDialog(Me)
         End Using
     End Sub
@@ -158,12 +188,51 @@ Partial Public Class frmMain
         WebCalls.Zinsmethoden()
     End Sub
 
-    Private Sub BasiszinssätzeDerEZBSeiteDerBundesbankToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BasiszinssätzeDerEZBSeiteDerBundesbankToolStripMenuItem.Click
+    Private Sub BasiszinssätzeDerEZBSeiteDerBundesbankToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BasiszinssätzeDerEZBSeiteDerBundesbankToolStripMenuItem.Click, BasiszinssätzeImInternetToolStripMenuItem.Click, ZinssätzeNach247ToolStripMenuItem.Click
         WebCalls.CallUrl(My.Settings.BasiszinssaetzeBundesbankURL)
     End Sub
 
     Private Sub Httpforderungsaufstellung367deToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Httpforderungsaufstellung367deToolStripMenuItem.Click
         WebCalls.Fa367()
+    End Sub
+
+    Private Sub MenuHilfeTorberioSolremexEDVBeratungImInternetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuHilfeTorberioSolremexEDVBeratungImInternetToolStripMenuItem.Click
+        WebCalls.SolremexDe()
+    End Sub
+
+    ''' <summary>
+    ''' Without the product info of the web API the page the item names is opened.
+    ''' </summary>
+    Private Sub DownloadseiteImInternetÖffnenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DownloadseiteImInternetÖffnenToolStripMenuItem.Click
+        Try
+            WebCalls.Downloads()
+        Catch ex As Exception
+            WebCalls.CallUrl(FA367.Toolbox.globals.DownloadsURL)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A question to the support address of the error report, as .eml.
+    ''' </summary>
+    Private Sub SupportmailSchreibenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SupportmailSchreibenToolStripMenuItem.Click
+        SupportMail(Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' The support mail with the anonymised copy of the open statement (as Datei > Anonymisierte
+    ''' Kopie writes it) attached.
+    ''' </summary>
+    Private Sub AktuelleForderungsaufstellungAnonymisiertAnSupportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AktuelleForderungsaufstellungAnonymisiertAnSupportToolStripMenuItem.Click
+        If _session.ActiveDocument Is Nothing Then Exit Sub
+        Dim anonym As String = IO.Path.Combine(IO.Path.GetTempPath(), "Anonymisiert.367")
+        SaveAnonymisedCopy(anonym)
+        SupportMail({anonym})
+    End Sub
+
+    Private Shared Sub SupportMail(attachments As String())
+        olMail.CreateMail("it@firma.example", "Frage zur Forderungsaufstellung", "Sehr geehrter Herr Mustermann," & vbCrLf & vbCrLf &
+                                                                             "wir haben folgende Frage zur Forderungsaufstellung:" & vbCrLf & vbCrLf & vbCrLf &
+                                                                             "Mit freundlichen Grüßen" & vbCrLf, False, attachments)
     End Sub
 
 #End Region
@@ -174,9 +243,22 @@ Partial Public Class frmMain
     ''' The remote-support program named in the product info is started, downloaded first where it
     ''' is missing.
     ''' </summary>
-    Private Sub btnTeamviewer_Click(sender As Object, e As EventArgs) Handles btnTeamviewer.Click
+    Private Sub btnTeamviewer_Click(sender As Object, e As EventArgs) Handles btnTeamviewer.Click, FernwartungStartenToolStripMenuItem.Click
         WebCalls.InitTeamViewerConfig()
         Toolbox.Tools.TeamviewerStarten()
+    End Sub
+
+    ''' <summary>
+    ''' The download address of TeamViewer Quick Support, as the product info names it.
+    ''' </summary>
+    Private Sub TeamviewerImInternetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TeamviewerImInternetToolStripMenuItem.Click
+        WebCalls.InitTeamViewerConfig()
+        WebCalls.CallUrl(Toolbox.Tools.TeamviewerDownloadUrl)
+    End Sub
+
+    Private Sub TeamviewerQuickSupportLadenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TeamviewerQuickSupportLadenToolStripMenuItem.Click
+        WebCalls.InitTeamViewerConfig()
+        WebCalls.DownloadTeamViewer()
     End Sub
 
     ''' <summary>
@@ -194,13 +276,13 @@ Partial Public Class frmMain
         End With
     End Sub
 
-    Private Sub statusLabelUpdateSupportService_Click(sender As Object, e As EventArgs) Handles statusLabelUpdateSupportService.Click
+    Private Sub statusLabelUpdateSupportService_Click(sender As Object, e As EventArgs) Handles statusLabelUpdateSupportService.Click, LizenznummerEintragenToolStripMenuItem.Click
         Using frm As New frmLicense
             frm.ShowDialog(Me)
         End Using
     End Sub
 
-    Private Sub ToolStripStatusUpdateSupportDays_Click(sender As Object, e As EventArgs) Handles ToolStripStatusUpdateSupportDays.Click
+    Private Sub ToolStripStatusUpdateSupportDays_Click(sender As Object, e As EventArgs) Handles ToolStripStatusUpdateSupportDays.Click, WeitereVollversionBestellenToolStripMenuItem.Click
         Using frm As New frmOrder
             frm.ShowDialog(Me)
         End Using

@@ -142,6 +142,54 @@ Public Class ExtrasTests
         Assert.Equal(dialog, opened)
     End Sub
 
+    ' Extras > Zinstag (Grundeinstellung): Nein (Tag der Fälligkeit) is written to EZB.247 and read
+    ' from there again; a new statement takes it. EZB.247 gets its bytes back.
+    <Fact>
+    Public Sub ZinstagGrundeinstellungGiltFuerNeueForderungsaufstellungen()
+        Dim ezb As String = GARDALOR.FA367.DocServer.Configuration.EzbFileName
+        Dim original As Byte() = File.ReadAllBytes(ezb)
+        Dim tag As GARDALOR.FA367.DocServer.Configuration.VerzinsungsTag
+        Try
+            OnSta(Sub()
+                      AppMy.MyProject.Forms.frmMain.ZinstagGrundeinstellungToolStripMenuItem.PerformClick()
+                      GARDALOR.FA367.DocServer.Configuration.DefaultVerzinsungsTag = GARDALOR.FA367.DocServer.Configuration.VerzinsungsTag.TagDerZahlung
+                      Server.Configuration.ReloadInterests()
+                      tag = AppMy.MyProject.Application.Session.NewActiveDocument().Head.Verzinsungstag
+                  End Sub, Sub(f) Click(f, "No"))
+        Finally
+            File.WriteAllBytes(ezb, original)
+            GARDALOR.FA367.DocServer.Configuration.DefaultVerzinsungsTag = GARDALOR.FA367.DocServer.Configuration.VerzinsungsTag.TagDerZahlung
+        End Try
+        Assert.Equal(GARDALOR.FA367.DocServer.Configuration.VerzinsungsTag.TagDerFaelligkeit, tag)
+    End Sub
+
+    ' Hilfe > Aktuelle Forderungsaufstellung anonymisiert an Support schicken: the .eml to the support
+    ' has the anonymised copy attached, with none of the statement's names.
+    <Fact>
+    Public Sub AnonymisierteForderungsaufstellungAnDenSupport()
+        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        Dim before = Directory.GetFiles(folder, "*_FA367_Mail.eml")
+        OnSta(Sub()
+                  Dim main As frmMain = AppMy.MyProject.Forms.frmMain
+                  Dim doc As Document = AppMy.MyProject.Application.Session.NewActiveDocument()
+                  doc.Head.Gläubiger.Name = "Muster Immobilien GmbH"
+                  doc.Head.Schuldner(0).Name = "Beispielmann"
+                  doc.Head.InSachen = "Muster Immobilien GmbH ./. Beispielmann"
+                  main.AktuelleForderungsaufstellungAnonymisiertAnSupportToolStripMenuItem.PerformClick()
+              End Sub, Sub(f) Click(f, "OK"))
+        Dim eml As String = Directory.GetFiles(folder, "*_FA367_Mail.eml").Except(before).Single()
+        Try
+            Dim content As String = File.ReadAllText(eml)
+            Assert.Matches("(?m)^To: it@firma.example", content)
+            Dim anhang As String = Text.Encoding.Unicode.GetString(Convert.FromBase64String(content.Split({"filename=Anonymisiert.367"}, StringSplitOptions.None)(1).Split("-"c)(0)))
+            Assert.Contains("<Forderungsaufstellung>", anhang)
+            Assert.DoesNotContain("Muster", anhang)
+            Assert.DoesNotContain("Beispielmann", anhang)
+        Finally
+            File.Delete(eml)
+        End Try
+    End Sub
+
 #Region "Helpers"
 
     ''' <summary>
