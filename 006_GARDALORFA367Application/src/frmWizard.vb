@@ -197,6 +197,9 @@ Public Class frmWizard
 
     Private Sub btnPrevious_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
         Me.SaveData()
+        ' A DialogResult closes the dialog as Next and Cancel do; hidden without one, Mono never
+        ' re-enables the windows ShowDialog disabled. ShowDialog returns Cancel, as it did.
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.FormResult = Interfaces.ResultButton.btnPrevious
         Me.PreviousStep()
         Me.Hide()
