@@ -9,12 +9,15 @@ Partial Public Class UcPanelNewPremium
 
     ''' <summary>
     ''' The panel has its real size only once it is shown (frmMain shows it after ShowList), so
-    ''' the sums panel is laid out again then; the menu check follows its setting.
+    ''' the sums panel is laid out again then; the menu check follows its setting. A table the
+    ''' cache swapped in before then found no handle to rebind the grid through
+    ''' (_Cache_DataTableUpdated), so the grid takes the cache's table of now.
     ''' </summary>
     Private Sub UcPanelNewPremium_Load(sender As Object, e As EventArgs) Handles Me.Load
         ShowSummen(My.Settings.FM_ShowSums)
         BeimBeendenAufÄnderungenPrüfenUndFragenToolStripMenuItem.Checked = My.Settings.FMColumnsAskOnChange
         dtpSimulationDate.Value = Today
+        DoFilter()
     End Sub
 
     Private Sub picCloseZahlung_Click(sender As Object, e As EventArgs) Handles picCloseZahlung.Click

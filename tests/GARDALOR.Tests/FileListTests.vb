@@ -82,9 +82,9 @@ Public Class FileListTests
 
     ''' <summary>
     ''' frmMain with its file list on this folder, as behind the licence gate of frmMain.Load,
-    ''' on an STA thread; body runs once the rows are read.
+    ''' on an STA thread; body runs once the rows are read, vorher before the panel is shown.
     ''' </summary>
-    Private Sub MitListe(body As Action(Of UcPanelNewPremium))
+    Private Sub MitListe(body As Action(Of UcPanelNewPremium), Optional vorher As Action(Of UcPanelNewPremium) = Nothing)
         OnSta(
             Sub()
                 ' Mono posts a BackgroundWorker's end to the thread that first made a control in
@@ -97,6 +97,7 @@ Public Class FileListTests
                     main = Global.GARDALOR.FA367.Application.My.MyProject.Forms.frmMain
                     main.Show()
                     main.PanelNewPremium.ShowList()
+                    vorher?.Invoke(main.PanelNewPremium)
                     main.SetDisplayMode(frmMain.DisplayMode.None)
                     WaitFor(Function() Zeilen(main.PanelNewPremium).Count = 3 AndAlso Zeilen(main.PanelNewPremium).All(Function(r) CStr(r("Gläubiger")) <> ""))
                     body(main.PanelNewPremium)
@@ -171,6 +172,23 @@ Public Class FileListTests
 
                 Assert.Equal({"A-2"}, rows.Select(Function(r) CStr(r("Aktenzeichen"))))
                 Assert.Equal(Format(rows(0)("Restschuld"), "#,##0.00"), p.txtSummeRestschuld.Text)
+            End Sub)
+    End Sub
+
+    ' Rows the cache computes after the grid was bound, while the panel is not yet shown (as
+    ' frmMain.Load leaves it; here a file changed and the list read again), show once it is.
+    <Fact>
+    Public Sub Liste_ZeigtBeimErstenAnzeigenDieZuletztBerechnetenZeilen()
+        Dim restschuld = Function(p As UcPanelNewPremium) CDbl(p.Cache.GetDataRow(Datei("A-1"))("Restschuld"))
+        MitListe(
+            Sub(p) Assert.Equal(CDbl(Oeffnen(Datei("A-1")).SumOverall()), CDbl(Zeile(p, "A-1")("Restschuld")), 2),
+            Sub(p)
+                WaitFor(Function() p.Cache.GetDataRow(Datei("A-1")) IsNot Nothing AndAlso restschuld(p) > 1000)
+                Dim doc = Oeffnen(Datei("A-1"))
+                PostingFactory.CreateAndAddJournalPosting(doc, #4/15/2024#, PT.Zahlung, 300D, 0D, Mode.None, "Zahlung")
+                Session.XmlWrite(Datei("A-1"), doc)
+                p.ShowList()
+                WaitFor(Function() restschuld(p) < 1000)
             End Sub)
     End Sub
 
