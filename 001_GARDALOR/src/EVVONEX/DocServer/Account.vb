@@ -356,6 +356,7 @@ Public Class Account
 
         ' Listeners get AllPostingsCleared with no posting attached.
         _AccountPostings.Clear()
+        _BalanceResult.Clear()
         EventArgs = New AccountEventArgs
         EventArgs.Account = Me
         EventArgs.Action = AccountEventActionEnum.AllPostingsCleared
@@ -568,6 +569,15 @@ Public Class Account
 
         Dim Acc2 As Account
         Acc2 = New Account(acc.DebitPosting, acc.AccountGroup)
+        ' The constructor books the base debit once more. The loop below copies the original one,
+        ' so that booking is taken back here, together with its rest and consumption values.
+        For Each BaseP As AccountPosting In Acc2.AccountPostings
+            BaseP.Posting.RestValue += New AccountPostingAmounts(BaseP.Debit, BaseP.Credit)
+            BaseP.Posting.ConsumptionValue -= BaseP.Debit + BaseP.Credit
+            BaseP.Posting.NewDebitList.SubtractValue(Acc2._Group, BaseP)
+            BaseP.Posting.ConsumptionList.SubtractValue(Acc2._Group, BaseP)
+        Next
+        Acc2.AccountPostings.Clear()
         For Each AkP As AccountPosting In acc.AccountPostings
             If StopNewDebitOn <> Nothing Then
                 ' A posting on or before the cut-off is always kept. After the cut-off, only
