@@ -259,7 +259,7 @@ Namespace EVVONEX.DocServer
                 Case PostingEnums.PostingTypeEnum.ZinsenHFManuell
                     Return AccountGroupEnum.MainDebitInterest
                 Case PostingEnums.PostingTypeEnum.ZinsenKostenManuell
-                    Return AccountGroupEnum.InterestedCosts
+                    Return AccountGroupEnum.CostInterest
                 Case Else
                     Throw New ApplicationException("AccountGroup.GetAccountGroupByPostingType: Unzulässiger PostingType für die Erstellung eines neuen Kontos!")
             End Select
