@@ -9,11 +9,11 @@ Public Class DocumentLink
 
 
   Sub New(parentdoc As Document, path As String, Optional existingGuid As String = "", Optional Beschreibung As String = "", Optional createdBy As String = "", Optional createdOn As DateTime? = Nothing, Optional FileDateTime As DateTime? = Nothing, Optional fileSize As Long? = Nothing, Optional FileHash As String = "")
-    ' An existing ID means a stored link is being restored, so createdOn must be passed as well;
-    ' reading createdOn.Value without a value throws InvalidOperationException.
+    ' An existing ID means a stored link is being restored; if createdOn is not passed as well,
+    ' no creation data is set.
     If existingGuid <> "" Then
       _GUID = existingGuid
-      _created = New DateUser(createdOn.Value, New User(createdBy))
+      If createdOn.HasValue Then _created = New DateUser(createdOn.Value, New User(createdBy))
     Else
       If createdOn.HasValue Then
         _created = New DateUser(createdOn.Value, New User(createdBy))
@@ -210,7 +210,7 @@ Public Class DocumentLink
         If FileSize.Value > 0 Then
           Dim s As Double? = FileSize
           s = s / 1024
-          Return Format(Math.Round(s.Value, 0), "#,###") & " KB"
+          Return Format(Math.Round(s.Value, 0), "#,##0") & " KB"
         Else
           Return ""
         End If
