@@ -160,9 +160,11 @@ Namespace EVVONEX.DocServer
             If System.IO.File.Exists(CsvFilename) Then
                 Dim RowCount As Integer = 0
                 Try
-                    ' This pass sets no delimiter and only counts; malformed lines still count,
+                    ' This pass only counts; malformed lines still count,
                     ' and any other exception ends counting with the total so far.
                     Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(CsvFilename)
+                        MyReader.TextFieldType = FileIO.FieldType.Delimited
+                        MyReader.Delimiters = New String() {delimiter}
                         Do Until MyReader.EndOfData
                             Try
                                 Dim currentRow As String() = MyReader.ReadFields()
@@ -307,9 +309,10 @@ Namespace EVVONEX.DocServer
                 e.Max = RowCount
 
 
-                Dim ea As New ImportEventargs With {.DataTable = Data, .Cancel = False}
+                Dim ea As New ImportEventargs With {.DataTable = Data, .Cancel = False, .Configuration = Config}
                 ' Handlers see the full DataTable before any posting is added to the journal.
                 RaiseEvent ImportLoaded(doc, ea)
+                If ea.Cancel Then Exit Sub
 
                 Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(CsvFilename)
                     MyReader.TextFieldType = Microsoft.VisualBasic.FileIO.FieldType.Delimited
@@ -320,12 +323,11 @@ Namespace EVVONEX.DocServer
                     'entsprechend wieder aufrufen für einzelbuchungen:
                     Dim linecount As Integer = 0
 
-                    Dim first As Boolean = True
+                    Dim first As Boolean = containsHeaders
                     Do While Not MyReader.EndOfData
                         Try
                             currentRow = MyReader.ReadFields()
-                            ' The first record is skipped whatever containsHeaders says, although
-                            ' without headers it was loaded into the DataTable as data.
+                            ' The first record is skipped only when it holds the headers.
                             If Not first Or linecount > 0 Then
                                 Dim p As JournalPosting = New importRecord(currentRow, doc)
                                 If p.Date > CDate("01.01.1900") And p.Date <= Today Then
