@@ -191,7 +191,7 @@ Public Class Feiertage
         Select Case Feiertag
             Case Feiertage.g.ftNeujahr, Feiertage.g.ftKarfreitag, Feiertage.g.ftOstersonntag, Feiertage.g.ftOstermontag, _
                  Feiertage.g.ftMaifeiertag, Feiertage.g.ftChristiHimmelfahrt, Feiertage.g.ftPfingstmontag, Feiertage.g.ftTagDerEinheit, _
-                 Feiertage.g.ftWeihnachtsfeiertag1, Feiertage.g.ftWeihnachtsfeiertag2, Feiertage.g.ftFrauentag
+                 Feiertage.g.ftWeihnachtsfeiertag1, Feiertage.g.ftWeihnachtsfeiertag2
                 IstFeiertagIn = True
         End Select
 
@@ -208,7 +208,9 @@ Public Class Feiertage
                     Return Bundesland = (Bundesland And Feiertage.Bundeslaender.blSaarland)
                 Case Feiertage.g.ftReformationstag
                     Return Bundesland = (Bundesland And (Feiertage.Bundeslaender.blBrandenburg Or Feiertage.Bundeslaender.blMecklenburgVorpommern _
-                    Or Feiertage.Bundeslaender.blSachsen Or Feiertage.Bundeslaender.blSachsenAnhalt Or Feiertage.Bundeslaender.blThueringen))
+                    Or Feiertage.Bundeslaender.blSachsen Or Feiertage.Bundeslaender.blSachsenAnhalt Or Feiertage.Bundeslaender.blThueringen _
+                    Or Feiertage.Bundeslaender.blBremen Or Feiertage.Bundeslaender.blHamburg Or Feiertage.Bundeslaender.blNiedersachsen _
+                    Or Feiertage.Bundeslaender.blSchleswigHolstein))
 
                 Case Feiertage.g.ftAllerheiligen
                     Return Bundesland = (Bundesland And (Feiertage.Bundeslaender.blBadenWuerttemberg Or Feiertage.Bundeslaender.blBayern _
