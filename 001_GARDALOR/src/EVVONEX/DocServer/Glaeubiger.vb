@@ -80,7 +80,7 @@ Public Class Gläubiger
   Private Function ClearFillChars(Text As String) As String
     ' Case, spaces and the listed punctuation are ignored, so "Müller & Co. KG" and "Müller Co KG"
     ' both become "müllercokg".
-    Return LCase(Trim(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Text, " ", ""), " u.", "und"), ".", ""), ",", ""), ";", ""), ":", ""), "?", ""), Chr(34), ""), "'", ""), ">", ""), "<", ""), "=", ""), "(", ""), ")", ""), "|", ""), "%", ""), "§", ""), "/", ""), "\", ""), "*", ""), "&", ""), "+", "")))
+    Return LCase(Trim(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Text, " u.", "und"), " ", ""), ".", ""), ",", ""), ";", ""), ":", ""), "?", ""), Chr(34), ""), "'", ""), ">", ""), "<", ""), "=", ""), "(", ""), ")", ""), "|", ""), "%", ""), "§", ""), "/", ""), "\", ""), "*", ""), "&", ""), "+", "")))
   End Function
 
 
