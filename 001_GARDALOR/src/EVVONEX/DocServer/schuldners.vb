@@ -36,6 +36,7 @@ Public Class Schuldners
 
                 End Try
 
+                _dirty = True
                 RaiseEvent changed(Me, EventArgs.Empty)
             Else
                 _Items.Add(index, value)
@@ -45,6 +46,7 @@ Public Class Schuldners
 
                 End Try
 
+                _dirty = True
                 RaiseEvent changed(Me, EventArgs.Empty)
             End If
 
@@ -81,6 +83,7 @@ Public Class Schuldners
     Private Sub _item_changed(ByVal sender As Object, ByVal eventargs As System.EventArgs)
         ' Every address change is forwarded with this list as sender, so listeners cannot tell
         ' which address changed.
+        _dirty = True
         RaiseEvent changed(Me, EventArgs.Empty)
     End Sub
 
