@@ -16,7 +16,7 @@ Namespace FA367.DocServer
       Select Case Group
         Case AccountGroup.AccountGroupEnum.CostInterest, AccountGroup.AccountGroupEnum.MainDebitInterest : Return True
         Case AccountGroup.AccountGroupEnum.General : Throw New ApplicationException("Fehler in AccountKey.IsInterestedAccount: Die AccountGroupEnum ist General. Das darf nicht sein!")
-        Case Else : Return True
+        Case Else : Return False
       End Select
     End Function
 
