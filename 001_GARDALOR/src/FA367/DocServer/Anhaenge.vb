@@ -59,8 +59,9 @@ Public Class Anhaenge
 
                 ' DateienComparer treats names that differ only in case or surrounding blanks as
                 ' equal.
-                If Not Dateien.Contains(bDatei, New DateienComparer) Then
-                    Dim FileInfo = New Documents.Attachement(Me, dFilename)
+                Dim vergleicher As New DateienComparer
+                If Dateien.Contains(bDatei, vergleicher) Then
+                    Return Dateien.First(Function(d) vergleicher.Equals(d, bDatei))
                 End If
 
             Case Else
@@ -70,8 +71,14 @@ Public Class Anhaenge
                 Do
                     dNumber += 1
                     dFilename = Namebase & ".Dateien." & Toolbox.Tools.strzero(dNumber, 3)  'for BA und alle anderen
-                    dFilename = dFilename & "." & ext
+                    dFilename = dFilename & ext
                 Loop While File.Exists(dFilename) AndAlso dNumber <> 1000                 'Sicherungsanker
+
+                If copyMoveLink = CopyMoveLinkEnum.Move Then
+                    File.Move(existierendeDatei, dFilename)
+                Else
+                    File.Copy(existierendeDatei, dFilename)
+                End If
 
         End Select
 
