@@ -33,6 +33,7 @@ Public Class Calculation
             Exit Sub
         End Try
 
+        Try
         With fso
             .WriteLine("")
             For c1 = 0 To darr1.Length - 1
@@ -44,7 +45,9 @@ Public Class Calculation
                 Next
             Next
         End With ' fso
-        fso.Close()
+        Finally
+            fso.Close()
+        End Try
 
 
     End Sub
