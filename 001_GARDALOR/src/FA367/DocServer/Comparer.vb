@@ -41,8 +41,10 @@ Public Class Comparer
                 Return 1
             ElseIf x.Repitition.Active And Not y.Repitition.Active Then
                 Return -1
-            Else
+            ElseIf Not x.Repitition.Active And y.Repitition.Active Then
                 Return 1
+            Else
+                Return 0
             End If
         End Function
     End Class
