@@ -257,7 +257,8 @@ Public Class Configuration
 #Region "xml-Helper"
     Friend Sub XMLReadConfig()
         Dim xmlRead As XmlReader = New XmlTextReader(_ConfigFileName)
-        _EZBInterestRates = New Generic.SortedList(Of Date, BaseRateDefinition.BaseRate)(New Comparer.SortLastDateFirst)
+        _Adressen.Clear()
+        Try
         With xmlRead
             Do While .Read()
                 Select Case .NodeType
@@ -273,8 +274,9 @@ Public Class Configuration
                                 'dann überschreibt dieser Eintrag einen fest codierten oder fest vereinbarten
                                 _HelpFile = xmlTools.ReadPath(xmlRead)
                             Case LCase("Einstellungen")
+                            Case LCase("Adressen")
                             Case Else
-                                If LCase(.Name) = LCase("Gläubiger") Then
+                                If LCase(.Name) = LCase("Gläubiger") OrElse LCase(.Name) = LCase("Adresse") Then
                                     ReadValuesAdresse(xmlRead, "Gläubiger")
                                 ElseIf LCase(.Name) = LCase("DefaultGläubiger") Then
                                     _DefaultAdresse = xmlTools.ReadSingleAttribute(xmlRead, "Kurzname")
@@ -323,6 +325,9 @@ Public Class Configuration
             Loop
             .Close()
         End With
+        Finally
+            xmlRead.Close()
+        End Try
         Dim myArgs As ConfigEventArgs = New ConfigEventArgs
         With myArgs
             .Config = Me
@@ -336,6 +341,7 @@ Public Class Configuration
         ' Each read starts a new list, so rates from an earlier read never mix with those in the
         ' file. A reference taken earlier from EZBInterestRates keeps the old list.
         _EZBInterestRates = New Generic.SortedList(Of Date, BaseRateDefinition.BaseRate)(New Comparer.SortLastDateFirst)
+        Try
         With xmlRead
             Do While .Read()
                 Select Case .NodeType
@@ -399,6 +405,9 @@ Public Class Configuration
             Loop
             .Close()
         End With
+        Finally
+            xmlRead.Close()
+        End Try
         Dim myArgs As ConfigEventArgs = New ConfigEventArgs
         With myArgs
             .Config = Me
@@ -666,7 +675,7 @@ Public Class Configuration
                 .WriteStartElement("Zinsänderung")
                 ' This layout matches the one ReadValuesBasiszins parses with ParseExact.
                 .WriteAttributeString("GueltigAb", Format(BaseRate.GueltigAb, "dd.MM.yyyy"))
-                .WriteAttributeString("Zinssatz", Format(BaseRate.Zinssatz, "0.00"))
+                .WriteAttributeString("Zinssatz", BaseRate.Zinssatz.ToString("0.00", New System.Globalization.CultureInfo("de-DE")))
                 .WriteEndElement() 'Zinsänderung!
             Next
             .WriteComment("Anhand des Turnus wird ermittelt, ob die Änderungs-Einträge auch aktuell sind.")
@@ -728,7 +737,7 @@ Public Class Configuration
         Dim strApplicationPath As String = My.Application.Info.DirectoryPath
         Dim strConfigPath As String = Configuration.ConfigFolder
 
-        ' Copying only happens when the System folder does not exist yet.
+        ' Copying happens when forced or when the System folder does not exist yet.
         If ForceCopy Or Not System.IO.Directory.Exists(strConfigPath) Then
             Dim FromEZBConfigPath As String = System.IO.Path.Combine(strApplicationPath, "EZB.247")
             Dim FromCurrentConfigPath As String = System.IO.Path.Combine(strApplicationPath, Core.Filename_FaConfig247)
@@ -736,7 +745,7 @@ Public Class Configuration
             Dim ToEZBConfigPath As String = System.IO.Path.Combine(strConfigPath, "EZB.247")
             Dim ToCurrentConfigPath As String = System.IO.Path.Combine(strConfigPath, Core.Filename_FaConfig247)
             Dim ToCoreConfigPath As String = System.IO.Path.Combine(strConfigPath, Core.Filename_CoreIni)
-            If Not System.IO.Directory.Exists(strConfigPath) Then
+            If ForceCopy Or Not System.IO.Directory.Exists(strConfigPath) Then
                 Try
                     System.IO.Directory.CreateDirectory(strConfigPath)
                     If System.IO.Directory.Exists(strApplicationPath) Then
@@ -744,9 +753,9 @@ Public Class Configuration
                         ' swallowed, and because the folder now exists, a later start does not try
                         ' the copy again.
                         If System.IO.File.Exists(FromEZBConfigPath) Then
-                            System.IO.File.Copy(FromEZBConfigPath, ToEZBConfigPath)
-                            System.IO.File.Copy(FromCurrentConfigPath, ToCurrentConfigPath)
-                            System.IO.File.Copy(FromCoreConfigPath, ToCoreConfigPath)
+                            System.IO.File.Copy(FromEZBConfigPath, ToEZBConfigPath, ForceCopy)
+                            System.IO.File.Copy(FromCurrentConfigPath, ToCurrentConfigPath, ForceCopy)
+                            System.IO.File.Copy(FromCoreConfigPath, ToCoreConfigPath, ForceCopy)
                         End If
                     End If
                 Catch ex As Exception
