@@ -170,7 +170,7 @@ Public Class Core
         Dim foundCorrectCoreConfig As Boolean = False
 
         ' With no XmlResolver, external DTDs and entities are not fetched.
-        Dim myXmlTextReader As XmlReader = New XmlTextReader(filename) With {.XmlResolver = Nothing}
+        Using myXmlTextReader As XmlReader = New XmlTextReader(filename) With {.XmlResolver = Nothing}
         With myXmlTextReader
             While .Read
                 Select Case .NodeType
@@ -206,6 +206,7 @@ Public Class Core
             End While
             .Close()
         End With
+        End Using
         Return result
     End Function
 End Class
