@@ -1,3 +1,4 @@
+Imports System.Linq
 Imports System.Text.RegularExpressions
 
 Namespace FA367.DocServer
@@ -341,6 +342,7 @@ Namespace FA367.DocServer
             For Each rp In _RegularPostings.GetAllListEntries
                 RegularPostings.Add(rp)
             Next
+            Dim SavedNextDates = RegularPostings.ToDictionary(Function(rp) rp, Function(rp) New With {rp.Repitition.NextDate, rp.Repitition.Active})
 
             ' The loop re-sorts every pass and always handles item 0. A created suggestion leaves
             ' its entry in the list. The entry drops out only once SetNextCycle in
@@ -369,6 +371,14 @@ Namespace FA367.DocServer
                 End Try
             End While
 
+            ' A simulation leaves the next dates and active flags of the regular postings as they were.
+            If simulationJournal IsNot Nothing Then
+                For Each kvp In SavedNextDates
+                    kvp.Key.Repitition.NextDate = kvp.Value.NextDate
+                    kvp.Key.Repitition.Active = kvp.Value.Active
+                Next
+            End If
+
             ' Raised once per call, and only if at least one suggestion was made. It is raised
             ' even when the target is a simulation journal.
             If hasSuggestions Then
@@ -383,14 +393,14 @@ Namespace FA367.DocServer
                 Dim newPost As JournalPosting = regPost
 
                 Try
-                    newPost.Text = RenderBuchungstext(newPost.Text, newPost.Date)
+                    newPost.Text = RenderBuchungstext(newPost.TextOriginal, newPost.Date)
                 Catch ex As Exception
                 End Try
 
-                ' SetNextCycle runs only after Add succeeds. An exception from either is
-                ' swallowed, and the caller gets no sign of it.
-                WhichJournal.Add(newPost, PostingEnums.PostingAddFlags.NORMAL)
+                ' SetNextCycle runs before Add, so a failing Add still advances the cycle. An
+                ' exception from either is swallowed, and the caller gets no sign of it.
                 regPost.Repitition.SetNextCycle()
+                WhichJournal.Add(newPost, PostingEnums.PostingAddFlags.NORMAL)
             Catch ex As Exception
             End Try
         End Sub
