@@ -250,7 +250,7 @@ Namespace FA367.DocServer
         End Function
         Public Function GetFirstNeedsRecalc() As LinkedPosting(Of T)
             If Not NeedsRecalc Then Return Nothing
-            If _PreviousItem Is Nothing Then Return Me
+            If _PreviousItem Is Nothing OrElse Not _PreviousItem.NeedsRecalc Then Return Me
             Return _PreviousItem.GetFirstNeedsRecalc
 
         End Function
