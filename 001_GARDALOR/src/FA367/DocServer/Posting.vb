@@ -102,7 +102,7 @@ Namespace FA367.DocServer
             Set(value As Date)
                 If value <> _Date Then
                     [Date] = value
-                    OnValueChanged()
+                    If _Date = value Then OnValueChanged()
                 End If
             End Set
         End Property
@@ -238,7 +238,7 @@ Namespace FA367.DocServer
         Friend Sub New(SetDefValues As Boolean, doc As Document)
             Me.New(doc)
             If SetDefValues Then
-                SetDefaultValues()
+                SetDefaultValues(doc)
             End If
         End Sub
 
@@ -533,7 +533,7 @@ Namespace FA367.DocServer
         Public Overloads Sub SetDefaultValues(doc As Document)
 
             ' standard date is last Date
-            If doc.LastDate().HasValue Then
+            If doc IsNot Nothing AndAlso doc.LastDate().HasValue Then
                 [Date] = doc.LastDate().Value
             Else
                 [Date] = Today
@@ -613,9 +613,9 @@ Namespace FA367.DocServer
                 ' change events.
                 ToPosting._PostingType = _PostingType
                 ToPosting._GUID = _GUID
-                .Amount = Amount
+                .Amount = MyBase.Amount
                 ToPosting._DebitGroup = _DebitGroup
-                ToPosting._Text = Me.Text
+                ToPosting._Text = _Text
                 .InterestType = InterestType
                 .InterestRateValue = InterestRateValue
                 ' copy reference cluster
