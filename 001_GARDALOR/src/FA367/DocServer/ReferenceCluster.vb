@@ -330,6 +330,7 @@ Namespace FA367.DocServer
         Public Function AddReference(AccountKey As AccountKey, BasePostingDate As Date, Optional Amount As Decimal = 0) As Reference
             reporting.Write("ReferenceGroup.AddReference(AccountKey, BasePostingDate [, Amount] " & AccountKey.AccountID & "...)")
             Dim ref As New Reference(BasePostingDate, AccountKey, Amount)
+            ref.Resolved = True
             ' A reference is added even if its key is already in the group.
             _references.Add(ref)
             Return ref
@@ -499,6 +500,7 @@ Namespace FA367.DocServer
 
             Friend Sub Resolve(pos As Posting)
                 _Date = pos.Date
+                Resolved = True
             End Sub
         End Class
     End Class
