@@ -42,6 +42,7 @@ Public Class Server
                     _Configuration = Core.GetConfigReader.GetConfiguration
                 Catch ex As Exception
                     Reporting.ErrorMessage("Fehler in Server.Initialize beim Einlesen der Konfiguration:", ex)
+                    initializing = False
                     Throw New ApplicationException("Fehler in Server.Initialize beim Einlesen der Konfiguration:", ex)
                 End Try
 
