@@ -61,13 +61,8 @@ Public Class User
         Dim identity As WindowsIdentity, principal As WindowsPrincipal
         identity = WindowsIdentity.GetCurrent()
         principal = New WindowsPrincipal(identity)
-        ' The short name is checked before the Windows role, so it gives rights even without local
-        ' administrator membership.
-        If Me.ShortName = "SUP" Then
-            Return True
-        ElseIf principal.IsInRole(WindowsBuiltInRole.Administrator) Then
-            Return True
-        ElseIf Me.UserID = "MUSTERMX" Then
+        ' Membership in the local administrators role gives rights.
+        If principal.IsInRole(WindowsBuiltInRole.Administrator) Then
             Return True
         End If
 
