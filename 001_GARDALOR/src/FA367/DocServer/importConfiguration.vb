@@ -22,8 +22,8 @@ Public Class importConfiguration
                 Dim colName As String = col.ColumnName
                 Dim value As String = row(colName).ToString
 
-                ' Earlier rows of this column may already have claimed other roles, so one column
-                ' can end up holding several roles.
+                ' Once a row of this column has claimed a role, its remaining rows are skipped;
+                ' only a posting type column may still become the text column.
                 If IsDate(value) AndAlso Not config._ColumnDefinitions.ContainsKey(importColumnEnum.DateColumn) Then
                     config._ColumnDefinitions.Add(importColumnEnum.DateColumn, colName)
                     Exit For
@@ -31,12 +31,15 @@ Public Class importConfiguration
 
                 If value.Contains("%") AndAlso Not config._ColumnDefinitions.ContainsKey(importColumnEnum.InterestColumn) Then
                     config._ColumnDefinitions.Add(importColumnEnum.InterestColumn, colName)
+                    Exit For
                 ElseIf IsNumeric(value) AndAlso Not config._ColumnDefinitions.ContainsKey(importColumnEnum.AmountColumn) Then
                     config._ColumnDefinitions.Add(importColumnEnum.AmountColumn, colName)
+                    Exit For
                 ElseIf Not config._ColumnDefinitions.ContainsKey(importColumnEnum.PostingTypeColumn) AndAlso PostingTypeDetector.PostingBaseAndType(value).PostingType <> 0 Then
                     config._ColumnDefinitions.Add(importColumnEnum.PostingTypeColumn, colName)
                 ElseIf Not config._ColumnDefinitions.ContainsKey(importColumnEnum.TextColumn) Then
                     config._ColumnDefinitions.Add(importColumnEnum.TextColumn, colName)
+                    Exit For
                 End If
             Next
 
