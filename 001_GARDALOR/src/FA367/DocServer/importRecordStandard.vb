@@ -40,8 +40,8 @@ Public Class importRecordStandard
                         InterestType = InterestValue.InterestModeEnum.None
                         If config.ColumnDefinitions.ContainsKey(importConfiguration.importColumnEnum.InterestColumn) Then
                             inputColName = config.ColumnDefinitions(importConfiguration.importColumnEnum.InterestColumn)
-                            Dim inputValIntR As String = dr(inputColName)
-                            If IsNumeric(dr(inputColName)) Then
+                            Dim inputValIntR As String = CStr(dr(inputColName)).Replace("%", "").Trim()
+                            If IsNumeric(inputValIntR) Then
                                 InterestRateValue = Toolbox.Tools.XVal(inputValIntR)
                             End If
                         End If
@@ -72,7 +72,7 @@ Public Class importRecordStandard
                                     End If
                                 Else
                                     If InterestType = InterestValue.InterestModeEnum.None Then
-                                        If Not config.ColumnDefinitions.ContainsKey(importConfiguration.importColumnEnum.InterestColumn) Then
+                                        If config.ColumnDefinitions.ContainsKey(importConfiguration.importColumnEnum.InterestColumn) Then
                                             If Me.Buchungstyp = PostingTypeEnum.Forderungsänderung Then
                                                 InterestType = doc.Head.Hauptforderung.InterestType
                                             ElseIf Me.Buchungstyp = PostingTypeEnum.festgesetzteKosten Then
@@ -147,9 +147,9 @@ Public Class importRecordStandard
     ''' </summary>
     Public Function Buchungstyp() As PostingTypeEnum
         If Amount > 0 Then
-            If Text.ToLower.Contains("rechnung") Or Text.ToLower.Contains("forderung") Or Text.ToLower.Contains("vertrag") Then
+            If If(Text, "").ToLower.Contains("rechnung") Or If(Text, "").ToLower.Contains("forderung") Or If(Text, "").ToLower.Contains("vertrag") Then
                 Return PostingTypeEnum.Forderungsänderung
-            ElseIf Text.ToLower.Contains("kosten") Then
+            ElseIf If(Text, "").ToLower.Contains("kosten") Then
                 If InterestRateValue = 0 Then
                     Return PostingTypeEnum.unverzinslicheKosten
                 Else
