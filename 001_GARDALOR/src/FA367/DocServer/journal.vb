@@ -71,6 +71,11 @@ Public Class Journal(Of T As Interfaces.IDatedPosting)
 
         Call reporting.Write("Journal.Add : PostingID = " & Posting.ID)
 
+        If _Dictionary.ContainsKey(Posting.ID) Then
+            Call AddEntry(Posting)
+            Exit Sub
+        End If
+
         ' Taken before any change, so PostingAdded handlers can compare the old latest date with
         ' the new posting.
         Dim VormaligerMaxDate As Date? = _maxDate
@@ -120,8 +125,8 @@ Public Class Journal(Of T As Interfaces.IDatedPosting)
         ' This is the ID added last, not the ID of the latest-dated posting.
         _LastID = Posting.ID
 
-        ' If AddEntry rejects the posting, for example because of a duplicate ID, it only logs the
-        ' error. Add then still continues and raises PostingAdded.
+        ' A posting with a duplicate ID is handed to AddEntry above only to log the error, and Add
+        ' returns without changing the journal or raising PostingAdded.
         AddEntry(Posting)
 
         If _NeedsResort Then
@@ -592,6 +597,7 @@ Public Class Journal(Of T As Interfaces.IDatedPosting)
             If x.Date < y.Date Then Return -1
             If x.Date = y.Date Then ' bei gleichem Datum:
                 If x.IsTemporary AndAlso y.IsTemporary = False Then
+                    HasBeenSorted = True
                     Return 1
                 End If
                 If y.IsTemporary AndAlso x.IsTemporary = False Then
@@ -608,6 +614,9 @@ Public Class Journal(Of T As Interfaces.IDatedPosting)
                         If x.Text IsNot Nothing AndAlso Left(x.Text.ToLower, 5) = "haupt" Then
                             If x.Text = y.Text Then
                                 Return 0
+                            ElseIf y.Text IsNot Nothing AndAlso Left(y.Text.ToLower, 5) = "haupt" AndAlso String.CompareOrdinal(x.Text, y.Text) > 0 Then
+                                HasBeenSorted = True
+                                Return 1
                             Else
                                 Return -1
                             End If
