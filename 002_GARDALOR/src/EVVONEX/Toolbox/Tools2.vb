@@ -91,7 +91,7 @@ Public Class Tools2
     Public Shared Function CouldBeVariableName(Name As String) As Boolean
         ' The first character must be an ASCII letter; umlauts, digits and "_" are allowed only
         ' after it.
-        If InStr("abcdefghijklmnopqrstuvwxyz", Left(Name, 1).ToLower) > 0 Then
+        If Len(Name) > 0 AndAlso InStr("abcdefghijklmnopqrstuvwxyz", Left(Name, 1).ToLower) > 0 Then
             If CharOnly(Name.ToLower, "abcdefghijklmnopqrstuvwxyzöäüß1234567890_") = Name.ToLower Then
                 Return True
             End If
@@ -318,7 +318,7 @@ Public Class Tools2
         Deutsch(3) = "eintausend"
         Deutsch2(3) = "tausend"
         'Zahl in Gruppen zu je 3 Stellen formatieren und als String-Wert zurückgeben
-        Dim Input = LTrim(Str(Betrag))
+        Dim Input = LTrim(Str(Fix(Math.Abs(Betrag))))
         ' Str puts a leading blank before positive numbers, so LTrim is needed before padding. The
         ' padding assumes at most 12 digits, giving four 3-digit groups: milliarden, millionen,
         ' tausend, units. Example: 1234 becomes "000000001234", so "eintausend" plus
@@ -341,7 +341,7 @@ Public Class Tools2
                 End If
             End If
         Next
-        Return Ausgabe(1) & Ausgabe(2) & Ausgabe(3) & Ausgabe(4)
+        Return If(Betrag < 0, "minus", "") & Ausgabe(1) & Ausgabe(2) & Ausgabe(3) & Ausgabe(4)
     End Function
     Public Shared Function SeperateCamelCase(Text As String) As String
         'Funktion trennt alles was groß ist mit " " ab
