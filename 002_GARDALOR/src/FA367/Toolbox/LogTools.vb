@@ -100,7 +100,9 @@ Public Class LogTools
         If LogLevel > myLogLevel Then Exit Sub
         ' The path is fixed by the first message that passes the filter. Later LogFileName
         ' arguments are ignored while GlobalConfig.LogFilePath stays set.
-        If GlobalConfig.LogFilePath = "" Then GlobalConfig.LogFilePath = GetLogFilePath(LogFileName)
+        SyncLock logSyncLock
+            If GlobalConfig.LogFilePath = "" Then GlobalConfig.LogFilePath = GetLogFilePath(LogFileName)
+        End SyncLock
         'Datum und Zeit Format: 2024-06-13 14:05:30.123
         Dim formattedDateTime As String = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss.fff")
         Dim logMessage As String = $"[{formattedDateTime}] {message}"
@@ -172,24 +174,30 @@ Public Class LogTools
     Public Shared Sub LogCPUInfo()
         ' Win32_Processor returns one instance per physical processor, so multi-socket machines
         ' log several lines.
-        Dim mosProcessor As New ManagementObjectSearcher("SELECT * FROM Win32_Processor")
-        For Each moProcessor As ManagementObject In mosProcessor.Get()
-            Dim name = moProcessor("Name").ToString()
-            Dim cores = moProcessor("NumberOfCores").ToString()
-            Dim logicalProcessors = moProcessor("NumberOfLogicalProcessors").ToString()
-            LogMessage($"CPU: {name}, Kerne: {cores}, Logische Prozessoren: {logicalProcessors}")
-        Next
+        Using mosProcessor As New ManagementObjectSearcher("SELECT * FROM Win32_Processor")
+            Using mocProcessor As ManagementObjectCollection = mosProcessor.Get()
+                For Each moProcessor As ManagementObject In mocProcessor
+                    Dim name = moProcessor("Name").ToString()
+                    Dim cores = moProcessor("NumberOfCores").ToString()
+                    Dim logicalProcessors = moProcessor("NumberOfLogicalProcessors").ToString()
+                    LogMessage($"CPU: {name}, Kerne: {cores}, Logische Prozessoren: {logicalProcessors}")
+                Next
+            End Using
+        End Using
     End Sub
 
     Public Shared Sub LogRAMInfo()
-        Dim mosRam As New ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem")
-        For Each moRam As ManagementObject In mosRam.Get()
-            ' WMI reports these values in kilobytes; integer division gives whole megabytes, e.g.
-            ' 16777216 KB becomes 16384 MB.
-            Dim totalMemory = (CLng(moRam("TotalVisibleMemorySize")) \ 1024).ToString()
-            Dim freeMemory = (CLng(moRam("FreePhysicalMemory")) \ 1024).ToString()
-            LogMessage($"RAM: Gesamtspeicher {totalMemory} MB, Verfügbarer Speicher {freeMemory} MB")
-        Next
+        Using mosRam As New ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem")
+            Using mocRam As ManagementObjectCollection = mosRam.Get()
+                For Each moRam As ManagementObject In mocRam
+                    ' WMI reports these values in kilobytes; integer division gives whole megabytes, e.g.
+                    ' 16777216 KB becomes 16384 MB.
+                    Dim totalMemory = (CLng(moRam("TotalVisibleMemorySize")) \ 1024).ToString()
+                    Dim freeMemory = (CLng(moRam("FreePhysicalMemory")) \ 1024).ToString()
+                    LogMessage($"RAM: Gesamtspeicher {totalMemory} MB, Verfügbarer Speicher {freeMemory} MB")
+                Next
+            End Using
+        End Using
     End Sub
 
     Public Shared Sub LogScreenResolution()
