@@ -467,7 +467,7 @@ Public Class Tools
             '7zG x.exe -s [Dateien] -d[Ausgabeverzeichnis] 
             '[Dateien] sind die Dateien, die ignoriert werden sollen. In der Regel “Setup.exe” 
             'Ausgabeverzeichnis ist das Verzeichnis in dem die Kopierten Daten landen sollen. Bitte dabei den Backslash weg lassen.
-            Shell("""" & SfxExePath & """" & " -s -d" & DestinationPath, AppWinStyle.MinimizedNoFocus, True, 20000)
+            Shell("""" & SfxExePath & """" & " -s -d""" & DestinationPath.TrimEnd("\"c) & """", AppWinStyle.MinimizedNoFocus, True, 20000)
         Else
             Try
                 Directory.Delete(DestinationPath)
@@ -573,7 +573,7 @@ Public Class Tools
     End Function
 
     Public Shared Function CouldBeVariableName(ByVal Name As String) As Boolean
-        If InStr("abcdefghijklmnopqrstuvwxyz", Left(Name, 1).ToLower) > 0 AndAlso
+        If Len(Name) > 0 AndAlso InStr("abcdefghijklmnopqrstuvwxyz", Left(Name, 1).ToLower) > 0 AndAlso
            CharOnly(Name.ToLower, "abcdefghijklmnopqrstuvwxyzöäüß1234567890_") = Name.ToLower Then
             Return True
         End If
@@ -681,7 +681,7 @@ Public Class Tools
         StrWork(3) = "eintausend"
         StrWork2(3) = "tausend"
 
-        strBetrag = LTrim(Str(Betrag))
+        strBetrag = LTrim(Str(Fix(Math.Abs(Betrag))))
         strBetrag = Repeat("0", 12 - Len(strBetrag)) & strBetrag
 
         For i = 1 To 4
@@ -698,7 +698,7 @@ Public Class Tools
                 End If
             End If
         Next i
-        BetragInWorten = Result(1) & Result(2) & Result(3) & Result(4)
+        BetragInWorten = If(Betrag < 0, "minus", "") & Result(1) & Result(2) & Result(3) & Result(4)
         Return BetragInWorten
     End Function
 
@@ -775,9 +775,9 @@ Public Class Tools
     Public Shared Function CreateNewSymbolicLink(ByVal linkName As String, ByVal targetName As String) As Boolean
         If Not SymbolicLinker.CreateSymbolicLink(linkName, targetName, SymbolicLinker.SymbolicLink.File) Then
             Console.WriteLine(Marshal.GetLastWin32Error())
-            Return True
+            Return False
         End If
-        Return False
+        Return True
     End Function
 
 End Class
