@@ -35,17 +35,17 @@ Public Class frmShowError
     End Sub
 
     Private Sub SendMapi()
-        Dim strHeader As String = "Programmversion: " & Version & "%0AWinword: " & GARDALOR.FA367.Toolbox.Tools.WordVersion() & "%0AMailclient: " & Tools.DefaultMailClient() & "%0AWindows: " & Environment.OSVersion.ToString() & " /" & Tools.GetSystemArchitecture() & "%0AZeit: " & Format(Time, "yyyy-MM-dd HH:mm:ss") & "%0A" & Message & "%0A"
+        Dim strHeader As String = "Programmversion: " & Version & "%0AWinword: " & GARDALOR.FA367.Toolbox.Tools.WordVersion() & "%0AMailclient: " & Tools.DefaultMailClient() & "%0AWindows: " & Environment.OSVersion.ToString() & " /" & Tools.GetSystemArchitecture() & "%0AZeit: " & Format(Time, "yyyy-MM-dd HH:mm:ss") & "%0A" & System.Uri.EscapeDataString(If(Message, "")) & "%0A"
 
         ' This string becomes a mailto URL. Line breaks become %0A here and spaces become %20 on
-        ' the next line. No other characters are escaped.
+        ' the next line. Message, stack trace and user note are escaped in full beforehand.
         Dim strBody As String = Replace("mailto:it@firma.example?subject=" & "Fehler in der Forderungsaufstellung" _
                 & "&body=" _
                 & "Fehler in der Forderungsaufstellung:%0A" _
                 & strHeader _
-                & Exception.StackTrace _
+                & System.Uri.EscapeDataString(If(Exception.StackTrace, "")) _
                 & "%0A" _
-                & txtErrorMessage.Text _
+                & System.Uri.EscapeDataString(If(txtErrorMessage.Text, "")) _
                 , vbCrLf, "%0A")
         strBody = Replace(strBody, " ", "%20")
         ' All control text has already been copied into strBody, so closing before starting the
@@ -134,7 +134,7 @@ Public Class frmShowError
         ' as text unless the user clears it.
         If txtErrorMessage.Text.Trim() <> "" Then
             strBody = strBody & "Benutzer-Nachricht:" & vbCrLf
-            strBody = strBody & txtErrorMessage.Text
+            strBody = strBody & txtErrorMessage.Text & vbCrLf
             strBody = strBody & "--------------------------------------------------------------" & vbCrLf
         End If
 
