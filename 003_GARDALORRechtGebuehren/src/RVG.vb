@@ -115,7 +115,7 @@ Public Class RVG
                     New GebuehrenMatrix With {.SchwellWert = 50000, .StartGebuehr = 0, .Schrittweite = 5000, .Erhoehung = 72},
                     New GebuehrenMatrix With {.SchwellWert = 200000, .StartGebuehr = 0, .Schrittweite = 15000, .Erhoehung = 77},
                     New GebuehrenMatrix With {.SchwellWert = 500000, .StartGebuehr = 0, .Schrittweite = 30000, .Erhoehung = 118},
-                    New GebuehrenMatrix With {.SchwellWert = 999999999999, .StartGebuehr = 0, .Schrittweite = 30000, .Erhoehung = 118}
+                    New GebuehrenMatrix With {.SchwellWert = 999999999999, .StartGebuehr = 0, .Schrittweite = 50000, .Erhoehung = 150}
                     }
         Return result
     End Function
@@ -181,7 +181,7 @@ Public Class RVG
         If GebuehrenArt = WelcheGebuehrEnum.Auslagenpauschale Then
             Text = "Auslagenpauschale, " & Format(RvgGebuehr(Streitwert, GebuehrenArt, Instanz, Version), "##0.00 €")
         Else
-            Text = GebuehrenArt.ToString & " " & Instanz & ". Instanz  " & Format(RvgGebuehrFaktor(GebuehrenArt, Instanz), "#0.0") & "-fach = " & Format(RvgGebuehr(Streitwert, GebuehrenArt, Instanz, Version), "#,##0.00 €")
+            Text = GebuehrenArt.ToString & " " & If(Instanz >= InstanzEnum.ErsteInstanz, CInt(Instanz - InstanzEnum.ErsteInstanz + 1), CInt(Instanz)) & ". Instanz  " & Format(RvgGebuehrFaktor(GebuehrenArt, Instanz), "#0.0") & "-fach = " & Format(RvgGebuehr(Streitwert, GebuehrenArt, Instanz, Version), "#,##0.00 €")
         End If
         Return Text
     End Function
@@ -251,7 +251,7 @@ Public Class RVG
                         'ist Gesamthöhe ohne Abzug der Anrechnung
                         Return 1.2D
                     Case InstanzEnum.ErsteInstanz
-                        Return 1.0D
+                        Return 1.2D
                     Case InstanzEnum.ZweiteInstanz
                         Return 1.2D
                     Case InstanzEnum.DritteInstanz

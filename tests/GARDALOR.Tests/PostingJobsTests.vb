@@ -393,12 +393,12 @@ Public Class PostingJobsTests
     End Sub
 
     ' Buchungen > Standard-Prozesskosten, value in dispute 10.000 EUR, first instance: lawyer 1,3
-    ' Verfahrensgebühr + 1,0 Terminsgebühr + 20 EUR flat rate + 19 % VAT, court 3,0 fees. Booked
+    ' Verfahrensgebühr + 1,2 Terminsgebühr (VV 3104) + 20 EUR flat rate + 19 % VAT, court 3,0 fees. Booked
     ' today the tables of 2025 apply (single fee 652 / 283 EUR); a booking date of 01.01.2024
     ' takes those of 2021 (614 / 266 EUR).
     <Theory>
-    <InlineData("", 1808.32, 849)>       ' (847,60 + 652 + 20) x 1,19
-    <InlineData("01.01.2024", 1704.32, 798)>    ' (798,20 + 614 + 20) x 1,19
+    <InlineData("", 1963.5, 849)>       ' (847,60 + 782,40 + 20) x 1,19
+    <InlineData("01.01.2024", 1850.45, 798)>    ' (798,20 + 736,80 + 20) x 1,19
     Public Sub Prozesskosten_BuchtGebuehrenNachTabelle(buchungsdatum As String, anwalt As Double, gericht As Double)
         Dim datum As Date = If(buchungsdatum = "", Today, Date.ParseExact(buchungsdatum, "dd.MM.yyyy", CultureInfo.InvariantCulture))
         Dim kosten As List(Of JournalPosting) = Nothing
