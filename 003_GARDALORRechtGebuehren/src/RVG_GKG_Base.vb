@@ -141,15 +141,14 @@ Public MustInherit Class RVG_GKG_Base
 
     Public ReadOnly Property GetVersions As Dictionary(Of Integer, String)
         Get
-            ' The cache is Shared, so it is filled once by the first instance that asks and then
-            ' returned for every instance. It treats keys 0 to Count - 1 as version numbers.
-            If _TabellenBezeichnungen Is Nothing Then
-                _TabellenBezeichnungen = New Dictionary(Of Integer, String)
-                For i = 0 To TabelleVersionNachDatum.Keys.Count - 1
-                    _TabellenBezeichnungen.Add(i, TabelleVersionen(i).title)
-                Next
-            End If
-            Return _TabellenBezeichnungen
+            ' The titles are built from this instance's tables on each call, and the Shared field
+            ' keeps the list built last. It treats keys 0 to Count - 1 as version numbers.
+            Dim bezeichnungen As New Dictionary(Of Integer, String)
+            For i = 0 To TabelleVersionNachDatum.Keys.Count - 1
+                bezeichnungen.Add(i, TabelleVersionen(i).title)
+            Next
+            _TabellenBezeichnungen = bezeichnungen
+            Return bezeichnungen
 
         End Get
     End Property
