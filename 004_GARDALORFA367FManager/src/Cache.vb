@@ -266,6 +266,7 @@ Public Class Cache
                 ReadDocumentData(doc, Session, CR)
                 EnqueueCacheRecordPriority(CR)
             Catch ex As Exception
+                LogMessage($"UpdateCacheRecordPriority: Fehler bei {doc.Filename}: {ex.Message}", , LogLevelEnum.Errors)
             End Try
         End If
     End Sub
@@ -501,12 +502,12 @@ Public Class Cache
     Private Sub StartWork(ForceReloadAll As Boolean)
         If _BW Is Nothing Then
             _BW = New System.ComponentModel.BackgroundWorker
-        ElseIf _BW.IsBusy Then
-            ' Waits once for 500 ms. If the worker is still busy, this request is dropped and not
-            ' queued.
+        ElseIf _BW.IsBusy OrElse (countdown IsNot Nothing AndAlso Not countdown.IsSet) Then
+            ' Waits once for 500 ms. If the worker is still busy or files are still being
+            ' calculated, this request is dropped and not queued.
             Threading.Thread.Sleep(500)
         End If
-        If Not _BW.IsBusy Then
+        If Not _BW.IsBusy AndAlso (countdown Is Nothing OrElse countdown.IsSet) Then
             _BW.RunWorkerAsync(ForceReloadAll)
         End If
     End Sub
@@ -771,6 +772,8 @@ Public Class Cache
         LogMessage("---------------------------------------------------------------------------------------------------------------", , LogLevelEnum.Info)
         LogMessage("Starte AddInformation...", , LogLevelEnum.Info)
         SetDataRowCounter = 0
+        Interlocked.Exchange(completedTasks, 0)
+        lastUpdatePercentage = 0
         Dim fileCounter As Integer = 0
         ' Keeps four processors free but never goes below 2. Example: 8 processors give 4 threads,
         ' 4 or fewer give 2.
@@ -1025,10 +1028,11 @@ Public Class Cache
 
     Private Sub SetDataRow(DR As DataRow, FileData As CacheRecord, Optional IsUpdate As Boolean = False, Optional LockNeeded As Boolean = True)
         Dim lockTaken As Boolean = False
+        Dim lockedTable As DataTable = _dtFiles
         Try
             ' Waits at most 0.5 s for the table. On timeout the update is dropped (logged below)
             ' and not retried.
-            If LockNeeded Then lockTaken = Monitor.TryEnter(_dtFiles, TimeSpan.FromSeconds(0.5))
+            If LockNeeded Then lockTaken = Monitor.TryEnter(lockedTable, TimeSpan.FromSeconds(0.5))
             If Not LockNeeded OrElse lockTaken Then
                 SetDataRowCounter += 1
 
@@ -1216,7 +1220,7 @@ Public Class Cache
             End If
         Finally
             If lockTaken Then
-                Monitor.Exit(_dtFiles)
+                Monitor.Exit(lockedTable)
             End If
         End Try
     End Sub
@@ -1531,7 +1535,7 @@ Public Class Cache
                 LogMessage($"ReadDocumentData {documentToShow.Filename}: Keine vorliegenden Buchungen gefunden!", , LogLevelEnum.Debug)
             End If
             If documentToShow.RegularPostings IsNot Nothing AndAlso documentToShow.RegularPostings.Count > 0 Then
-                Dim RPActive = (From z As DocServer.RegularPosting In documentToShow.RegularPostings.Dictionary.Values Where z.Repitition.Active AndAlso z.Repitition.NextDate > Today).DefaultIfEmpty
+                Dim RPActive = (From z As DocServer.RegularPosting In documentToShow.RegularPostings.Dictionary.Values Where z.Repitition.Active AndAlso z.Repitition.NextDate > Today)
                 If RPActive IsNot Nothing Then
                     .AnzahlRBuchungen = (From z In RPActive).Count
                 End If
