@@ -38,7 +38,7 @@ Public Class CacheTools
     ''' Folders whose names start with "." are skipped.
     ''' </summary>
     Public Shared Function GetFiles(Folder As String, Optional force As Boolean = True) As List(Of String)
-        Dim RetVal As List(Of String) = Nothing
+        Dim RetVal As New List(Of String)
         Try
             RetVal = IO.Directory.GetFiles(Folder, "*.367", IO.SearchOption.TopDirectoryOnly).ToList
         Catch ex As Exception
@@ -48,7 +48,12 @@ Public Class CacheTools
                         & "Bitte prüfen Sie Ihre Pfad-Einstellungen und das lokale Benutzerverzeichnis 'AppData'!", ex, MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
 
-        Dim SubDirectories As List(Of String) = IO.Directory.GetDirectories(Folder).ToList
+        Dim SubDirectories As New List(Of String)
+        Try
+            SubDirectories = IO.Directory.GetDirectories(Folder).ToList
+        Catch ex As Exception
+
+        End Try
         ' Starts with the direct subfolders. The loop below adds their own subfolders, so both
         ' levels are searched in one pass.
         Dim BasePaths As List(Of String) = (From d In SubDirectories Select d).ToList
