@@ -57,6 +57,7 @@ Public Class api_release
 		End If
 		If die_version.minor = current.Minor Then
 			If release > current.Build Then Return True
+			If release < current.Build Then Return False
 		Else
 			Return False
 		End If
