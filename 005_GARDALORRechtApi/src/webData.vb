@@ -147,7 +147,7 @@ Public Class webData
     End Function
 
     Public Shared Function AktuellerPreis() As api_PriceList
-        Return webTools.GetCurrentPrice(Preisliste())
+        Return webTools.GetCurrentPrice(Preisliste().OrderByDescending(Function(x) x.gueltig_ab))
     End Function
     Public Const PRODUCT_BELTENIX As Integer = 1
 
@@ -196,14 +196,14 @@ Public Class webData
     End Property
 
     ''' <summary>
-    ''' Returns the first entry, in list order, for the edition whose start date is not after Wann.
-    ''' The result depends on the list's order. No match, or any exception, gives Nothing.
+    ''' Returns the entry with the latest start date not after Wann for the edition.
+    ''' Entries with equal start dates keep their list order. No match, or any exception, gives Nothing.
     ''' </summary>
     Public Shared Function getPrice(Optional edition As api_edition = Nothing, Optional Wann As Nullable(Of DateTime) = Nothing) As api_PriceList
         If Wann Is Nothing Then Wann = Date.Today
         If edition Is Nothing Then edition = Edition_BELTENIX
         Try
-            For Each item In Preisliste
+            For Each item In Preisliste().OrderByDescending(Function(x) x.gueltig_ab)
                 If edition Is Nothing Then edition = Edition_BELTENIX
                 If item.gueltig_ab <= Wann.Value AndAlso item.edition = edition.id Then
                     Return item
