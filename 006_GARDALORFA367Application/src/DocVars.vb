@@ -20,7 +20,7 @@ Partial Friend Class DocVars
         Return ReadVariable(Doc, "DokumentDbf")
     End Function
     Public Shared Function AdressatDbf(ByVal Doc As Microsoft.Office.Interop.Word.Document) As String
-        Return ReadVariable(Doc, "DokumentDbf")
+        Return ReadVariable(Doc, "AdressatDbf")
     End Function
 
     'Zinstextfelder in Forderungsaufstellung
