@@ -76,7 +76,7 @@ Public Module EmailTemplates
     Public Function GetFileName(displayName As String) As String
         ' Adds the extension only if it is missing, so "Mahnung" and "Mahnung.mail367" both give
         ' "Mahnung.mail367".
-        If Not displayName.EndsWith(TEMPLATE_EXT) Then
+        If Not displayName.EndsWith(TEMPLATE_EXT, StringComparison.OrdinalIgnoreCase) Then
             Return displayName + TEMPLATE_EXT
         Else
             Return displayName
@@ -140,6 +140,7 @@ Public Module EmailTemplates
         ' Standard.mail367 always sorts first, and the rest sort by name ignoring case. {"b",
         ' "Standard.mail367", "A"} becomes {"Standard.mail367", "A", "b"}.
         list.Sort(Function(a, b)
+                      If a = b Then Return 0
                       If a = DEFAULT_TEMPLATE Then Return -1
                       If b = DEFAULT_TEMPLATE Then Return 1
                       Return String.Compare(a, b, StringComparison.OrdinalIgnoreCase)
@@ -198,7 +199,7 @@ Public Module EmailTemplates
         ' The file name is used as given apart from the extension, and an existing file is
         ' overwritten. The content should follow the BETREFF format that ParseTemplateContent
         ' expects.
-        If Not fullPath.EndsWith(TEMPLATE_EXT) Then fullPath += TEMPLATE_EXT
+        If Not fullPath.EndsWith(TEMPLATE_EXT, StringComparison.OrdinalIgnoreCase) Then fullPath += TEMPLATE_EXT
         IO.File.WriteAllText(fullPath, content, System.Text.Encoding.UTF8)
     End Sub
 
