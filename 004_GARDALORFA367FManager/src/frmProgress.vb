@@ -43,6 +43,7 @@ Public Class frmProgress
         If Me.InvokeRequired Then
             ' Invoke blocks the worker until the UI thread has applied the update.
             Me.Invoke(New Action(Of Integer, Integer)(AddressOf UpdateProgress), current, total)
+            Return
         Else
             ' The bar shows a percentage, e.g. 37 of 200 gives 18.5, which CInt rounds to 18.
             ' Total must be above zero and current at most total, or the value leaves 0 to 100 and
