@@ -131,6 +131,7 @@ Public Class ImportPaymentController
                 File.Move(filename, Res)
             Catch ex As Exception
                 Messaging.ShowErrBox($"Fehler beim Verschieben der Datei {filename} nach {Res}", ex, MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                Res = filename
             End Try
         End If
         PrepareImport(Res, definition)
@@ -574,14 +575,15 @@ Public Class ImportPaymentController
                     lockStream.Dispose()
                 End If
 
-                ' Lockdatei löschen, sofern sie existiert
-                If File.Exists(lockFilePath) Then
+                ' Lockdatei löschen, sofern sie von diesem Aufruf angelegt wurde
+                If lockStream IsNot Nothing AndAlso File.Exists(lockFilePath) Then
                     Try
                         File.Delete(lockFilePath)
                     Catch ex As Exception
                         ' Fehlerbehandlung bei Löschen der Lockdatei
                     End Try
                 End If
+                lockStream = Nothing
             End Try
         Next
 
