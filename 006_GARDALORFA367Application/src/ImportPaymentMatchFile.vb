@@ -71,9 +71,8 @@ Public Class ImportPaymentMatchFile
                     Continue While
                 End If
 
-                ' Every semicolon splits a field, even one inside quotes, so a value must not
-                ' contain a semicolon or the later columns shift.
-                Dim fields As String() = line.Split(delimiter)
+                ' Semicolons inside quotes stay part of the value; only those outside quotes split fields.
+                Dim fields As String() = SplitCsvLine(line, delimiter)
 
                 Dim record As New ImportPaymentMatchRecord(result) With {
                     .Datum = ParseNullableDate(fields(0), useQuotes),
@@ -88,7 +87,7 @@ Public Class ImportPaymentMatchFile
                 ' and the record is still added.
                 Try
                     record.Matches = ParseMatches(
-                        fields(6), fields(7), fields(8), fields(9)
+                        ImportPaymentController.RemoveOuterQuotes(fields(6)), fields(7), ImportPaymentController.RemoveOuterQuotes(fields(8)), fields(9)
                     )
                 Catch ex As Exception
                     Dim msg = ex.Message
@@ -114,12 +113,12 @@ Public Class ImportPaymentMatchFile
 
         Dim cache As FManager.Cache = My.Application.FM_Cache
 
-        Dim cacheRecord As FManager.CacheRecord = cache.GetCacheRecordByFullpath(findFile1, False)
+        Dim cacheRecord As FManager.CacheRecord = If(findFile1 = "", Nothing, cache.GetCacheRecordByFullpath(findFile1, False))
         matches.Add(New ImportPaymentMatchRecord.ImportPaymentCacheRecordmatchWrapper() With {
         .FindFile = findFile1, .Score = ParseNullableInteger(score1), .CacheRecord = cacheRecord
     })
 
-        cacheRecord = cache.GetCacheRecordByFullpath(findFile2, False)
+        cacheRecord = If(findFile2 = "", Nothing, cache.GetCacheRecordByFullpath(findFile2, False))
         matches.Add(New ImportPaymentMatchRecord.ImportPaymentCacheRecordmatchWrapper() With {
         .FindFile = findFile2, .Score = ParseNullableInteger(score2), .CacheRecord = cacheRecord
     })
@@ -155,6 +154,26 @@ Public Class ImportPaymentMatchFile
         Return value
     End Function
 
+
+    Private Shared Function SplitCsvLine(line As String, delimiter As Char) As String()
+        Dim fields As New List(Of String)
+        Dim current As New System.Text.StringBuilder()
+        Dim inQuotes As Boolean = False
+        For Each ch As Char In line
+            If ch = """"c Then
+                inQuotes = Not inQuotes
+                current.Append(ch)
+            ElseIf ch = delimiter AndAlso Not inQuotes Then
+                fields.Add(current.ToString())
+                current.Clear()
+            Else
+                current.Append(ch)
+            End If
+        Next
+        fields.Add(current.ToString())
+        If inQuotes Then Return line.Split(delimiter)
+        Return fields.ToArray()
+    End Function
 
     Private Shared Function ParseNullableDate(value As String, useQuotes As Boolean) As Date?
         value = RemoveOuterQuotes(value)
