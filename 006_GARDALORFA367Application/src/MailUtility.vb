@@ -35,10 +35,9 @@ Module MailUtility
             Try
                 smtpClient.Send(message)
             Catch ex As Exception
-                ' On failure the process waits for console input and then exits with code -1.
+                ' On failure the exception is written to the console and passed to the caller.
                 Console.WriteLine("Exception caught: {0}", ex.ToString())
-                Console.ReadLine()
-                Environment.Exit(-1)
+                Throw
             End Try
         End Using
     End Sub
@@ -77,6 +76,7 @@ Module MailUtility
             Try
                 GetType(MailMessage).GetMethod("Send", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(message, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {mailWriterContentStream, True, True}, Nothing)
             Catch ex As Exception
+                Throw
             End Try
 
             mailWriterContentStream.GetType().GetMethod("Close", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(mailWriterContentStream, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {}, Nothing)
