@@ -13,6 +13,7 @@ Public MustInherit Class PdfOut
     Protected _UseLogo As Boolean = False
     Protected _LogoFile As System.Drawing.Image = Nothing
     Protected _LogoFilename As String = ""
+    Private _LogoFromFilename As XImage = Nothing
     Protected _pageRect As XRect = New PdfSharp.Drawing.XRect(0, 0, 1000, 1000)
     Protected _LogoRect As XRect = New PdfSharp.Drawing.XRect(0, 0, 1000, 1000)
     Protected _destRect As XRect = New PdfSharp.Drawing.XRect(0, 0, 150, 150)
@@ -45,7 +46,7 @@ Public MustInherit Class PdfOut
     ''' <summary>
     ''' The logo image is read from My.Settings.Logo_Filename at most once per instance and only
     ''' when useLogo is True. logoFileName is kept separately as the fallback that NewPage loads
-    ''' on every page.
+    ''' once and reuses on every page.
     ''' </summary>
     Public Overloads Sub CreateNewDocument(ByVal filename As String, Optional ByVal logoFileName As String = "", Optional ByVal useLogo As Boolean = False)
         _LogoFilename = logoFileName
@@ -77,6 +78,8 @@ Public MustInherit Class PdfOut
                             Exit Sub
                         End If
                         _FileName = System.IO.Path.Combine(_Session.DocPath, filename)
+                    Else
+                        _FileName = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(_Session.ActiveDocument.Filename), filename)
                     End If
                 End If
             End If
@@ -673,10 +676,9 @@ Public MustInherit Class PdfOut
 
         Try
             Dim linesPerPage As Integer = MaxLinesPerPage
-            ' The closing frame is drawn only when the Journal entry count is not an exact
-            ' multiple of MaxLinesPerPage. With 30 per page, 61 entries draw it and 60 do not.
-            ' An empty Journal gives 0, so no frame is drawn.
-            If docu.Journal.Dictionary.Count / linesPerPage <> Int(docu.Journal.Dictionary.Count / linesPerPage) Then
+            ' The closing frame is drawn only when the current page has rows and no footer yet.
+            ' An empty Journal draws no rows, so no frame is drawn.
+            If MaxLinePosition > 0 AndAlso Not FooterInsertedOnCurrentPage Then
                 InsertPageFooter(docu)
             End If
             LinePosition += 10
@@ -693,6 +695,7 @@ Public MustInherit Class PdfOut
                 Try
                     TextEinfügen(docu, head, ppd.txtZusatztext.Text)
                 Catch ex As Exception
+                    Toolbox.Messaging.ShowError("Fehler beim Einfügen des Zusatztextes: ", "Es ist ein Fehler aufgetreten", ex, "")
 
                 End Try
             End If
@@ -722,7 +725,7 @@ Public MustInherit Class PdfOut
                 Try
                     TextEinfügen(docu, head, ppd.txtWeitererText.Text)
                 Catch ex As Exception
-
+                    Toolbox.Messaging.ShowError("Fehler beim Einfügen des weiteren Textes: ", "Es ist ein Fehler aufgetreten", ex, "")
                 End Try
             End If
 
@@ -746,7 +749,7 @@ Public MustInherit Class PdfOut
     End Sub
 
     Public Overridable Sub UeberweisungEinfuegen(ByVal docu As Document, ByVal head As Kopfdaten, ByVal ppd As PrintPrepareDecorator)
-        Dim LeftIndent As Integer = 800     ' Zwischenraum
+        Dim LeftIndent As Integer = CInt(Page.Width.Point - MarginLeft - MarginRight)     ' Zwischenraum
         Dim LineHeight As Integer = 11               ' für die Höhe einer Zeile
         Dim s As String = Actions.Ueberweisung_Text(docu, head)
         Dim s2 As String = Actions.KontodatenPrint(head.Gläubiger)
@@ -754,8 +757,10 @@ Public MustInherit Class PdfOut
         If Trim(s) <> "" AndAlso Trim(s2) <> "" Then
             LinePosition += LineHeight
             CheckPageFooterReached(docu, head)
-            tf.DrawString(s & " " & s2 & ".", FontHeader2, XBrushes.Black, New XRect(MarginLeft, MarginTop + LinePosition, LeftIndent, LineHeight), FormatLeft)
-            LinePosition += LineHeight
+            Dim txt As String = s & " " & s2 & "."
+            Dim lines As Integer = Math.Max(1, CInt(Math.Ceiling(gfx.MeasureString(txt, FontHeader2).Width / LeftIndent)))
+            tf.DrawString(txt, FontHeader2, XBrushes.Black, New XRect(MarginLeft, MarginTop + LinePosition, LeftIndent, lines * LineHeight), FormatLeft)
+            LinePosition += lines * LineHeight
         End If
     End Sub
 
@@ -833,7 +838,7 @@ Public MustInherit Class PdfOut
 
     ''' <summary>
     ''' Adds an A4 page in the given orientation. The cached logo is preferred, and otherwise
-    ''' the file name is loaded for each page. Logo errors are swallowed so page creation
+    ''' the file name is loaded once and reused. Logo errors are swallowed so page creation
     ''' continues.
     ''' </summary>
     Protected Sub NewPage(ByVal orientation As PageOrientation)
@@ -851,7 +856,10 @@ Public MustInherit Class PdfOut
             Logo = XImage.FromStream(ms)
         ElseIf _LogoFilename <> "" And System.IO.File.Exists(_LogoFilename) Then
             Try
-                Logo = PdfSharp.Drawing.XImage.FromFile(_LogoFilename)
+                If _LogoFromFilename Is Nothing Then
+                    _LogoFromFilename = PdfSharp.Drawing.XImage.FromFile(_LogoFilename)
+                End If
+                Logo = _LogoFromFilename
             Catch ex As Exception
 
             End Try
