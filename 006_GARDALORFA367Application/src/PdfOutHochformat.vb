@@ -175,7 +175,7 @@ Public Class PdfOutHochformat
         tf.DrawString("Schuldner", FontHeader2, XBrushes.Black, New XRect(MarginLeft, MarginTop + LinePosition, TabHeader(0), 2 * LineDistance), FormatLeft)
 
 
-        tf.DrawString(head.Schuldner(0).DisplayName(), FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(0), MarginTop + LinePosition, TabHeader(3) - TabHeader(0), MarginTop + LinePosition + 2 * LineDistance), FormatLeft)
+        tf.DrawString(head.Schuldner(0).DisplayName(), FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(0), MarginTop + LinePosition, TabHeader(3) - TabHeader(0), 2 * LineDistance), FormatLeft)
         tf.DrawString("In Sachen", FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(3), MarginTop + LinePosition, TabHeader(4) - TabHeader(3), 2 * LineDistance), FormatLeft)
         tf.DrawString(head.InSachen, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(4), MarginTop + LinePosition, Page.Width.Point - MarginRight - MarginLeft - TabHeader(4), 2 * LineDistance), FormatLeft)
 
@@ -185,7 +185,7 @@ Public Class PdfOutHochformat
         LinePosition += 2 * (LineDistance)
 
         tf.DrawString("Gläubiger", FontHeader2, XBrushes.Black, New XRect(MarginLeft, MarginTop + LinePosition, TabHeader(0), 2 * LineDistance), FormatLeft)
-        tf.DrawString(glaeubiger, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(0), MarginTop + LinePosition, TabHeader(3) - TabHeader(0), MarginTop + LinePosition + 2 * LineDistance), FormatLeft)
+        tf.DrawString(glaeubiger, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(0), MarginTop + LinePosition, TabHeader(3) - TabHeader(0), 2 * LineDistance), FormatLeft)
         tf.DrawString("Aktenzeichen", FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(3), MarginTop + LinePosition, TabHeader(4) - TabHeader(3), 2 * LineDistance), FormatLeft)
         tf.DrawString(head.Aktenzeichen, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(4), MarginTop + LinePosition, Page.Width.Point - MarginRight - MarginLeft - TabHeader(4), 2 * LineDistance), FormatLeft)
 
