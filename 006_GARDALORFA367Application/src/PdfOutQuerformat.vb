@@ -171,7 +171,7 @@ Public Class PdfOutQuerformat
 
         'Name Schuldner ....
         tf.DrawString("Schuldner", FontHeader2, XBrushes.Black, New XRect(MarginLeft, MarginTop + LinePosition, TabHeader(0), 2 * LineDistance), FormatLeft)
-        tf.DrawString(head.Schuldner(0).DisplayName, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(0), MarginTop + LinePosition, TabHeader(3) - TabHeader(0), MarginTop + LinePosition + 2 * LineDistance), FormatLeft)
+        tf.DrawString(head.Schuldner(0).DisplayName, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(0), MarginTop + LinePosition, TabHeader(3) - TabHeader(0), 2 * LineDistance), FormatLeft)
 
         tf.DrawString("In Sachen", FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(3), MarginTop + LinePosition, TabHeader(4) - TabHeader(3), 2 * LineDistance), FormatLeft)
         tf.DrawString(head.InSachen, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(4), MarginTop + LinePosition, Page.Width.Point - MarginRight - MarginLeft - TabHeader(4), 2 * LineDistance), FormatLeft)
@@ -181,7 +181,7 @@ Public Class PdfOutQuerformat
         LineDistance = 11
         LinePosition += 2 * LineDistance
         tf.DrawString("Gläubiger", FontHeader2, XBrushes.Black, New XRect(MarginLeft, MarginTop + LinePosition, TabHeader(0), 2 * LineDistance), FormatLeft)
-        tf.DrawString(gl, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(0), MarginTop + LinePosition, TabHeader(3) - TabHeader(0), MarginTop + LinePosition + 2 * LineDistance), FormatLeft)
+        tf.DrawString(gl, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(0), MarginTop + LinePosition, TabHeader(3) - TabHeader(0), 2 * LineDistance), FormatLeft)
 
         tf.DrawString("Aktenzeichen", FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(3), MarginTop + LinePosition, TabHeader(4) - TabHeader(3), 2 * LineDistance), FormatLeft)
         tf.DrawString(head.Aktenzeichen, FontHeader2, XBrushes.Black, New XRect(MarginLeft + TabHeader(4), MarginTop + LinePosition, Page.Width.Point - MarginRight - MarginLeft - TabHeader(4), 2 * LineDistance), FormatLeft)
@@ -455,6 +455,7 @@ Public Class PdfOutQuerformat
                 Try
                     TextEinfügen(docu, head, ppd.txtZusatztext.Text)
                 Catch ex As Exception
+                    Messaging.ShowError("Fehler beim Einfügen des Zusatztextes: ", "Es ist ein Fehler aufgetreten", ex, "")
                 End Try
             End If
 
@@ -479,6 +480,7 @@ Public Class PdfOutQuerformat
                 Try
                     TextEinfügen(docu, head, ppd.txtWeitererText.Text)
                 Catch ex As Exception
+                    Messaging.ShowError("Fehler beim Einfügen des weiteren Textes: ", "Es ist ein Fehler aufgetreten", ex, "")
                 End Try
             End If
 
