@@ -156,7 +156,7 @@ Public Class SusBestellPdf
         Try
             ' Any failure loading or drawing the logo leaves the header without it; the title and
             ' subtitle still draw.
-            Dim bmp = My.Resources.Logo367
+            Using bmp = My.Resources.Logo367
             If bmp IsNot Nothing Then
                 Dim logoH = 50.0
                 ' The height is fixed at 50 pt and the width keeps the aspect ratio, e.g. a
@@ -171,6 +171,7 @@ Public Class SusBestellPdf
                     _gfx.DrawImage(xImg, xLogo, _yPos - 12, logoW, logoH)
                 End Using
             End If
+            End Using
         Catch ex As Exception
         End Try
 
@@ -231,7 +232,7 @@ Public Class SusBestellPdf
         _gfx.DrawLine(_cellPen, xId, _yPos - 11, xId, _yPos - 11 + hdrH)
         _gfx.DrawLine(_cellPen, xSus, _yPos - 11, xSus, _yPos - 11 + hdrH)
         ' Header endet bündig auf der gleichen Y-Position wie Datenzeilenoberkante
-        _yPos += (hdrH - 3)
+        _yPos += (hdrH - 8)
 
         ' Datenzeile (höher, kein Rahmenüberstand)
         Dim typ = If(_isForderungsmanager, "Lizenz(en) des" & vbLf & "Forderungsmanagers" & vbLf & "(Professional Plus Edition)...",
