@@ -17,7 +17,7 @@ Public Class Tools
     ' FormD splits accented letters into a base letter plus combining marks, and the next line
     ' drops those marks. Example: "Café, Straße" becomes "cafestrasse". ß has no decomposition, so
     ' only the Replace below turns it into "ss".
-    Dim asd = input.Normalize(NormalizationForm.FormD)
+    Dim asd = input.ToLower.Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue").Normalize(NormalizationForm.FormD)
     Dim asd2 = asd.Where(Function(c) Char.GetUnicodeCategory(c) <> UnicodeCategory.NonSpacingMark)
     Dim cleaned As String = New String(asd2.ToArray())
 
@@ -90,14 +90,15 @@ Partial Public Class Tools
   ''' <param name="Fehlermeldung">Zu loggender Inhalt.</param>
   Public Shared Sub Log(ByVal Fehlermeldung As String)
     ' The message ends up inside the update service URL, so separators and quotes are removed and
-    ' spaces become underscores. Example: "Datei fehlt, C:\a" becomes "Datei_fehlt_C:a".
+    ' spaces become underscores. Example: "Datei fehlt, C:\a" becomes "Datei_fehlt_C:a" before
+    ' URL encoding.
     Dim Meldung = Replace(Fehlermeldung, " ", "_")
     Meldung = Replace(Meldung, ",", "")
     Meldung = Replace(Meldung, ";", "")
     Meldung = Replace(Meldung, "/", "")
     Meldung = Replace(Meldung, "\", "")
     Meldung = Replace(Meldung, """", "")
-    Meldung = System.Net.WebUtility.HtmlEncode(Meldung)
+    Meldung = System.Net.WebUtility.UrlEncode(Meldung)
     ' The report is sent as "_<user>__ERR__<message>", which is added directly after the version
     ' value.
     Tools.Test("_" & My.User.Name & "__ERR__" & Meldung)
