@@ -360,8 +360,9 @@ Public Class ToolsSettings
             ' license check.
             If My.Application.License IsNot Nothing AndAlso My.Application.License.LicenseVersion = LicenseCheck.LicenseVersionEnum.Abo2023 AndAlso My.Application.License.IsActivated Then
                 Dim privateSettingsFile As String = My.Application.PrivateSettingsFile()
+                Dim previousWriteTime As DateTime = IO.File.GetLastWriteTimeUtc(privateSettingsFile)
                 LoadFromSettings().SaveToFile(privateSettingsFile, False, StorageTypeEnum.XML_Encrypted)
-                If BeforeUpdate Then
+                If BeforeUpdate AndAlso IO.File.GetLastWriteTimeUtc(privateSettingsFile) > previousWriteTime Then
                     LogFlag() 'Before an update, write a private flag
                 End If
             End If
@@ -432,6 +433,7 @@ Public Class ToolsSettings
 
 
                     LoadAndSaveSettingsFromFile(My.Application.PrivateSettingsFile)
+                    settingsChanged = True
                     'Log that the settings were loaded
                     LogFlag(False, "Load-Settings")
 
