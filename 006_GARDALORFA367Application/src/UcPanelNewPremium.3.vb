@@ -819,7 +819,7 @@ Partial Public Class UcPanelNewPremium
                         .FieldName = "ErsteBuchung"
                         ' The date format matches the cells of these columns.
                         .DisplayFormat = "{0:dd.MM.yyyy}"
-                        .SummaryType = DevExpress.Data.SummaryItemType.Max
+                        .SummaryType = DevExpress.Data.SummaryItemType.Min
                         Try
                             .ShowInGroupColumnFooter = dxGridViewFiles.Columns.Item("ErsteBuchung")
                         Catch ex As Exception
