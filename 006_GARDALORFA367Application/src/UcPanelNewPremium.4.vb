@@ -137,9 +137,9 @@ Partial Public Class UcPanelNewPremium
     Private Function GetVisibleRows(SelectedOnly As Boolean) As List(Of System.Data.DataRow)
         Dim result As New List(Of DataRow)()
 
-        ' The loop walks visible positions 0 to DataRowCount-1 and maps each one to a row handle.
+        ' The loop walks visible positions 0 to RowCount-1 and maps each one to a row handle.
         ' Negative handles are group rows and have no DataRow, so they are skipped.
-        For i = 0 To dxGridViewFiles.DataRowCount - 1
+        For i = 0 To dxGridViewFiles.RowCount - 1
 
             Dim visibleRowHandle = dxGridViewFiles.GetVisibleRowHandle(i)
             If visibleRowHandle >= 0 Then
@@ -350,6 +350,7 @@ Partial Public Class UcPanelNewPremium
                         doc.Head.WVL = DateValue
                     End If
 
+                    result = Nothing
                     SaveDoc(Session, doc)
 
                     Dim CR = _Cache.GetCacheRecordByFullpath(doc.Filename, False)
