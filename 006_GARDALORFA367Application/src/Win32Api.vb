@@ -11,10 +11,11 @@ Public Module Win32Api
         Try
             ' Shell returns the new process ID. Waiting for input idle gives the main window time
             ' to exist before MainWindowHandle is read.
-            Dim p As Process = System.Diagnostics.Process.GetProcessById(Shell(AppExeName, AppWinStyle.NormalFocus))
+            Using p As Process = System.Diagnostics.Process.GetProcessById(Shell(AppExeName, AppWinStyle.NormalFocus))
             p.WaitForInputIdle()
 
             MoveWindow(p.MainWindowHandle, x, y, AppWidth, AppHeight, True)
+            End Using
 
         Catch ex As Exception
             ' Any failure is shown in a message box and is not passed on to the caller.
