@@ -77,10 +77,10 @@ Partial Public Class WordImport
     trennzeichen(1) = Chr(&HA)
     trennzeichen(2) = Chr(&HB)
     trennzeichen(3) = ","c
-    Dim zeilenteile() As String = zeile(0).Split(trennzeichen, StringSplitOptions.RemoveEmptyEntries)
+    Dim zeilenteile() As String = If(zeile.Length > 0, zeile(0), "").Split(trennzeichen, StringSplitOptions.RemoveEmptyEntries)
     'Stringteile für Namensteile bei Leerzeichen splitten.
     trennzeichen(4) = " "c
-    Dim namensteile() As String = zeilenteile(0).Split(trennzeichen, StringSplitOptions.RemoveEmptyEntries)
+    Dim namensteile() As String = If(zeilenteile.Length > 0, zeilenteile(0), "").Split(trennzeichen, StringSplitOptions.RemoveEmptyEntries)
     Dim j As Integer
 
     Partei.Vorname = ""
@@ -92,13 +92,13 @@ Partial Public Class WordImport
     j = 0
     ' Leading parts "Prof.", "Dr." or "Prof.Dr." are collected into Titel, each followed by a
     ' space. Example: "Dr. Hans Meier" gives Titel "Dr. ", Vorname "Hans", Name "Meier".
-    Do While isTitle(namensteile(j))
+    Do While j < namensteile.Length AndAlso isTitle(namensteile(j))
       Partei.Titel &= namensteile(j) & " "
       j += 1
     Loop
     ' A first name is taken only when the last name part is longer than one character. Otherwise
     ' the next part goes straight to Name.
-    If namensteile.Length > 0 AndAlso Microsoft.VisualBasic.RTrim(namensteile(namensteile.Length - 1)).Length > 1 Then
+    If j < namensteile.Length AndAlso Microsoft.VisualBasic.RTrim(namensteile(namensteile.Length - 1)).Length > 1 Then
       Partei.Vorname = namensteile(j)
       j += 1
     End If
