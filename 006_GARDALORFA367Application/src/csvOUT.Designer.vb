@@ -197,6 +197,7 @@ Public Class csvOUT
         Catch ex As Exception
             ' ignore
         End Try
+        _OutStream = Nothing
 
     End Sub
 
