@@ -181,6 +181,7 @@ Public Class dxSelectEmailTemplate
         Try
             Dim frm = New frmCreateEditMailTemplate(_receipientType)
             frm.ShowDialog()
+            frm.Dispose()
 
             'reload
             _templates = GetTemplateFiles(_receipientType)
@@ -208,6 +209,7 @@ Public Class dxSelectEmailTemplate
         Catch ex As Exception
 
 
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
