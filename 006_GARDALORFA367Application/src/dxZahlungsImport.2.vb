@@ -343,6 +343,7 @@ Partial Public Class dxZahlungsImport
 
             Try
                 numRestForderungScore.Value = _importDefinition.Scores.ScoreRestForderungen
+                numRestForderungScoreInvers.Value = _importDefinition.Scores.ScoreRestForderungenInvers
             Catch ex As Exception
                 MessageBox.Show($"Fehler beim Setzen des Restforderungen Scores: {ex.Message}", "Fehler",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -350,6 +351,7 @@ Partial Public Class dxZahlungsImport
 
             Try
                 numIbanScore.Value = _importDefinition.Scores.ScoreIBAN
+                numIbanScoreTolerant.Value = _importDefinition.Scores.ScoreIBANTolerant
             Catch ex As Exception
                 MessageBox.Show($"Fehler beim Setzen des IBAN Scores: {ex.Message}", "Fehler", MessageBoxButtons.OK,
                                 MessageBoxIcon.Error)
@@ -357,6 +359,7 @@ Partial Public Class dxZahlungsImport
 
             Try
                 numKontoinhaberScore.Value = _importDefinition.Scores.ScoreKontoinhaber
+                numKontoinhaberScoreTolerant.Value = _importDefinition.Scores.ScoreKontoinhaberTolerant
             Catch ex As Exception
                 MessageBox.Show($"Fehler beim Setzen des Kontoinhaber Scores: {ex.Message}", "Fehler",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -364,6 +367,7 @@ Partial Public Class dxZahlungsImport
 
             Try
                 numObjektSucheScore.Value = _importDefinition.Scores.ScoreObjektsuche
+                numObjektSucheScoreTolerant.Value = _importDefinition.Scores.ScoreObjektsucheTolerant
             Catch ex As Exception
                 MessageBox.Show($"Fehler beim Setzen des Objekt-Scores: {ex.Message}", "Fehler", MessageBoxButtons.OK,
                                 MessageBoxIcon.Error)
@@ -371,6 +375,7 @@ Partial Public Class dxZahlungsImport
 
             Try
                 numVertragsnummerScore.Value = _importDefinition.Scores.ScoreVertragsnummer
+                numVertragsnummerScoreTolerant.Value = _importDefinition.Scores.ScoreVertragsnummerTolerant
             Catch ex As Exception
                 MessageBox.Show($"Fehler beim Setzen des Vertragsnummer Scores: {ex.Message}", "Fehler",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -378,8 +383,25 @@ Partial Public Class dxZahlungsImport
 
             Try
                 numAktenzeichenScore.Value = _importDefinition.Scores.ScoreAktenzeichen
+                numAktenzeichenScoreTolerant.Value = _importDefinition.Scores.ScoreAktenzeichenTolerant
             Catch ex As Exception
                 MessageBox.Show($"Fehler beim Setzen des Aktenzeichen Scores: {ex.Message}", "Fehler",
+                                MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
+
+            Try
+                numVornameNameAuftraggeberScore.Value = _importDefinition.Scores.ScoreSchuldnerVornameNameAuftraggeber
+                numVornameNameAuftraggeberScoreTolerant.Value = _importDefinition.Scores.ScoreSchuldnerVornameNameAuftraggeberTolerant
+                numNameAuftraggeberScore.Value = _importDefinition.Scores.ScoreSchuldnerNameAuftraggeber
+                numNameAuftraggeberScoreTolerant.Value = _importDefinition.Scores.ScoreSchuldnerNameAuftraggeberTolerant
+                numVornameNameVWZScore.Value = _importDefinition.Scores.ScoreSchuldnerVornameNameVWZ
+                numVornameNameVWZScoreTolerant.Value = _importDefinition.Scores.ScoreSchuldnerVornameNameVWZTolerant
+                numNameVWZScore.Value = _importDefinition.Scores.ScoreSchuldnerNameVWZ
+                numNameVWZScoreTolerant.Value = _importDefinition.Scores.ScoreSchuldnerNameVWZTolerant
+                numDebitorScore.Value = _importDefinition.Scores.ScoreDebitor
+                numDebitorScoreTolerant.Value = _importDefinition.Scores.ScoreDebitorTolerant
+            Catch ex As Exception
+                MessageBox.Show($"Fehler beim Setzen der Namens- und Debitor-Scores: {ex.Message}", "Fehler",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
