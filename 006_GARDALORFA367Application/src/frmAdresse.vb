@@ -71,6 +71,7 @@ Public Class frmAdresse
             ' This only acts in list mode with the selector enabled and visible, so a list with
             ' one entry never switches.
             If cboSchuldner.Enabled = True AndAlso cboSchuldner.Visible = True AndAlso _adrListe IsNot Nothing AndAlso _adrListe.Count > 0 Then
+                If _address IsNot _adrListe(cboSchuldner.SelectedIndex) Then SaveData()
                 _address = _adrListe(cboSchuldner.SelectedIndex)
                 LoadValues()
             End If
@@ -177,6 +178,9 @@ Public Class frmAdresse
         ' "Adresse" placeholder.
         _address = New Adresse(_adrListe(0).getXmlElementName())
         _adrListe.Add((_address))
+        cboSchuldner.Items.Add(_adrListe.Count & " - " & _address.DisplayName())
+        cboSchuldner.Enabled = True
+        cboSchuldner.SelectedIndex = cboSchuldner.Items.Count - 1
 
         LoadValues()
 
