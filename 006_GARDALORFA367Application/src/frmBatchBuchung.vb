@@ -218,9 +218,9 @@ Public Class frmBatchBuchung
 
             ' Lade letzte Daten
             Me.dtpDatum.Value = _lastDatum
-            If _lastDatumBis <> _lastDatum Then
-                ' When both saved dates are equal, DateTimePicker1 is not written and keeps the
-                ' value copied from dtpDatum when the batch mode was set.
+            If _lastBatchMode <> BatchMode.Add Then
+                ' In Add mode DateTimePicker1 is hidden, is not written and keeps the value
+                ' copied from dtpDatum when the batch mode was set.
                 Me.DateTimePicker1.Value = _lastDatumBis
             End If
             ' Zero or negative amounts are not restored, so the field stays empty.
@@ -401,11 +401,10 @@ Public Class frmBatchBuchung
                 PostingEnums.PostingTypeEnum.festgesetzteKosten,
                 PostingEnums.PostingTypeEnum.verzinsteKosten
 
-                ' This check runs in every batch mode, so Remove and Search also need a non-zero
-                ' amount for these types. Only zero versus non-zero matters here; the stored
-                ' amount is parsed again in btnOK_Click.
-                If Me.txtBetrag.Text.Trim = "" OrElse
-                CDec("0" & Me.txtBetrag.Text.Replace(",", ".")) = 0 Then
+                ' Remove and Search accept an empty amount (no amount filter). Only zero versus
+                ' non-zero matters here; the stored amount is parsed again in btnOK_Click.
+                If (Me.txtBetrag.Text.Trim = "" AndAlso Me.radAddBuchung.Checked) OrElse
+                (Me.txtBetrag.Text.Trim <> "" AndAlso Val(Me.txtBetrag.Text.Replace(",", ".")) = 0) Then
                     MsgBox("Eine Forderung oder Zahlung muss einen Betrag haben!",
                         vbCritical, "Betrag fehlt")
                     Me.txtBetrag.Focus()
@@ -568,7 +567,7 @@ Public Class frmBatchBuchung
     ''' <summary>
     ''' Reagiert auf Tastatureingaben im Formular
     ''' </summary>
-    Private Sub frmBatchBuchung_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp, dtpDatum.KeyUp, txtBezeichnung.KeyUp, txtBetrag.KeyUp, cboBuchungsTyp.KeyUp
+    Private Sub frmBatchBuchung_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown, dtpDatum.KeyDown, txtBezeichnung.KeyDown, txtBetrag.KeyDown, cboBuchungsTyp.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
                 ' Prüfen, ob es eine mehrzeilige Textbox ist
