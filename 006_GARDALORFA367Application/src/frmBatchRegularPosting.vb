@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports GARDALOR.FA367.DocServer
 Imports GARDALOR.FA367.DocServer.PostingEnums
 
@@ -256,7 +257,7 @@ Public Class frmBatchRegularPosting
 
             ' Datum und Betrag von letzter Verarbeitung
             dtpDatum.Value = _lastDatum
-            If _lastDatumBis <> _lastDatum Then DateTimePicker1.Value = _lastDatumBis
+            DateTimePicker1.Value = _lastDatumBis
 
             ' Pre-fill amount field with last entered value to speed up data entry
             ' But only if it's not the default value (0) to avoid confusion
@@ -473,9 +474,13 @@ Public Class frmBatchRegularPosting
                  PostingTypeEnum.verzinsteKosten,
                  PostingTypeEnum.unverzinslicheKosten
                 ' Only zero versus non-zero matters here. The leading "0" makes input such as ",5"
-                ' convert to 0.5. Text that CDec cannot convert raises an exception out of
-                ' ValidateInput. Zinsaenderung is exempt because its amount field is hidden.
-                If (txtBetrag.Text.Trim = "") OrElse (CDec("0" + txtBetrag.Text.Replace(",", ".")) = 0) Then
+                ' convert to 0.5. Text that cannot be converted counts as a missing amount. An empty
+                ' field is accepted outside Add mode. Zinsaenderung is exempt because its amount field is hidden.
+                Dim betragText = txtBetrag.Text.Replace(",", ".")
+                Dim betragWert As Decimal = 0D
+                Dim betragUngueltig = Not Decimal.TryParse("0" + betragText, NumberStyles.Any, CultureInfo.CurrentCulture, betragWert) AndAlso
+                    Not Decimal.TryParse(betragText, NumberStyles.Any, CultureInfo.CurrentCulture, betragWert)
+                If (txtBetrag.Text.Trim = "" AndAlso radAddBuchung.Checked) OrElse (txtBetrag.Text.Trim <> "" AndAlso (betragUngueltig OrElse betragWert = 0)) Then
                     MsgBox("Eine Forderung oder Zahlung muss einen Betrag haben!", MsgBoxStyle.Critical, "Betrag fehlt")
                     txtBetrag.Focus()
                     Return False
@@ -627,9 +632,19 @@ Public Class frmBatchRegularPosting
         End If
     End Sub
 
+    ' Set when the key-down of Enter reached this form, so a key-up left over from a message box is ignored
+    Private _enterKeyDown As Boolean = False
+
+    Private Sub frmBatchRegularPosting_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown, dtpDatum.KeyDown, cboBuchungsTyp.KeyDown, txtBetrag.KeyDown, txtBezeichnung.KeyDown
+        If e.KeyCode = Keys.Enter Then _enterKeyDown = True
+    End Sub
+
     Private Sub frmBatchRegularPosting_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp, dtpDatum.KeyUp, cboBuchungsTyp.KeyUp, txtBetrag.KeyUp, txtBezeichnung.KeyUp
         Select Case e.KeyCode
             Case Keys.Enter
+                ' Only an Enter whose key-down reached this form confirms the dialog
+                If Not _enterKeyDown Then Return
+                _enterKeyDown = False
                 ' Check if the event source is a multiline TextBox
                 If TypeOf sender Is TextBox AndAlso CType(sender, TextBox).Multiline Then
                     Return
