@@ -22,8 +22,8 @@ Public Class frmCalc
     Dim _HasDecimalPoint As Boolean = False
     Dim _DecimalPlace As Integer = 0
     ''' <summary>
-    ''' Pending operation, applied to Register2 when the next operator or "=" arrives. It is reset
-    ''' to Equals_ after "=", after keyboard "C" and on Shown.
+    ''' Pending operation, applied to Register2 when the next operator or "=" arrives after typed
+    ''' digits. It is reset to Equals_ after "=", after "C" and on Shown.
     ''' </summary>
     Dim _Action As Calculate
     Private WithEvents _FlashingTimer As New Timer
@@ -129,7 +129,7 @@ Public Class frmCalc
         Dim clickedButton As Button
         clickedButton = DirectCast(sender, Button)
 
-        ' _DoneByKeyDown is only cleared at the next KeyDown, so clicks are skipped until then.
+        ' _DoneByKeyDown is set from a handled KeyDown until its KeyUp, so only clicks raised by that key are skipped.
         If Not _DoneByKeyDown Then
                 ActionButtonText(clickedButton.Text)
         End If
@@ -162,10 +162,10 @@ Public Class frmCalc
             Register = CType(Text, Integer)
         ElseIf _HasDecimalPoint Then
             _DecimalPlace += 1
-            Register = Register + (10 ^ -_DecimalPlace) * CType(Text, Integer)
+            Register = Register + (10 ^ -_DecimalPlace) * CType(Text, Integer) * If(Register < 0, -1, 1)
         Else
             Register = Register * 10
-            Register = Register + CType(Text, Integer)
+            Register = Register + CType(Text, Integer) * If(Register < 0, -1, 1)
         End If
 
         _NewNumber = False
@@ -196,7 +196,7 @@ Public Class frmCalc
 
         _NewNumber = False
         Display(Register)   'Anzeigen
-        FlashButton(Me.Text)   'Button anfunkeln lassen
+        FlashButton("CE")   'Button anfunkeln lassen
 
     End Sub
 
@@ -265,7 +265,7 @@ Public Class frmCalc
             Select Case Text
                 Case "+", "-", "/", "X", "x", "*", "="
                     ' Chaining works: 2 + 3 + stores 5 in Register1 on the second "+".
-                    If Not (_Action Is Nothing) Then Register1 = _Action(Register2)
+                    If Not (_Action Is Nothing) AndAlso Not _NewNumber Then Register1 = _Action(Register2)
                     _LastAction = _Action
                     _NewNumber = True
                     ClearRegister2()
@@ -339,6 +339,10 @@ Public Class frmCalc
                     c.BackColor = Drawing.Color.FromKnownColor(System.Drawing.KnownColor.Highlight)
                     ' Assigning the WithEvents field moves the Tick handler to the new timer. A
                     ' replaced timer no longer raises _FlashingTimer_Tick.
+                    If _FlashingTimer IsNot Nothing Then
+                        _FlashingTimer.Stop()
+                        _FlashingTimer.Dispose()
+                    End If
                     _FlashingTimer = New Timer
                     _FlashingTimer.Interval = 150
                     _FlashingTimer.Start()
@@ -376,6 +380,7 @@ Public Class frmCalc
         Register2 = 0
         AddHandler Me.KeyPress, AddressOf Control_KeyPress
         AddHandler Me.KeyDown, AddressOf Control_KeyDown
+        AddHandler Me.KeyUp, AddressOf Control_KeyUp
         HightlightButton("")
         Display(Register1)
 
@@ -454,6 +459,10 @@ Public Class frmCalc
     End Sub
 
 
+    Private Sub Control_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+        _DoneByKeyDown = False
+    End Sub
+
     Private Sub ButtonC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonC.Click
         txtNumber.Text = "0,00"
         Register1 = 0 'Register löschen
@@ -464,6 +473,9 @@ Public Class frmCalc
         _HighLightedButton = Nothing
         _FlashingButton = Nothing
         _NewNumber = True
+        _HasDecimalPoint = False
+        _DecimalPlace = 0
+        _Action = AddressOf Equals_
     End Sub
     Private Sub ClearFlashOrHighlight(ByVal Button As Control)
         If Button IsNot Nothing Then
@@ -528,10 +540,10 @@ Public Class frmCalc
         Dim value As Double = 0.0
         Dim mwst As Double = My.Application.MwStSatz(Nothing)
 
-        ' When parsing fails, TryParse sets the value to 0, which replaces the application rate
-        ' loaded above.
+        ' When parsing fails, TryParse sets the value to 0; for the rate, the application rate
+        ' is used instead.
         Double.TryParse(txtNumber.Text, value)
-        Double.TryParse(cboMwSt.Text, mwst)
+        If Not Double.TryParse(cboMwSt.Text, mwst) Then mwst = My.Application.MwStSatz(Nothing)
 
         Select Case was
             Case NettoBrutoMwst.NettoBrutto
