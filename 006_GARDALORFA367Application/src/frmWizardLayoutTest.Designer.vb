@@ -81,7 +81,7 @@ Partial Class frmWizardLayoutTest
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtName2 = New System.Windows.Forms.TextBox()
-        Me.ToolTip1 = New System.Windows.Forms.ToolTip()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton()
         Me.txtIBAN = New System.Windows.Forms.TextBox()
         Me.Label27 = New System.Windows.Forms.Label()
@@ -772,7 +772,7 @@ Partial Class frmWizardLayoutTest
         Me.btnPrevious.Size = New System.Drawing.Size(79, 29)
         Me.btnPrevious.UseVisualStyleBackColor = True
         Me.btnPrevious.Name = "btnPrevious"
-        Me.btnPrevious.Location = New System.Drawing.Point(126, 620)
+        Me.btnPrevious.Location = New System.Drawing.Point(132, 639)
         Me.btnPrevious.Text = "<< &Zurück <<"
         Me.btnPrevious.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnPrevious.TabIndex = 34
@@ -782,7 +782,7 @@ Partial Class frmWizardLayoutTest
         Me.btnNext.Size = New System.Drawing.Size(79, 29)
         Me.btnNext.UseVisualStyleBackColor = True
         Me.btnNext.Name = "btnNext"
-        Me.btnNext.Location = New System.Drawing.Point(206, 620)
+        Me.btnNext.Location = New System.Drawing.Point(212, 639)
         Me.btnNext.Text = ">> &Weiter >>"
         Me.btnNext.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnNext.TabIndex = 35
@@ -792,7 +792,7 @@ Partial Class frmWizardLayoutTest
         Me.btnApply.Size = New System.Drawing.Size(79, 29)
         Me.btnApply.UseVisualStyleBackColor = True
         Me.btnApply.Name = "btnApply"
-        Me.btnApply.Location = New System.Drawing.Point(286, 620)
+        Me.btnApply.Location = New System.Drawing.Point(292, 639)
         Me.btnApply.Text = "Ü&bernehmen"
         Me.btnApply.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnApply.TabIndex = 36
@@ -802,7 +802,7 @@ Partial Class frmWizardLayoutTest
         Me.btnCancel.Size = New System.Drawing.Size(79, 29)
         Me.btnCancel.UseVisualStyleBackColor = True
         Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Location = New System.Drawing.Point(366, 620)
+        Me.btnCancel.Location = New System.Drawing.Point(372, 639)
         Me.btnCancel.Text = "Abbrechen"
         Me.btnCancel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
