@@ -146,7 +146,9 @@ Public Class frmWizardLayoutTest
             With .Gläubiger
                 .An = cboAn.Text
                 .Debitor = txtDebitor.Text
-                .Kurzname = cboGläubiger.Text
+                If cboGläubiger.DataSource Is Nothing Then
+                    .Kurzname = cboGläubiger.Text
+                End If
                 .Land = cboLand.Text
                 .Name = txtName.Text
                 .Name2 = txtName2.Text
@@ -160,6 +162,8 @@ Public Class frmWizardLayoutTest
                 .VorsteuerAbzug = chkVorsteuerAbzug.Checked
                 .GesetzlicherVertreter = txtGesetzlicherVertreter.Text
                 .Zeichen = txtIhrZeichen.Text
+                .IBAN = txtIBAN.Text
+                .KontoInhaber = txtKontoInhaber.Text
             End With
             With .Schuldner(0)
                 .An = cboSchuldnerAn.Text
@@ -179,6 +183,8 @@ Public Class frmWizardLayoutTest
                 .VorsteuerAbzug = chkSchuldnerVorsteuerAbzug.Checked
                 .GesetzlicherVertreter = txtSchuldnerGesetzlicherVertreter.Text
                 .Zeichen = txtSchuldnerIhrZeichen.Text
+                .IBAN = txtSchuldnerIBAN.Text
+                .KontoInhaber = txtSchuldnerKontoInhaber.Text
             End With
         End With
     End Sub
