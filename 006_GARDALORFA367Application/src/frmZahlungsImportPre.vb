@@ -69,6 +69,7 @@ Public Class frmZahlungsImportPre
     ''' </summary>
     Private Sub CreateNewDefinition()
         _currentDefinition = New ImportPaymentDefinition
+        lstFoundExports.Items.Clear()
         Dim fo As New dxZahlungsImport
         fo.initialize(_currentDefinition)
         fo.ShowDialog()
@@ -229,8 +230,7 @@ Public Class frmZahlungsImportPre
 
             ' JSON-String zu einem Import Definition-Objekt deserialisieren
             Try
-                ' If loading throws, the previous _currentDefinition stays current and only the
-                ' reload button is disabled.
+                ' If loading throws, no definition stays current and the export list is emptied.
                 _currentDefinition = ImportPaymentDefinition.Load(filePath)
                 lblExportFolder.Text = _currentDefinition.ExportDirectory
                 ToolTip1.SetToolTip(lblExportFolder, $"Pfad im Explorer öffnen:{vbCrLf} " & _currentDefinition.ExportDirectory)
@@ -242,7 +242,11 @@ Public Class frmZahlungsImportPre
                     btnExportReload.Enabled = False
                 End If
             Catch ex As Exception
+                _currentDefinition = Nothing
+                lstFoundExports.Items.Clear()
+                CheckEnabled()
                 btnExportReload.Enabled = False
+                MessageBox.Show($"Fehler beim Laden der Datei '{filePath}': {ex.Message}", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         Else
