@@ -10,7 +10,7 @@ Public Class olMail
     ''' </summary>
     Public Shared Sub CreateMail(MailTo As String, Subject As String, Body As String, Optional IsHtml As Boolean = False, Optional AttachmentPaths() As String = Nothing)
         Try
-            Dim mailMessage As New Net.Mail.MailMessage
+            Using mailMessage As New Net.Mail.MailMessage
             Dim from = GetFromAddress()
             mailMessage.From = New Net.Mail.MailAddress(from)
             '    ' ggf. flexibler gestalten
@@ -18,10 +18,10 @@ Public Class olMail
                 mailMessage.To.Add(New Net.Mail.MailAddress(MailTo))
             End If
 
-            ' Unicode is used for headers, subject and body.
-            mailMessage.HeadersEncoding = System.Text.Encoding.Unicode
-            mailMessage.SubjectEncoding = System.Text.Encoding.Unicode
-            mailMessage.BodyEncoding = System.Text.Encoding.Unicode
+            ' UTF-8 is used for headers, subject and body.
+            mailMessage.HeadersEncoding = System.Text.Encoding.UTF8
+            mailMessage.SubjectEncoding = System.Text.Encoding.UTF8
+            mailMessage.BodyEncoding = System.Text.Encoding.UTF8
             mailMessage.Subject = Subject
             mailMessage.IsBodyHtml = IsHtml
             mailMessage.Body = Body
@@ -42,6 +42,7 @@ Public Class olMail
                 MailUtility.Save(mailMessage, emlPath, True)
                 ' The file is opened only if it was actually written.
                 If File.Exists(emlPath) Then System.Diagnostics.Process.Start(emlPath)
+            End Using
 
         Catch ex As Exception
             ' fallback to mailto handling
