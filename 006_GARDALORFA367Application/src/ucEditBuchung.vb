@@ -53,6 +53,7 @@ Public Class ucEditBuchung
         Me.AutoScrollMinSize = New System.Drawing.Size(673, 386)
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         _application = pApplication
+        _editMode = EditMode
 
     End Sub
 
@@ -67,6 +68,8 @@ Public Class ucEditBuchung
 
             UcEditReferences1.Initialize(_application.Session, Me._buchung, cboBuchungsTyp, dtpDatum)
             UcEditInterestChange1.Initialize(_application.Session.ActiveDocument, Me._buchung)
+            RemoveHandler cboBuchungsTyp.SelectedIndexChanged, AddressOf cboBuchungsTyp_SelectedIndexChanged
+            UcEditReferences1.Remove_Handler()
             LoadData()
             ' Attached after LoadData, so the posting type set there does not reach this handler.
             ' LoadData already calls SetGroupVisible itself.
@@ -207,6 +210,7 @@ Public Class ucEditBuchung
                     Dim f As New frmBuchungVerrechnung
                     f.LoadData(_buchung, pl, pr, ps)
                     Dim result = f.ShowDialog
+                    f.Dispose()
                     If result = Windows.Forms.DialogResult.Cancel Then
                         cboBuchungsTyp.SelectedValue = CInt(.PostingType)
                         My.Application.DoEvents()
@@ -582,6 +586,10 @@ Public Class ucEditBuchung
         ' Enter in the KeyUp handler do nothing. A key released from the previous action therefore
         ' cannot cancel or save at once.
         _InDontCloseMode = True
+        If _TimerDelay IsNot Nothing Then
+            _TimerDelay.Stop()
+            _TimerDelay.Dispose()
+        End If
         _TimerDelay = New Timer
         _TimerDelay.Interval = 500
         _TimerDelay.Start()
@@ -714,6 +722,7 @@ Public Class ucEditBuchung
     Private Sub _TimerDelay_Tick(sender As Object, e As EventArgs) Handles _TimerDelay.Tick
         _InDontCloseMode = False
         _TimerDelay.Stop()
+        _TimerDelay.Dispose()
         _TimerDelay = Nothing
     End Sub
 
@@ -772,6 +781,7 @@ Public Class ucEditBuchung
         If f.DialogResult = DialogResult.OK Then
             txtBetrag.Text = f.txtNumber.Text
         End If
+        f.Dispose()
         cboBezeichnung.Focus()
         ' Restarts the key delay, so an Enter that closes the calculator does not also save the
         ' posting.
