@@ -710,8 +710,10 @@ Public Class ucEditReference
 
         ' Column 0 is the tick column. It is read-only, so the checkbox never toggles by itself,
         ' and the tick is flipped here on the bound DataRow instead.
-        If e.ColumnIndex = 0 Then
-            dr = ActiveDataRow()
+        If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
+            Dim drv As DataRowView = TryCast(DataGridView1.Rows(e.RowIndex).DataBoundItem, DataRowView)
+            If drv Is Nothing Then Exit Sub
+            dr = drv.Row
 
             Try
                 ' The row's key is looked up in the active document. ActiveAccount reports a
