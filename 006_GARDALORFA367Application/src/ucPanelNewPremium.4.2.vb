@@ -559,7 +559,7 @@ Partial Public Class ucPanelNewPremium
             For Each DR As DataRow In Me._Cache.dtFiles.Rows
                 If DR IsNot Nothing Then
                     If Not value.HasValue Then
-                        DR.Item("Selected") = Not CBool(DR.Item("Selected"))
+                        DR.Item("Selected") = IsDBNull(DR.Item("Selected")) OrElse Not CBool(DR.Item("Selected"))
                     Else
                         DR.Item("Selected") = value
                     End If
