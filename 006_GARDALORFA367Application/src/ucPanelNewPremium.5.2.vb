@@ -322,6 +322,7 @@ Partial Public Class ucPanelNewPremium
         'Ermitteln des TempPath 
         'https://msdn.microsoft.com/de-de/library/system.io.path.gettempfilename%28v=vs.80%29.aspx
         Dim TempFile As String = IO.Path.GetTempFileName
+        IO.File.Delete(TempFile)
 
         Dim NewName As String = TempFile & ".xls"
 
@@ -339,7 +340,7 @@ Partial Public Class ucPanelNewPremium
                     Success = True
                 Catch ex As Exception
                     i += 1
-                    NewName = NewName & TempFile & i & ".xls"
+                    NewName = TempFile & i & ".xls"
                     NewName = Replace(NewName, ".367.", ".")
                     If i > 100 Then
                         Messaging.ShowErrBox("Fehler beim Löschen der Datei " & vbCrLf & NewName & vbCrLf & "Möglicherweise ist die Datei bereits geöffnet. Bitte schließen Sie alle Excel-Dateien!", ex, MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -384,9 +385,12 @@ Partial Public Class ucPanelNewPremium
     Private Sub btnZahlungseingangBuchen_Click(sender As System.Object, e As System.EventArgs) Handles btnZahlungseingangBuchen.Click
         Dim Posting As New PostingData
         Posting.PostingType = PostingTypeEnum.Zahlung
-        ' If the amount text does not parse under the current culture, TryParse leaves Amount at
-        ' 0.
-        Decimal.TryParse(txtBoxBetrag.Text, Posting.Amount)
+        ' An amount text that does not parse under the current culture is rejected before
+        ' booking.
+        If Not Decimal.TryParse(txtBoxBetrag.Text, Posting.Amount) Then
+            MsgBox("Bitte geben Sie einen gültigen Betrag ein!")
+            Exit Sub
+        End If
         Posting.Datum = dtpZahlung.Value
         Posting.Text = txtZahlungText.Text
 
@@ -443,7 +447,7 @@ Partial Public Class ucPanelNewPremium
         If MsgBox("Sind Sie sicher, dass Sie die aktuelle Forderungsaufstellung (" & CStr(R.Item("Dateiname")) & ") löschen wollen?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' A statement whose remaining debt is not zero needs a second confirmation before it
             ' is deleted.
-            If CDbl(R.Item("Restschuld")) <> 0 Then
+            If Not IsDBNull(R.Item("Restschuld")) AndAlso CDbl(R.Item("Restschuld")) <> 0 Then
                 If MsgBox("Sind Sie ganz sicher? Die Forderungsaufstellung enthält Daten und die Restschuld ist nicht getilgt!", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     DeleteFA(Cache.GetDateinameFromDRV(R))
                 End If
