@@ -285,6 +285,7 @@ Partial Public Class ucPanelNewPremium
     Private Sub btnPDF_Click(sender As Object, e As EventArgs) Handles btnPDF.Click
 
         Dim TempDatei As String = IO.Path.GetTempFileName
+        IO.File.Delete(TempDatei)
         Dim ZielPfadDatei As String = TempDatei & ".pdf"
         ZielPfadDatei = Replace(ZielPfadDatei, ".367.", ".")
 
@@ -300,7 +301,7 @@ Partial Public Class ucPanelNewPremium
                     deleted = True
                 Catch ex As Exception
                     Tries += 1
-                    ZielPfadDatei = ZielPfadDatei & TempDatei & Tries & ".pdf"
+                    ZielPfadDatei = TempDatei & Tries & ".pdf"
                     ZielPfadDatei = Replace(ZielPfadDatei, ".367.", ".")
 
                     ' The loop gives up only after more than 100 failed deletes. Each failure
