@@ -123,9 +123,9 @@ Public Class ucViewDocuments
                 Dim lofiG As FileInfo() = di.GetFiles("*")
 
                 For Each fi As FileInfo In lofiG
-                    ' Extensions are compared exactly but case-insensitively, so ".PDF" matches
-                    ' ".pdf".
-                    If {".pdf", ".txt", ".xls*", ".doc*"}.Contains(fi.Extension, StringComparer.OrdinalIgnoreCase) Then
+                    ' Extensions are matched against the patterns case-insensitively, so ".PDF"
+                    ' matches ".pdf".
+                    If {".pdf", ".txt", ".xls*", ".doc*"}.Any(Function(p) fi.Extension.ToLower Like p) Then
                         Try
                             _lofi.Add(fi)
                         Catch ex As Exception
