@@ -109,9 +109,9 @@ Partial Public Class ucViewJournal
             ' recorded.
             e.Effect = DragDropEffects.Copy
         Else
-            ' Non-file data still gets Move rather than None, so DragDrop fires for it. It adds
-            ' nothing, because the file list then stays a single Nothing.
-            e.Effect = DragDropEffects.Move
+            ' Non-file data gets None, so the source keeps its content and DragDrop does not fire
+            ' for it.
+            e.Effect = DragDropEffects.None
         End If
     End Sub
 
