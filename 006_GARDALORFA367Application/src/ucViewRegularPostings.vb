@@ -336,6 +336,7 @@ Public Class ucViewRegularPostings
                 If Not ex.InnerException Is Nothing Then
                     Msg &= vbCrLf & ex.InnerException.Message
                 End If
+                reporting.ErrorMessage(Msg, ex)
             End Try
 
         End With
@@ -398,11 +399,17 @@ Public Class ucViewRegularPostings
         Dim currentRowIndex As Integer = 0
         ' In New mode the search starts at row 0. With three rows, current index 2 is the last
         ' one, so Success is False.
-        If _EdtBuch.EditMode = Interfaces.EditMode.Edit AndAlso DataGridView367.CurrentRow IsNot Nothing Then currentRowIndex = DataGridView367.CurrentRow.Index
+        ' The save before reloads the grid, so the edited posting's row is looked up by its ID.
+        If _EdtBuch.EditMode = Interfaces.EditMode.Edit Then
+            For Each r As DataGridViewRow In DataGridView367.Rows
+                If CStr(CType(r.DataBoundItem, DataRowView)("ID")) = e.Buchung.ID Then currentRowIndex = r.Index
+            Next
+        End If
         Select Case currentRowIndex
             Case Is < DataGridView367.Rows.Count - 1
                 ' ActiveBuchung reads the selected row, so the row must be selected before the
                 ' lookup below.
+                DataGridView367.CurrentCell = DataGridView367.Rows(currentRowIndex + 1).Cells(1)
                 DataGridView367.Rows(currentRowIndex + 1).Selected = True
                 e.NewBuchung = ActiveBuchung()
                 e.Success = True
@@ -444,7 +451,7 @@ Public Class ucViewRegularPostings
     End Sub
 
     ''' <summary>
-    ''' Every item is re-enabled on each opening, then Edit is switched off when no row is selected.
+    ''' Every item is re-enabled on each opening, then Edit and Duplicate are switched off when no row is selected.
     ''' All items must be ToolStripMenuItem; any other item type would make the loop throw.
     ''' </summary>
     Private Sub CMenuStripJournal_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles CMenuStripJournal.Opening
@@ -455,6 +462,7 @@ Public Class ucViewRegularPostings
         Next
         If Me.ActiveBuchung Is Nothing Then
             Me.CMenuStripJournalEditPosting.Enabled = False
+            Me.BuchungDuplizierenToolStripMenuItem.Enabled = False
         End If
     End Sub
 
@@ -746,7 +754,7 @@ Public Class ucViewRegularPostings
     End Sub
 
     Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click
-        MsgBox("Me: " & vbCrLf & "W: " & Me.Width.ToString & vbCrLf & "H: " & Me.Height.ToString & vbCrLf & "T: " & Me.Height.ToString & vbCrLf & "DGV:" & vbCrLf & "W: " & DataGridView367.Width.ToString & vbCrLf & "H: " & DataGridView367.Height.ToString & "T: " & DataGridView367.Top.ToString & vbCrLf)
+        MsgBox("Me: " & vbCrLf & "W: " & Me.Width.ToString & vbCrLf & "H: " & Me.Height.ToString & vbCrLf & "T: " & Me.Top.ToString & vbCrLf & "DGV:" & vbCrLf & "W: " & DataGridView367.Width.ToString & vbCrLf & "H: " & DataGridView367.Height.ToString & "T: " & DataGridView367.Top.ToString & vbCrLf)
     End Sub
 
     Private Sub Label2_Click(sender As Object, e As EventArgs) Handles Label2.Click
@@ -756,11 +764,12 @@ Public Class ucViewRegularPostings
     ''' The list is reloaded only when the calculator closes with OK.
     ''' </summary>
     Private Sub btnCalcAmortization_Click(sender As Object, e As EventArgs) Handles btnCalcAmortization.Click
-        Dim Dialog As New dxRateBerechnen
-        Dialog.InitializeLifetimeService()
-        Dim Result As DialogResult = Dialog.ShowDialog()
-        If Result = System.Windows.Forms.DialogResult.OK Then
-            LoadDocument(_Session.ActiveDocument)
-        End If
+        Using Dialog As New dxRateBerechnen
+            Dialog.InitializeLifetimeService()
+            Dim Result As DialogResult = Dialog.ShowDialog()
+            If Result = System.Windows.Forms.DialogResult.OK Then
+                LoadDocument(_Session.ActiveDocument)
+            End If
+        End Using
     End Sub
 End Class
