@@ -15,11 +15,12 @@ Public Class xmlTools
     Private Shared KEYSIZE As Integer = 128
     Private Shared BLOCKSIZE As Integer = 128
 
-    Public Shared Sub LoadXML(Of T)(ByVal ObjectToLoad As T, ByVal Filename As String)
+    Public Shared Sub LoadXML(Of T)(ByRef ObjectToLoad As T, ByVal Filename As String)
         Dim x As New XmlSerializer(GetType(T))
-        Dim fs As New FileStream(Filename, FileMode.Open)
-        ObjectToLoad = x.Deserialize(fs)
-        fs.Close()
+        Using fs As New FileStream(Filename, FileMode.Open)
+            ObjectToLoad = x.Deserialize(fs)
+            fs.Close()
+        End Using
     End Sub
 
     Public Shared Function LoadDecryptXML(Of T)(ByVal ObjectToLoad As T, ByVal Filename As String,
@@ -28,6 +29,7 @@ Public Class xmlTools
         Try
             If IsEncrypted Then
                 Using fs As Stream = GetDecryptorStream(Filename)
+                    If fs Is Nothing Then Return Nothing
                     ObjectToLoad = x.Deserialize(fs)
                     fs.Close()
                 End Using
