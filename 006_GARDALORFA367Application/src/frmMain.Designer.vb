@@ -459,8 +459,7 @@ Partial Class frmMain
         'MRU5ToolStripMenuItem
         '
         Me.MRU5ToolStripMenuItem.Name = "MRU5ToolStripMenuItem"
-        Me.MRU5ToolStripMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
-            Or System.Windows.Forms.Keys.D5), System.Windows.Forms.Keys)
+        Me.MRU5ToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.None
         Me.MRU5ToolStripMenuItem.Size = New System.Drawing.Size(231, 22)
         Me.MRU5ToolStripMenuItem.Text = "MRU5"
         Me.MRU5ToolStripMenuItem.Visible = False
@@ -890,8 +889,7 @@ Partial Class frmMain
         'MenuBuchungenAutomatischeDuplizierenToolStripMenuItem
         '
         Me.MenuBuchungenAutomatischeDuplizierenToolStripMenuItem.Name = "MenuBuchungenAutomatischeDuplizierenToolStripMenuItem"
-        Me.MenuBuchungenAutomatischeDuplizierenToolStripMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Alt) _
-            Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
+        Me.MenuBuchungenAutomatischeDuplizierenToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.None
         Me.MenuBuchungenAutomatischeDuplizierenToolStripMenuItem.Size = New System.Drawing.Size(418, 26)
         Me.MenuBuchungenAutomatischeDuplizierenToolStripMenuItem.Tag = "Regular"
         Me.MenuBuchungenAutomatischeDuplizierenToolStripMenuItem.Text = "Automatische Buchung duplizieren"
