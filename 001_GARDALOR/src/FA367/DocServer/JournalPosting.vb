@@ -301,7 +301,7 @@ Public Class JournalPosting
             .InterestRateValue = regular.InterestRateValue
             .InterestType = regular.InterestType
             .PostingType = regular.PostingType
-            .Text = regular.Text
+            .Text = regular.TextOriginal
             ' Reference groups are added as clones of the regular posting's groups.
             For Each refGroup In regular.GetReferenceCluster.GetReferenceGroups
                 .GetReferenceCluster.AddReferenceGroup(refGroup.Clone)
