@@ -159,6 +159,39 @@ Public Class DocServerTests
         Assert.Equal(CDec(hfDanach), Balance(doc, Grp.MainDebit))
     End Sub
 
+    ' The same titling with the interest account picked in the reference editor (as it stores
+    ' it): the whole interest goes to the principal as with no pick.
+    <Fact>
+    Public Sub Zinstitulierung_GewaehltesZinskonto()
+        Dim doc = NewDoc()
+        Post(doc, #3/1/2024#, PT.Forderungsänderung, 100000D, 10D, Mode.Fixed)
+        Dim p = PostingFactory.CreateEmptyJournalPosting(doc)
+        p.Date = #3/31/2024# : p.PostingType = PT.Zinstitulierung : p.InterestRateValue = 5D : p.InterestType = Mode.Fixed
+        p.AddReferenceGroup(doc, Grp.MainDebitInterest).AddReference(doc, doc.AccountManager.GetAccounts(Grp.MainDebitInterest)(0).Key, 0D)
+        doc.Journal.Add(p, PostingEnums.PostingAddFlags.NORMAL)
+
+        Assert.Equal(0D, Balance(doc, Grp.MainDebitInterest))
+        Assert.Equal(100819.67D, Balance(doc, Grp.MainDebit))
+    End Sub
+
+    ' An interest change counted from the payment day shows its real day after the text; a copy
+    ' and a suggestion made from an automatic interest change show it once, too.
+    <Fact>
+    Public Sub Zinsaenderung_KopieUndVorschlagMitDatumEinmal()
+        Dim doc = NewDoc()
+        Post(doc, #3/1/2024#, PT.Forderungsänderung, 1000D, 10D, Mode.Fixed)
+        Dim z = PostingFactory.CreateAndAddJournalPosting(doc, #7/1/2024#, PT.Zinsänderung, 0D, 5D, Mode.Fixed, "Zinsänderung")
+        Assert.Equal("Zinsänderung (01.07.2024)", z.Clone().Text)
+
+        Dim rp = PostingFactory.CreateEmptyRegularPosting(doc)
+        rp.PostingType = PT.Zinsänderung : rp.Text = "Zinsänderung" : rp.Date = #4/1/2024#
+        rp.Repitition.NextDate = #4/1/2024# : rp.Repitition.Cycle = DateInterval.Month : rp.Repitition.CycleUnits = 1
+        rp.Repitition.LastDate = #4/1/2024# : rp.Repitition.Active = True
+        doc.RegularPostings.Add(rp)
+        doc.CreateSuggestions(Today)
+        Assert.Equal("Zinsänderung (01.04.2024)", doc.SuggestedPostings.GetAllListEntries.Single().Text)
+    End Sub
+
     <Theory>
     <InlineData("2013-01-15", Configuration.VerzinsungsTag.TagDerZahlung, -0.13)>
     <InlineData("2023-06-30", Configuration.VerzinsungsTag.TagDerZahlung, 3.12)>
@@ -223,6 +256,58 @@ Public Class DocServerTests
             Assert.Equal({Mode.Fixed, Mode.EZB, Mode.None}, postings.Select(Function(p) p.InterestType).ToArray())
             Assert.Equal(PT.Zahlung, postings(2).PostingType)
         End If
+    End Sub
+
+    ' The standard import reads a file without a header line by default: its first row is a claim
+    ' as well, so R1, R2 and the payment give the 1.319,81 above.
+    <Fact>
+    Public Sub CsvImport_OhneKopfzeile()
+        Dim f = TempFile(".csv", String.Join(vbCrLf, {"R1,Muster GmbH,01.03.2024,""1.000,00"",10,0",
+                                                   "R2,Muster GmbH,01.04.2024,""500,00"",5,1",
+                                                   "Z1,Muster GmbH,30.04.2024,-200,,"}))
+        Dim doc = NewDoc()
+
+        _session.ImportCSV(f, doc, EVVONEX.DocServer.import.ImportStyleEnum.Standard)
+
+        Assert.Equal(3, doc.Postings.Where(Function(p) Not p.IsTemporary).Count())
+        Assert.Equal(1319.81D, doc.SumOverall())
+    End Sub
+
+    ' A linked file shows its size in whole KB; one of 300 bytes shows "0 KB", not a bare " KB".
+    <Theory>
+    <InlineData(300, "0 KB")>
+    <InlineData(1536, "2 KB")>
+    Public Sub DokumentenLink_GroesseInKB(bytes As Integer, text As String)
+        Dim f = TempFile(".pdf", New String("x"c, bytes))
+
+        Dim link = NewDoc().DocumentLinks.Add(f)
+
+        Assert.Equal(text, link.FileSizeText)
+    End Sub
+
+    ' A file read by the import definition (columns as the text driver gives them): the amount and
+    ' interest columns come before the text, the rate is written with "%". The text stays the
+    ' text, the rate is read, and the claim takes the head's interest mode (base rate + 5).
+    ' Without a text column the row is a claim with the head's default interest.
+    <Fact>
+    Public Sub CsvImportdefinition_SpaltenUndZinsErkannt()
+        Dim doc = NewDoc()
+        doc.Head.Hauptforderung.InterestType = Mode.EZB
+        doc.Head.Hauptforderung.InterestRateValue = 5D
+        Dim dt As New DataTable
+        For Each c In {"Faellig", "Betrag", "Zins", "Text"} : dt.Columns.Add(c, GetType(String)) : Next
+        dt.Rows.Add("01.04.2024", "300,00", "8 %", "Rechnung 7")
+        dt.Rows.Add("15.04.2024", "-80,00", "", "Zahlung")
+        Dim rec As New importRecordStandard(dt.Rows(0), doc, importConfiguration.TryAutoDiscoverColumns(dt))
+        Assert.Equal("Rechnung 7", rec.Text)
+        Assert.Equal({300D, 8D}, {rec.Amount, rec.InterestRateValue})
+        Assert.Equal(Mode.EZB, rec.InterestType)
+
+        dt.Columns.Remove("Zins") : dt.Columns.Remove("Text")
+        rec = New importRecordStandard(dt.Rows(0), doc, importConfiguration.TryAutoDiscoverColumns(dt))
+        Assert.Equal(PT.Forderungsänderung, rec.Buchungstyp)
+        Assert.Equal(5D, rec.InterestRateValue)
+        Assert.Equal(Mode.EZB, rec.InterestType)
     End Sub
 
     ' The open statement (1.000 EUR at 10 % from 01.03.2024) takes in a saved one with 50 EUR costs

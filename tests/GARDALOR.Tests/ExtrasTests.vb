@@ -82,6 +82,17 @@ Public Class ExtrasTests
         End Try
     End Sub
 
+    ' Same major and minor as the running program: a higher build is newer, a lower build is
+    ' older even with a higher revision (it is not offered as update).
+    <Theory>
+    <InlineData(1, 0, True)>
+    <InlineData(-1, 1, False)>
+    Public Sub UpdateCheckComparesTheBuildBeforeTheRevision(build As Integer, revision As Integer, newer As Boolean)
+        Dim current As Version = If(Reflection.Assembly.GetEntryAssembly(), GetType(api_release).Assembly).GetName().Version
+        Dim release As New api_release With {.die_version = New api_version With {.major = current.Major, .minor = current.Minor}, .release = current.Build + build, .revision = current.Revision + revision}
+        Assert.Equal(newer, release.IsNewer)
+    End Sub
+
     ' Each link opens the address of its URL setting; the settings name executable scripts here,
     ' which write down what was opened.
     <Theory>
@@ -161,6 +172,30 @@ Public Class ExtrasTests
             GARDALOR.FA367.DocServer.Configuration.DefaultVerzinsungsTag = GARDALOR.FA367.DocServer.Configuration.VerzinsungsTag.TagDerZahlung
         End Try
         Assert.Equal(GARDALOR.FA367.DocServer.Configuration.VerzinsungsTag.TagDerFaelligkeit, tag)
+    End Sub
+
+    ' Extras > Zinstag (Grundeinstellung) (Ja) on a machine whose culture writes a decimal point
+    ' (en-US) saves EZB.247; read again (Zinsänderungen neu einlesen) the base rate from 01.07.2023
+    ' is still 3,12 %, not 312 %. EZB.247 gets its bytes back.
+    <Fact>
+    Public Sub BasiszinsNachSpeichernMitDezimalpunktUnveraendert()
+        Assert.NotNull(Server.Configuration)
+        Dim ezb As String = GARDALOR.FA367.DocServer.Configuration.EzbFileName
+        Dim original As Byte() = File.ReadAllBytes(ezb)
+        Dim satz As Decimal
+        Try
+            OnSta(Sub()
+                      Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+                      Dim main As frmMain = AppMy.MyProject.Forms.frmMain
+                      main.ZinstagGrundeinstellungToolStripMenuItem.PerformClick()
+                      main.MenuExtrasZinsänderungenNeuEinlesenToolStripMenuItem.PerformClick()
+                      satz = InterestManager.GetBaseRateAt(#6/30/2023#, GARDALOR.FA367.DocServer.Configuration.VerzinsungsTag.TagDerZahlung)
+                  End Sub, Sub(f) Click(f, "Yes"))
+        Finally
+            File.WriteAllBytes(ezb, original)
+            OnSta(Sub() AppMy.MyProject.Forms.frmMain.MenuExtrasZinsänderungenNeuEinlesenToolStripMenuItem.PerformClick())
+        End Try
+        Assert.Equal(3.12D, satz)
     End Sub
 
     ' Hilfe > Aktuelle Forderungsaufstellung anonymisiert an Support schicken: the .eml to the support

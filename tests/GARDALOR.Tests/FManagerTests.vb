@@ -132,6 +132,33 @@ Public Class FManagerTests
         Assert.Equal(Spalte(Of Double)(vorher, "Restschuld"), Spalte(Of Double)(r, "Restschuld"))
     End Sub
 
+    ' The column of regular postings counts those still to come: none (A-1), a stopped one (A-2)
+    ' and an active one due next month (A-3) give 0, 0 and 1.
+    <Fact>
+    Public Sub Create_ZaehltNurKommendeDauerbuchungen()
+        For Each datei In {("A-2", False), (Path.Combine("2024", "A-3"), True)}
+            Dim f = Path.Combine(_folder, datei.Item1 & ".367")
+            Dim doc = _session.Open(f)
+            Dim rp = doc.NewDefaultRegularPosting(doc)
+            rp.PostingType = PT.Forderungsänderung : rp.Date = Today.AddMonths(1) : rp.Amount = 100D : rp.Text = "Miete"
+            rp.Repitition.NextDate = Today.AddMonths(1) : rp.Repitition.Cycle = DateInterval.Month : rp.Repitition.CycleUnits = 1 : rp.Repitition.Active = datei.Item2
+            doc.RegularPostings.Add(rp, PostingEnums.PostingAddFlags.NORMAL)
+            Session.XmlWrite(f, doc)
+        Next
+
+        Dim r = Rows(Cache.Create(_folder, True), AddressOf Gelesen)
+
+        Assert.Equal({0, 0, 1}, Spalte(Of Integer)(r, "AnzahlRBuchungen"))
+    End Sub
+
+    ' A folder that is gone: the error box is shown and the search goes on with no files.
+    <Fact>
+    Public Sub GetFileInfos_OrdnerFehlt_LiefertKeineDateien()
+        Dim infos As Dictionary(Of String, FileInfo) = Nothing
+        OnSta(Sub() infos = CacheTools.GetFileInfos(Path.Combine(_folder, "fehlt")), Sub(f) Click(f, "OK"))
+        Assert.Empty(infos)
+    End Sub
+
     ' With a simulation date each file is recalculated as it stood that day (postings up to
     ' then, interest up to that day): A-1 1.000 + 50 + 8,20, A-2 1.000 + 8,20 - 200,
     ' A-3 1.000 + 20 + 8,20 - 100. Without it the live balances come back.

@@ -197,6 +197,44 @@ Public Class FileJobsTests
         Assert.True(File.Exists(Path.Combine(_dir, "alt.367")))
     End Sub
 
+    ' A debtor cell holding only a title, or an empty creditor cell, still gives a statement.
+    <Theory>
+    <InlineData("Dr.", "Muster Immobilien GmbH", "Dr. ")>
+    <InlineData("Max Beispielmann", "", "")>
+    Public Sub WordImport_NurTitelOderLeereParteiZelle(schuldnerZelle As String, glaeubigerZelle As String, titel As String)
+        Dim wordFile = Path.Combine(_dir, "alt.doc")
+        Dim gelesen As String = Nothing
+        OnMain(Sub(main)
+                   Dim word = WordApp.Application
+                   Dim doc = word.Documents.Open(wordFile)
+                   Dim cell = Sub(text As String, bookmark As String)
+                                  If bookmark <> "" Then doc.Bookmarks.Add(bookmark)
+                                  word.Selection.TypeText(text)
+                                  word.Selection.MoveRight(WdUnits.wdCell, 1)
+                              End Sub
+                   cell(schuldnerZelle, "Schuldner")
+                   cell("Gläubiger:", "Bgläubiger")
+                   cell(glaeubigerZelle, "")
+                   cell("Muster ./. Beispielmann", "In_Sachen")
+                   cell("7/25", "Register")
+                   cell("Zinsberechnung:", "Zinsberechnung")
+                   cell("365", "")
+                   cell("1", "zähler")
+                   Dim row = {"15.01.2025", "Forderung Miete", "5", "-1500", "0"}
+                   For i = 0 To 17
+                       cell(If(i < 5, row(i), ""), "")
+                   Next
+                   doc.Variables.Add("Zinstage", "365")
+                   App.Session.Import(wordFile)
+                   gelesen = App.Session.ActiveDocument.Head.Schuldner(0).Titel
+               End Sub,
+               Sub(f)
+                   If Not TypeOf f Is frmInfo Then f.Close()
+               End Sub)
+        Assert.Equal(titel, gelesen)
+        Assert.True(File.Exists(Path.Combine(_dir, "alt.367")))
+    End Sub
+
     ' The CSV lines of the statement with the chosen delimiter and quote character.
     <Fact>
     Public Sub CsvExport_ZeilenDerForderungsaufstellung()

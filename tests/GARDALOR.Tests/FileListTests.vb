@@ -409,6 +409,58 @@ Public Class FileListTests
             End Sub)
     End Sub
 
+    ' The match file as Save writes it (text and paths in quotes, a purpose with a semicolon or a
+    ' lone inch sign) reads back with its amount, flag, purpose and the found file's path.
+    <Theory>
+    <InlineData("Rate A-2")>
+    <InlineData("Rate; A-2")>
+    <InlineData("Monitor 27""")>
+    Public Sub Zahlungsimport_AbgleichsdateiWirdSpaltengenauGelesen(zweck As String)
+        Dim csv = Path.Combine(_folder, "import-konto_01.csv")
+        Dim q = Function(v As String) ImportPaymentController.QuoteValue(v, True)
+        File.WriteAllText(csv, """Datum"";""Absender"";""Verwendungszweck"";""IBAN"";""Betrag"";""AutoImport"";""FirstFindFile"";""FirstScore"";""SecondFindFile"";""SecondScore""" & vbLf &
+                               String.Join(";", {q("2024-04-10"), q("Eva Schulze"), q(zweck), q("DE02120300000000202051"), "100.00", "True", q(Datei("A-2")), "90", q(""), ""}) & vbLf)
+
+        Dim rec = ImportPaymentMatchFile.LoadFromCsv(csv).Records.Single()
+
+        Assert.Equal(zweck, rec.Verwendungszweck)
+        Assert.Equal(100D, rec.Betrag.Value)
+        Assert.True(rec.AutoImport.Value)
+        Assert.Equal(Datei("A-2"), rec.Matches(0).FindFile)
+        Assert.Equal(90, rec.Matches(0).Score.Value)
+    End Sub
+
+    ' Banks write the umlauts of a payer's name as "ae", "oe", "ue": "Jürgen Mueller" is the
+    ' debtor Müller.
+    <Fact>
+    Public Sub Zahlungsimport_UmlautPasstAufUmschriebenenNamen()
+        Assert.Contains(Global.GARDALOR.FA367.Application.Tools.CleanString("Müller"), Global.GARDALOR.FA367.Application.Tools.CleanString("Jürgen Mueller"))
+        Assert.Equal("juergenmueller", Global.GARDALOR.FA367.Application.Tools.CleanString("Jürgen Müller"))
+    End Sub
+
+    ' A saved import definition, loaded into the dialog and saved again, keeps its scores
+    ' (tolerant, name and debitor scores included).
+    <Fact>
+    Public Sub Zahlungsimport_SpeichernBehaeltDieScoresDerDefinition()
+        Dim datei = Path.Combine(_folder, "Zahlungsimport-Bank.json")
+        Dim def As New ImportPaymentDefinition With {.Filename = datei}
+        def.Scores.ScoreIBANTolerant = 90
+        def.Scores.ScoreDebitorTolerant = 7
+        OnSta(Sub()
+                  Using dlg As New dxZahlungsImport
+                      dlg.initialize(def)
+                      dlg.Show()
+                      System.Windows.Forms.Application.DoEvents()
+                      dlg.btnSave.PerformClick()
+                  End Using
+              End Sub)
+        Dim gespeichert = ImportPaymentDefinition.Load(datei).Scores
+        Assert.Equal(90, gespeichert.ScoreIBANTolerant)
+        Assert.Equal(7, gespeichert.ScoreDebitorTolerant)
+        Assert.Equal(60, gespeichert.ScoreSchuldnerNameAuftraggeber)
+        Assert.Equal(-100000, gespeichert.ScoreRestForderungenInvers)
+    End Sub
+
     ' A batch posting lands on each marked (and visible) file and on no other; the marks stay.
     <Fact>
     Public Sub BatchBuchung_LandetAufJederMarkiertenAkte()

@@ -160,6 +160,26 @@ Public Class HeaderViewTests
               End Sub)
     End Sub
 
+    ' Job 1: with two debtors, each one edited in turn (switching in the selector) keeps its edits
+    ' when OK is pressed.
+    <Fact>
+    Public Sub Adressformular_MehrereSchuldnerBehaltenIhreAenderungen()
+        Dim liste As New List(Of Adresse) From {New Adresse("Schuldner"), New Adresse("Schuldner")}
+        _p.Ui(Sub()
+                  Using f As New frmAdresse(liste)
+                      f.Show()
+                      System.Windows.Forms.Application.DoEvents()
+                      f.txtName.Text = "Erster"
+                      f.cboSchuldner.SelectedIndex = 1
+                      f.txtName.Text = "Zweiter"
+                      f.cboSchuldner.SelectedIndex = 0
+                      Assert.Equal("Erster", f.txtName.Text)
+                      f.btnOK.PerformClick()
+                  End Using
+              End Sub)
+        Assert.Equal({"Erster", "Zweiter"}, liste.Select(Function(a) a.Name).ToArray())
+    End Sub
+
     ' Job 1: "Daten im Formular bearbeiten" (header context menu): creditor and debtor, then with
     ' Weiter the file data.
     <Fact>
@@ -179,6 +199,29 @@ Public Class HeaderViewTests
                   Assert.Equal("Muster AG", doc.Head.Gläubiger.Name)
                   Assert.Equal("12 C 345/26", Feld(Of TextBox)("txtAktenzeichen").Text)
                   Assert.Equal("Muster AG", Feld(Of TextBox)("txtGläubiger").Text)
+              End Sub)
+    End Sub
+
+    ' Job 1: IBAN and account holder typed in the form are saved; without choosing another creditor
+    ' the creditor's short name stays.
+    <Fact>
+    Public Sub DatenImFormular_IbanKontoinhaberUndKurzname()
+        _p.Ui(Sub()
+                  Dim doc = Aufstellung()
+                  doc.Head.Gläubiger.Kurzname = "MUSTER"
+                  Answering(Sub() Item("KopfdatenImFormularBearbeitenToolStripMenuItem").PerformClick(),
+                            Sub(f)
+                                If TypeOf f Is frmWizardLayoutTest Then
+                                    DirectCast(f, frmWizardLayoutTest).txtIBAN.Text = "DE02120300000000202051"
+                                    DirectCast(f, frmWizardLayoutTest).txtSchuldnerKontoInhaber.Text = "Eva Schuldner"
+                                    DirectCast(f, frmWizardLayoutTest).btnNext.PerformClick()
+                                ElseIf TypeOf f Is frmKopfDatenStep4Finale Then
+                                    DirectCast(f, frmKopfDatenStep4Finale).btnNext.PerformClick()
+                                End If
+                            End Sub)
+                  Assert.Equal("DE02120300000000202051", doc.Head.Gläubiger.IBAN)
+                  Assert.Equal("Eva Schuldner", doc.Head.Schuldner(0).KontoInhaber)
+                  Assert.Equal("MUSTER", doc.Head.Gläubiger.Kurzname)
               End Sub)
     End Sub
 

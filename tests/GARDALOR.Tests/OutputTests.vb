@@ -256,6 +256,23 @@ Public Class OutputTests
         End Try
     End Sub
 
+    ' The mail is written in UTF-8, which mail programs read (UTF-16 shows garbled or empty).
+    <Fact>
+    Public Sub RecommendationMailIsUtf8()
+        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        Dim before = Directory.GetFiles(folder, "*_FA367_Mail.eml")
+
+        OnSta(AddressOf olMail.CreateEmpfehlung, AddressOf CloseMessageBox)
+
+        Dim eml As String = Directory.GetFiles(folder, "*_FA367_Mail.eml").Except(before).Single()
+        Try
+            Dim header As String = File.ReadAllText(eml).Split(New String() {vbCrLf & vbCrLf, vbLf & vbLf}, 2, StringSplitOptions.None)(0)
+            Assert.Equal("utf-8", Regex.Match(header, "charset=([\w-]+)").Groups(1).Value.ToLowerInvariant())
+        Finally
+            File.Delete(eml)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Extras > Vorlagen E-Mails: a new template saved in the editor is offered in the template
     ''' choice and filled with the statement's values.

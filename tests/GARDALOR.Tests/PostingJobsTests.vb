@@ -299,6 +299,35 @@ Public Class PostingJobsTests
         Assert.Equal(regel(1).Repitition.NextDate.AddMonths(11), regel(2).Repitition.NextDate)
     End Sub
 
+    ' Automatische Buchung bearbeiten on the first of three, then Nächste twice: the editor shows
+    ' the second, then the third.
+    <Fact>
+    Public Sub AutomatischeBuchungen_NaechsteZweimal()
+        Dim texte As New List(Of String)
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   For Each t In {"Rate 1", "Rate 2", "Rate 3"}
+                       Dim rp = PostingFactory.CreateEmptyRegularPosting(doc)
+                       rp.PostingType = PT.Zahlung : rp.Amount = 100D : rp.Text = t : rp.Date = #1/15/2024#
+                       rp.Repitition.NextDate = #1/15/2024# : rp.Repitition.Cycle = DateInterval.Month : rp.Repitition.CycleUnits = 1
+                       doc.RegularPostings.Add(rp)
+                   Next
+                   App.FaApplication.DocOpened(doc)
+                   main.AutomatischeBuchungenZahlungsplanToolStripMenuItem.PerformClick()
+                   With main.UcViewRegularPostings1.DataGridView367
+                       .CurrentCell = .Rows(0).Cells("Datum")
+                   End With
+                   App.FaApplication.EditActiveRegular()
+                   Dim ed = AllControls(main.UcViewRegularPostings1).OfType(Of ucEditRegularPosting).Single(Function(c) c.Visible)
+                   texte.Add(ed.Buchung.Text)
+                   Click(ed, ">> Nächste")
+                   texte.Add(ed.Buchung.Text)
+                   Click(ed, ">> Nächste")
+                   texte.Add(ed.Buchung.Text)
+               End Sub, shown:=True)
+        Assert.Equal("Rate 1|Rate 2|Rate 3", String.Join("|", texte))
+    End Sub
+
     ' Three suggested payments (January to March 2024 of a monthly automatic payment): the one
     ' marked alone (X) is taken over, the current one deleted, the rest taken over by the menu.
     <Fact>
@@ -441,6 +470,36 @@ Public Class PostingJobsTests
             Assert.Contains("Restschuld: 2.000,00", meldung)
             Assert.Equal(2050D, rest)
         End If
+    End Sub
+
+    ' The calculator (Buchung bearbeiten > Taschenrechner): an operator changed before digits,
+    ' C after a decimal entry, digits after ±, and a button clicked after a keypad operator.
+    <Theory>
+    <InlineData("5 X + 3 =", "8")>
+    <InlineData("1 , 5 C 2 3 =", "23")>
+    <InlineData("1 2 ± 3 =", "-123")>
+    <InlineData("6 [Add] 4 =", "10")>
+    Public Sub Taschenrechner_Rechnet(tasten As String, ergebnis As String)
+        Dim anzeige As String = Nothing
+        OnSta(Sub()
+                  Using f As New frmCalc
+                      f.txtNumber.Text = ""
+                      f.Show()
+                      System.Windows.Forms.Application.DoEvents()
+                      For Each t In tasten.Split(" "c)
+                          If t = "[Add]" Then
+                              For Each m In {"OnKeyDown", "OnKeyUp"}
+                                  GetType(Control).GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(Keys.Add)})
+                              Next
+                          Else
+                              f.Controls.OfType(Of Button).First(Function(b) b.Text = t).PerformClick()
+                          End If
+                      Next
+                      anzeige = f.txtNumber.Text
+                      f.Close()
+                  End Using
+              End Sub)
+        Assert.Equal(ergebnis, anzeige)
     End Sub
 
 End Class
