@@ -1,4 +1,0 @@
-Partial Class dxZahlungsImport
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

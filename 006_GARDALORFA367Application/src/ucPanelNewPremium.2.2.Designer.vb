@@ -1,4 +1,0 @@
-Partial Class ucPanelNewPremium
-    Inherits System.Windows.Forms.UserControl
-
-End Class
