@@ -156,7 +156,7 @@ Public MustInherit Class AccountBase
     End Sub
 
     Public Function getPostingsAsDataTable() As DataTable
-        Dim AccPosting As AccountPosting, Dt As DataTable, newRow As DataRow, Entstrickung As Decimal
+        Dim AccPosting As AccountPosting, Dt As DataTable, newRow As DataRow, Saldo As Decimal
 
         Dt = New DataTable
         With Dt.Columns
@@ -166,7 +166,7 @@ Public MustInherit Class AccountBase
             .Add("Haben", GetType(String))
             .Add("Saldo", GetType(String))
         End With
-        Entstrickung = 0
+        Saldo = 0
         For Each AccPosting In _AccountPostings
             ' Zero postings are left out except interest changes, so a rate change still shows as
             ' a row.
@@ -179,9 +179,9 @@ Public MustInherit Class AccountBase
                     newRow("Haben") = Format(.Credit, FormatBetrag)
                     ' The running balance is carried from the previous shown row; skipped rows get
                     ' no balance set.
-                    .SetOverallBalance(Entstrickung, AccountPosting.DebitCreditEnum.All)
-                    Entstrickung = .OverallBalance
-                    newRow("Saldo") = FormatDec(Entstrickung, False, False, Display.ShowWhatIfPositive.None)
+                    .SetOverallBalance(Saldo, AccountPosting.DebitCreditEnum.All)
+                    Saldo = .OverallBalance
+                    newRow("Saldo") = FormatDec(Saldo, False, False, Display.ShowWhatIfPositive.None)
                 End With
                 Dt.Rows.Add(newRow)
             End If
