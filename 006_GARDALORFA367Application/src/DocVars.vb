@@ -95,8 +95,7 @@ Partial Friend Class DocVars
         If intZinsMethode <> DefaultZinstage Then
             Return Kopfdaten.Zinsmethode.act_act
         End If
-        ' The cast requires Zinsmethode to have a member with value 360.
-        Return CType(DefaultZinstage, Kopfdaten.Zinsmethode)
+        Return Kopfdaten.Zinsmethode.kfm_30_360
     End Function
 
     ''' <summary>
