@@ -617,8 +617,8 @@ Public MustInherit Class PdfOut
     Protected Function CheckPageFooterReachedInLine(ByVal docu As Document, ByVal head As Kopfdaten) As Boolean
         Dim actualRowLine As Integer = LinePosition
 
-        Dim offest As Integer = MarginTop + (LineDistance * 2) + 5
-        If actualRowLine + offest >= StartPageFooterLinePosition.Value Then
+        Dim offset As Integer = MarginTop + (LineDistance * 2) + 5
+        If actualRowLine + offset >= StartPageFooterLinePosition.Value Then
             Return True
         End If
         Return False

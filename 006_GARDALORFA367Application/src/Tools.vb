@@ -17,9 +17,9 @@ Public Class Tools
     ' FormD splits accented letters into a base letter plus combining marks, and the next line
     ' drops those marks. Example: "Café, Straße" becomes "cafestrasse". ß has no decomposition, so
     ' only the Replace below turns it into "ss".
-    Dim asd = input.ToLower.Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue").Normalize(NormalizationForm.FormD)
-    Dim asd2 = asd.Where(Function(c) Char.GetUnicodeCategory(c) <> UnicodeCategory.NonSpacingMark)
-    Dim cleaned As String = New String(asd2.ToArray())
+    Dim decomposed = input.ToLower.Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue").Normalize(NormalizationForm.FormD)
+    Dim withoutMarks = decomposed.Where(Function(c) Char.GetUnicodeCategory(c) <> UnicodeCategory.NonSpacingMark)
+    Dim cleaned As String = New String(withoutMarks.ToArray())
 
     Return cleaned.ToLower.Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue").Replace("ß", "ss").Replace(" ", "").Replace("-", "").Replace(",", "").Replace(";", "").Replace("/", "").Replace("(", "").Replace(")", "").ToLower
   End Function

@@ -214,10 +214,10 @@ Public Class ToolsSettings
                 If Not onlyDualUserLicenseCanWrite Then Exit Sub
                 Select Case storageType
                     Case StorageTypeEnum.JSON
-                        Dim SerializerXX As DataContractJsonSerializer = New DataContractJsonSerializer(GetType(XSettings))
+                        Dim serializer As DataContractJsonSerializer = New DataContractJsonSerializer(GetType(XSettings))
                         ' FileMode.Create overwrites an existing file.
                         Using fsA As New FileStream(Filename, FileMode.Create, FileAccess.Write)
-                            SerializerXX.WriteObject(fsA, Me)
+                            serializer.WriteObject(fsA, Me)
                             fsA.Close()
                         End Using
                     Case StorageTypeEnum.XML, StorageTypeEnum.XML_Encrypted
@@ -512,12 +512,12 @@ Public Class ToolsSettings
     Friend Shared Sub LoadFromFile(ByRef ch As XSettings, Filename As String, Optional ByVal storageType As ToolsSettings.StorageTypeEnum = ToolsSettings.StorageTypeEnum.XML_Encrypted)
         Try
 
-            Dim SerializerXX As DataContractJsonSerializer
+            Dim serializer As DataContractJsonSerializer
             Select Case storageType
                 Case ToolsSettings.StorageTypeEnum.JSON
-                    SerializerXX = New DataContractJsonSerializer(GetType(XSettings))
+                    serializer = New DataContractJsonSerializer(GetType(XSettings))
                     Using fs As New FileStream(Filename, FileMode.Open, FileAccess.Read)
-                        ch = DirectCast(SerializerXX.ReadObject(fs), XSettings)
+                        ch = DirectCast(serializer.ReadObject(fs), XSettings)
                         fs.Close()
                     End Using
 

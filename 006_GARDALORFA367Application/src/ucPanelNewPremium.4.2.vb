@@ -437,7 +437,7 @@ Partial Public Class ucPanelNewPremium
         ' appended last. For example, Gläubiger "Mai" with "offene" gives "Gläubiger Like '%Mai%'
         ' AND Restschuld > 0".
         Dim Filter As String = ""
-        Dim FilterBuchunben As String = ""
+        Dim FilterBuchungen As String = ""
         If Me.txtSearchGläubiger.Text.Trim <> "" Then
             Filter = "Gläubiger Like '%" & EscapeLikeValue(Me.txtSearchGläubiger.Text) & "%'"
         End If
@@ -457,22 +457,22 @@ Partial Public Class ucPanelNewPremium
                 Me.dxGridControlFiles.DataSource = Me._Cache.dtFiles
                 Me._CurrentFilter = FilterValueEnum.None
             Case FilterValueEnum.RestSchuld
-                FilterBuchunben = "Restschuld > 0"
+                FilterBuchungen = "Restschuld > 0"
             Case FilterValueEnum.Markierte
                 ' "Selected" is a Boolean column, so the column name on its own works as the
                 ' condition.
-                FilterBuchunben = "Selected"
+                FilterBuchungen = "Selected"
             Case FilterValueEnum.VorliegendeZahlungen
-                FilterBuchunben = "VorliegendeZahlungen <> 0"
+                FilterBuchungen = "VorliegendeZahlungen <> 0"
             Case FilterValueEnum.VorliegendeForderungen
-                FilterBuchunben = "VorliegendeForderungen <> 0"
+                FilterBuchungen = "VorliegendeForderungen <> 0"
 
         End Select
         Try
-            If Filter <> "" AndAlso FilterBuchunben <> "" Then
-                Filter &= " AND " & FilterBuchunben
-            ElseIf FilterBuchunben <> "" Then
-                Filter = FilterBuchunben
+            If Filter <> "" AndAlso FilterBuchungen <> "" Then
+                Filter &= " AND " & FilterBuchungen
+            ElseIf FilterBuchungen <> "" Then
+                Filter = FilterBuchungen
             End If
 
 

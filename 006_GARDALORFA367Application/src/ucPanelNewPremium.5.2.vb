@@ -45,7 +45,7 @@ Partial Public Class ucPanelNewPremium
             ' that cannot be cast to String, disables all three send entries instead of breaking
             ' the menu.
             Try
-                Dim xyz = DataRow.Item("GlaeubigerEMail")
+                Dim glaeubigerEMail = DataRow.Item("GlaeubigerEMail")
 
                 ' Four cases: no address at all turns off the whole send submenu; one missing
                 ' address disables that recipient and labels it "(...)"; with both present each

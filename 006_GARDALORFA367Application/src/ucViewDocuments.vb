@@ -120,9 +120,9 @@ Public Class ucViewDocuments
             If strPath <> "" AndAlso Directory.Exists(strPath) Then
                 Dim di As New DirectoryInfo(strPath)
                 ' Only the top folder is read; subfolders are not searched.
-                Dim lofiG As FileInfo() = di.GetFiles("*")
+                Dim fileInfos As FileInfo() = di.GetFiles("*")
 
-                For Each fi As FileInfo In lofiG
+                For Each fi As FileInfo In fileInfos
                     ' Extensions are matched against the patterns case-insensitively, so ".PDF"
                     ' matches ".pdf".
                     If {".pdf", ".txt", ".xls*", ".doc*"}.Any(Function(p) fi.Extension.ToLower Like p) Then

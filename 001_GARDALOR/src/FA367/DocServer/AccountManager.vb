@@ -255,11 +255,11 @@ Public Class AccountManager
             ' zins1 ends as the latest of the last journal date, the temporary posting's date and
             ' today.
             Dim zins1 As Date = lastPosting.Date
-            Dim tempPostint As JournalPosting = Document.Journal.GetTemporaryPosting
-            If tempPostint IsNot Nothing Then
-                If tempPostint.Date > zins1 Then
+            Dim tempPosting As JournalPosting = Document.Journal.GetTemporaryPosting
+            If tempPosting IsNot Nothing Then
+                If tempPosting.Date > zins1 Then
                     'Zinsberechnung über eine Buchung neu in Journal (temp)
-                    zins1 = tempPostint.Date
+                    zins1 = tempPosting.Date
                 End If
             End If
             If Today > zins1 Then

@@ -119,24 +119,24 @@ Public Class InterestManager
 
         Dim ezb As New GARDALOR.Recht.Api.api_ezb
         Dim json As String = ezb.JSON_API
-        Dim lstoe As List(Of GARDALOR.Recht.Api.api_fa367ezb) = Nothing
-        Dim sloe As SortedList(Of Date, GARDALOR.Recht.Api.api_fa367ezb) = Nothing
+        Dim ezbList As List(Of GARDALOR.Recht.Api.api_fa367ezb) = Nothing
+        Dim ezbByDate As SortedList(Of Date, GARDALOR.Recht.Api.api_fa367ezb) = Nothing
 
         ' The web response is used first, and the cached JSON only when the response is empty. A
-        ' parse failure leaves lstoe Nothing, so no rates change, yet SAVE_JSON still runs.
+        ' parse failure leaves ezbList Nothing, so no rates change, yet SAVE_JSON still runs.
         If json <> "" OrElse My.Settings.api_ezb__JSON <> "" Then
             If json = "" Then json = My.Settings.api_ezb__JSON
 
             If json <> "" Then
                 Try
-                    lstoe = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of GARDALOR.Recht.Api.api_fa367ezb))(json)
+                    ezbList = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of GARDALOR.Recht.Api.api_fa367ezb))(json)
                 Catch ex As Exception
                 End Try
             End If
 
-            sloe = New SortedList(Of Date, GARDALOR.Recht.Api.api_fa367ezb)
-            If Not lstoe Is Nothing Then
-                For Each ezbe In lstoe
+            ezbByDate = New SortedList(Of Date, GARDALOR.Recht.Api.api_fa367ezb)
+            If Not ezbList Is Nothing Then
+                For Each ezbe In ezbList
                     If ezbe.gueltig_ab <= maximumDate Then
                         If Not newValueFound Then
                             ' is there an EZB value available that is newer than the first entry in the database?
@@ -154,11 +154,11 @@ Public Class InterestManager
                             End If
                         End If
                         ' When JSON dates repeat, the first entry wins.
-                        If Not sloe.ContainsKey(ezbe.gueltig_ab) Then sloe.Add(ezbe.gueltig_ab, ezbe)
+                        If Not ezbByDate.ContainsKey(ezbe.gueltig_ab) Then ezbByDate.Add(ezbe.gueltig_ab, ezbe)
                     End If
                 Next
                 ' May also set newValueFound when it adds a missing older date.
-                UpdateBaserates(sloe, newValueFound)
+                UpdateBaserates(ezbByDate, newValueFound)
             End If
         End If
 
