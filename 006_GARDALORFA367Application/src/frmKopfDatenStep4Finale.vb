@@ -76,7 +76,7 @@ Public Class frmKopfDatenStep4Finale
     End Sub
 
 
-    Private Sub frmKopfDatenStep3FenvodorDaten_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmKopfDatenStep4Finale_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         If My.Settings.VX27ID <> "FENVODOR" Then
             lblMieterNummer.Visible = False
             lblFenvodorNr.Visible = False
