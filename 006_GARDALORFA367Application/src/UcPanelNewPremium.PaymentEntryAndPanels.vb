@@ -4,7 +4,7 @@ Partial Public Class ucPanelNewPremium
     Inherits System.Windows.Forms.UserControl
 
 
-#If False Then ' repeats: the delegates and enums are built from UcPanelNewPremium.6.vb
+#If False Then ' repeats: the delegates and enums are built from UcPanelNewPremium.BatchAndTypes.vb
 #Region "Delegaten"
 
     'Reload from Outside
@@ -44,7 +44,7 @@ Partial Public Class ucPanelNewPremium
 
 #Region "Events"
 
-#If False Then ' repeats: txtBoxBetrag_KeyDown to LöschenVorliegendeZahlungen are built from UcPanelNewPremium.4.vb
+#If False Then ' repeats: txtBoxBetrag_KeyDown to LöschenVorliegendeZahlungen are built from UcPanelNewPremium.FileActions.vb
     ''' <summary>
     ''' The arrow and page keys move the grid focus instead of the caret, so payments can be typed
     ''' row after row. All other keys pass through.

@@ -10,7 +10,7 @@ Partial Public Class ucPanelNewPremium
 
 #Region "consts, members , propertys"
 
-#If False Then ' repeat: SetColumnsVisible is built from UcPanelNewPremium.3.vb
+#If False Then ' repeat: SetColumnsVisible is built from UcPanelNewPremium.GridColumns.vb
     Private Sub SetColumnsVisible()
         With Me.dxGridViewFiles
             ' Every column is made read-only first. "Selected" is made editable again further

@@ -459,7 +459,7 @@ Partial Public Class ucPanelNewPremium
         DoSum()
     End Sub
 
-#If False Then ' repeats: DeleteFA to CheckCache are built from UcPanelNewPremium.4.vb
+#If False Then ' repeats: DeleteFA to CheckCache are built from UcPanelNewPremium.FileActions.vb
     ''' <summary>
     ''' The file list is reloaded whether or not deletion succeeded, so the grid matches what is on
     ''' disk.

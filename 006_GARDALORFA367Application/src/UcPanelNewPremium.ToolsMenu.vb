@@ -39,7 +39,7 @@ Partial Public Class UcPanelNewPremium
         SettingsHelper.SafeSave(My.Settings)
     End Sub
 
-#If False Then ' repeat: the handled copy in ucPanelNewPremium.6.2.vb is built
+#If False Then ' repeat: the handled copy in UcPanelNewPremium.PaymentEntryAndPanels.vb is built
     Private Sub StandardbreitenSetzenToolStripMenuItem_Click(sender As Object, e As EventArgs)
         SetStandardColumnSize()
         SaveAutoWidthSettings()
