@@ -147,7 +147,7 @@ Public Class webData
     End Function
 
     Public Shared Function AktuellerPreis() As api_PriceList
-        Return webTools.GetCurrentPrice(Preisliste().OrderByDescending(Function(x) x.gueltig_ab))
+        Return webTools.GetCurrentPrice(Preisliste())
     End Function
     Public Const PRODUCT_BELTENIX As Integer = 1
 
