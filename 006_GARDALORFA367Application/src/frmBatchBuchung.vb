@@ -567,7 +567,7 @@ Public Class frmBatchBuchung
     ''' <summary>
     ''' Reagiert auf Tastatureingaben im Formular
     ''' </summary>
-    Private Sub frmBatchBuchung_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown, dtpDatum.KeyDown, txtBezeichnung.KeyDown, txtBetrag.KeyDown, cboBuchungsTyp.KeyDown
+    Private Sub frmBatchBuchung_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown, dtpDatum.KeyDown, txtBezeichnung.KeyDown, txtBetrag.KeyDown, cboBuchungsTyp.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
                 ' Prüfen, ob es eine mehrzeilige Textbox ist
