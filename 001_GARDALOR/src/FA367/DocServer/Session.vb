@@ -299,7 +299,7 @@ Public Class Session
 
     ''' <summary>
     ''' Imports the CSV file into doc, or into the active document when doc is omitted, after the
-    ''' dirty check. Import errors are swallowed and the document is reloaded as far as it was
+    ''' dirty check. Import errors are shown and the document is reloaded as far as it was
     ''' filled.
     ''' </summary>
     Public Function ImportCSV(DocumentFile As String, Optional doc As Document = Nothing, Optional importStyle As EVVONEX.DocServer.import.ImportStyleEnum = EVVONEX.DocServer.import.ImportStyleEnum.Standard) As Document
@@ -330,6 +330,7 @@ Public Class Session
                 End Select
 
             Catch ex As Exception
+                Messaging.ShowError("Fehler beim Import der Datei " & DocumentFile & "!", "", ex, "")
             End Try
             Try
                 RemoveHandler GARDALOR.EVVONEX.DocServer.import.Progress, AddressOf HandleProgress
@@ -387,6 +388,7 @@ Public Class Session
         Dim e As New SessionFileEventArgs
         e.Action = Session.DocActionEnum.Opened
         Dim doc As Document = OpenDocument367(DocumentFile, password)
+        If doc Is Nothing OrElse ActiveDocument Is Nothing Then Return doc
         MergeDocument(doc)
         LoadDocument(ActiveDocument)
         e.document = ActiveDocument
@@ -447,11 +449,10 @@ Public Class Session
         Catch ex As Exception
             Toolbox.Tools.Test2("ErrorOpening_" & ex.Message)
             reporting.ErrorMessage("Session.Open: Fehler in OpenDocument367:", ex)
-            ' Only a failure while reading the file returns Nothing. OpenDocument367 itself
-            ' returns Nothing for a non-claim file, and that Nothing still goes on to
-            ' LoadDocument.
             Return Nothing
         End Try
+        ' A non-claim file, which OpenDocument367 has already reported, leaves the active document.
+        If NewDoc Is Nothing Then Return Nothing
 
         Try
             LoadDocument(NewDoc)
@@ -996,6 +997,7 @@ Public Class Session
                                         NewDoc.IsFirstTime = ReadFirstTime(xmlTextReader2)
                                     Case "Dokumente", "DokumentenLinks"
                                     Case "Mahnschreiben"
+                                        infoType = InfoTypes.InfoTypeEnum.Mahnschreiben
                                     Case "DokumentenLink"
                                         'Read the Information
                                         readDokumentenLink(xmlTextReader2, NewDoc.DocumentLinks)
@@ -1007,8 +1009,8 @@ Public Class Session
                                     Case "Mahnung"
                                         ReadMahnung(xmlTextReader2, NewDoc.Dokumente.Mahnungen)
                                     Case "Benutzerdatum"
-                                        ' infoType is set by the last Gedruckt or Gespeichert tag
-                                        ' seen and stays in force for every following
+                                        ' infoType is set by the last Gedruckt, Gespeichert or
+                                        ' Mahnschreiben tag seen and stays in force for every following
                                         ' Benutzerdatum until another such tag appears.
                                         Select Case infoType
                                             Case InfoTypes.InfoTypeEnum.Printed
@@ -1671,7 +1673,7 @@ Public Class Session
                                     Data.ObjektSuchdaten = .Value
                                 Case "aktenzeichen"
                                     Data.Aktenzeichen = .Value
-                                Case "waehrung"
+                                Case "waehrung", "währung"
                                     Data.Waehrung = .Value
                                 Case "insachen"
                                     Data.InSachen = .Value
@@ -2039,6 +2041,11 @@ Public Class Session
             .WriteAttributeString("Währung", fa367Doc.Head.Waehrung)
             .WriteAttributeString("Memo", fa367Doc.Head.Memo)
             .WriteAttributeString("Aktepfad", fa367Doc.Head.AktePfad)
+            .WriteAttributeString("Objekt", fa367Doc.Head.Objekt)
+            .WriteAttributeString("ObjektSuchdaten", fa367Doc.Head.ObjektSuchdaten)
+            .WriteAttributeString("Vertragsnummer", fa367Doc.Head.VertragsNummer)
+            .WriteAttributeString("Mieternummer", fa367Doc.Head.Mieternummer)
+            .WriteAttributeString("VaNr", fa367Doc.Head.VaNr)
             ' Written in the fixed day.month.year form but read back with IsDate and CType in the
             ' current culture, so reading depends on that culture accepting this form.
             If fa367Doc.Head.WVL IsNot Nothing Then
