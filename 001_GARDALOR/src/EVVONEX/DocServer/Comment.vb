@@ -53,7 +53,7 @@ Public Class Comment
             ' Posting must not be Nothing here.
             .WriteAttributeString("Posting", _Posting.ID)
             .WriteAttributeString("Comment", Me.CommentText)
-            .WriteAttributeString("CreatedBy", Me.CommentText)
+            If Created IsNot Nothing AndAlso Created.User IsNot Nothing Then .WriteAttributeString("CreatedBy", Created.User.UserID)
             .WriteEndElement()
         End With
     End Sub

@@ -621,6 +621,30 @@ Public Class Configuration
             .WriteAttributeString("Pfad", HelpFile)
             .WriteEndElement() 'HelpFile!
 
+            ' The reader takes these back; an empty text or an unset method is left out, as the
+            ' reader refuses an empty attribute.
+            If _DefaultAdresse <> "" Then
+                .WriteStartElement("DefaultGläubiger")
+                .WriteAttributeString("Kurzname", _DefaultAdresse)
+                .WriteEndElement() 'DefaultGläubiger!
+            End If
+            .WriteStartElement("Nullbeträge")
+            .WriteAttributeString("anzeigen", CStr(DisplayDecZeroes))
+            .WriteEndElement() 'Nullbeträge!
+            .WriteStartElement("Nullwerte")
+            .WriteAttributeString("anzeigen", CStr(DisplayNumZeroes))
+            .WriteEndElement() 'Nullwerte!
+            If TechnicalInterestChangeText <> "" Then
+                .WriteStartElement("TechnischeZinsänderung")
+                .WriteAttributeString("Text", TechnicalInterestChangeText)
+                .WriteEndElement() 'TechnischeZinsänderung!
+            End If
+            If DefaultInterestMethod <> 0 Then
+                .WriteStartElement("Zinsmethode")
+                .WriteAttributeString("Tage", If(DefaultInterestMethod = Kopfdaten.Zinsmethode.act_act, "365", "360"))
+                .WriteEndElement() 'Zinsmethode!
+            End If
+
             'Gläubiger-Adressen
             .WriteStartElement("Adressen")
             .WriteComment("Adressen: Standard-Gläubiger-Adressen (Mandant A, Mandant B, ggf. weitere)")

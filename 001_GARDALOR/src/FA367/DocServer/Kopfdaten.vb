@@ -417,7 +417,7 @@ Public Class Kopfdaten
             Return _MuteAutoFill
         End Get
         Set(ByVal Value As Boolean)
-            _MuteAutoFill = False
+            _MuteAutoFill = Value
         End Set
     End Property
 

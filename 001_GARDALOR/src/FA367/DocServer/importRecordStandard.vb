@@ -17,8 +17,8 @@ Public Class importRecordStandard
         _doc = doc
         Dim inputColName = ""
         If dr IsNot Nothing Then
-            ' Any exception while reading the row is caught and ignored. The record then keeps
-            ' whatever was set before the failure.
+            ' Empty cells read as empty text. Any other exception while reading the row leaves the
+            ' record without a due date, so it is not imported.
             Try
                 ' -- Spalten, die zu füllen sind ---------------
                 If config.ColumnDefinitions.ContainsKey(importConfiguration.importColumnEnum.DateColumn) Then
@@ -28,7 +28,7 @@ Public Class importRecordStandard
                     End If
                     If config.ColumnDefinitions.ContainsKey(importConfiguration.importColumnEnum.AmountColumn) Then
                         inputColName = config.ColumnDefinitions(importConfiguration.importColumnEnum.AmountColumn)
-                        Dim inputVal As String = dr(inputColName)
+                        Dim inputVal As String = dr(inputColName).ToString
                         Amount = 0
                         ' A non-numeric amount leaves the amount at 0.
                         If IsNumeric(dr(inputColName)) Then
@@ -40,7 +40,7 @@ Public Class importRecordStandard
                         InterestType = InterestValue.InterestModeEnum.None
                         If config.ColumnDefinitions.ContainsKey(importConfiguration.importColumnEnum.InterestColumn) Then
                             inputColName = config.ColumnDefinitions(importConfiguration.importColumnEnum.InterestColumn)
-                            Dim inputValIntR As String = CStr(dr(inputColName)).Replace("%", "").Trim()
+                            Dim inputValIntR As String = dr(inputColName).ToString.Replace("%", "").Trim()
                             If IsNumeric(inputValIntR) Then
                                 InterestRateValue = Toolbox.Tools.XVal(inputValIntR)
                             End If
@@ -48,7 +48,7 @@ Public Class importRecordStandard
 
                         If config.ColumnDefinitions.ContainsKey(importConfiguration.importColumnEnum.TextColumn) Then
                             inputColName = config.ColumnDefinitions(importConfiguration.importColumnEnum.TextColumn)
-                            Dim inputeValText As String = dr(inputColName)
+                            Dim inputeValText As String = dr(inputColName).ToString
                             Text = CStr(inputeValText)
                         End If
                         ' Buchungstyp is derived from Amount, Text and InterestRateValue, so it
@@ -86,7 +86,7 @@ Public Class importRecordStandard
                     End If
                 End If
             Catch ex As Exception
-
+                Faelligkeit = Nothing
             End Try
         End If
     End Sub
