@@ -129,8 +129,9 @@ Partial Public Class frmGebuehrenErfassen
                 If GerichtsKostenBrutto <= 0 Then
                     MsgBox("Fehler: Der Betrag der Gerichtskosten ist entweder kleiner oder gleich Null oder hat das falsche Format!")
                     txtGerichtsGebuehr.Focus()
-                    ' Any lawyer posting from the step above is already in the journal when this
-                    ' check fails.
+                    ' The lawyer posting from the step above is taken out again, so the next OK
+                    ' books it once.
+                    If chkAnwaltskosten.Checked Then My.Application.Session.ActiveDocument.Journal.RemoveItem(My.Application.Session.ActiveDocument.Gebuehren.RvgBuchung)
                     Me.DialogResult = Windows.Forms.DialogResult.None 'specifically doesn't close on ok!
                     Exit Sub
                 Else
@@ -226,16 +227,17 @@ Partial Public Class frmGebuehrenErfassen
             Dim StartHTML As Integer = 80
             Dim EndHTML As Integer = 900
             ' The fragment starts right after the header, which ends with the StartFragment
-            ' marker. It ends where ClipEnd begins.
-            StartFragment = Len(ClipHeader)
-            EndFragment = Len(ClipHeader) + Len(ClipText)
+            ' marker. It ends where ClipEnd begins. The clipboard holds the text as UTF-8, so the
+            ' offsets count its bytes.
+            StartFragment = System.Text.Encoding.UTF8.GetByteCount(ClipHeader)
+            EndFragment = StartFragment + System.Text.Encoding.UTF8.GetByteCount(ClipText)
             StartHTML = InStr(ClipHeader, "<HTML>")
 
             Dim AnzeigeText As String = ClipHeader & ClipText & ClipEnd
 
             ' EndHTML is measured on the joined string, so it has to be computed after the
             ' concatenation.
-            EndHTML = Len(AnzeigeText) - 1
+            EndHTML = System.Text.Encoding.UTF8.GetByteCount(AnzeigeText) - 1
 
             ' The offsets are written only after all parts are joined, because they depend on the
             ' final length of the table text.

@@ -325,6 +325,7 @@ Public Class ucEditReference
                 .Columns.Add("ID", GetType(String))
                 .Columns.Add("Selected", GetType(Boolean))
                 .Columns.Add("Datum", GetType(Date))
+                .Columns.Add("DateDebit", GetType(Date))
                 .Columns.Add("Forderung", GetType(String))
                 .Columns.Add("Soll", GetType(Decimal))
                 .Columns.Add("Haben", GetType(Decimal))
@@ -346,6 +347,7 @@ Public Class ucEditReference
                         ' by AccountID alone.
                         row.Item("Selected") = RefsContainAccount(acc)
                         row.Item("Datum") = .Date
+                        row.Item("DateDebit") = If(CObj(.DebitPosting?.DateDebit), DBNull.Value)
                         row.Item("Forderung") = .Text
                         row.Item("Soll") = .BalanceResult.Debit
                         row.Item("Haben") = .BalanceResult.Credit

@@ -137,6 +137,7 @@ Public Class ucViewDocuments
         Catch ex As Exception
 
         End Try
+        GridControlAktePfad.DataSource = _lofi.Select(Function(fi) New EVVONEX.DocServer.DocumentLink(_Session.ActiveDocument, fi.FullName)).ToList
     End Sub
 
     Private Sub _Kopfdaten_AktePfadChanged(sender As Object, e As EventArgs) Handles _Kopfdaten.AktePfadChanged
