@@ -204,7 +204,8 @@ Public Class DocServerTests
     End Sub
 
     ' act/360, due-date counting, titled interest and its references: saved as .367, reopened,
-    ' the same balances. Titled: 100.000 x 8,62 % (3,62 + 5) x 30/360 = 718,33.
+    ' the same balances. Titled: 100.000 x 8,62 % (3,62 + 5) x 30/360 = 718,33. The head's currency,
+    ' object, contract and tenant number come back, and the dunning letter dates as such.
     <Fact>
     Public Sub Speichern_Oeffnen_GleicheSalden()
         Dim doc = NewDoc(Kopfdaten.Zinsmethode.act_360, Configuration.VerzinsungsTag.TagDerFaelligkeit)
@@ -213,10 +214,15 @@ Public Class DocServerTests
         PostReferenced(doc, #3/31/2024#, PT.Zinstitulierung, 0D, 5D, Mode.Fixed)
         Post(doc, #4/30/2024#, PT.Zahlung, 500D)
         Post(doc, #8/30/2024#, PT.ZinsenBisHeute, 0D)
+        doc.Head.Waehrung = "EUR" : doc.Head.Objekt = "Hausweg 3" : doc.Head.VertragsNummer = "V-77" : doc.Head.Mieternummer = "M-12"
+        doc.Info.Mahnschreiben.Add(New DateUser(#9/2/2024#, New User("sb")))
         Dim f = TempFile(".367")
 
         Session.XmlWrite(f, doc)
         Dim reopened = _session.Open(f)
+
+        Assert.Equal({"EUR", "Hausweg 3", "V-77", "M-12"}, {reopened.Head.Waehrung, reopened.Head.Objekt, reopened.Head.VertragsNummer, reopened.Head.Mieternummer})
+        Assert.Equal({#9/2/2024#}, reopened.Info.Mahnschreiben.Select(Function(d) d.date))
 
         Assert.Equal(Kopfdaten.Zinsmethode.act_360, reopened.Head.Zinstage)
         Assert.Equal(Configuration.VerzinsungsTag.TagDerFaelligkeit, reopened.Head.Verzinsungstag)
@@ -288,7 +294,8 @@ Public Class DocServerTests
     ' A file read by the import definition (columns as the text driver gives them): the amount and
     ' interest columns come before the text, the rate is written with "%". The text stays the
     ' text, the rate is read, and the claim takes the head's interest mode (base rate + 5).
-    ' Without a text column the row is a claim with the head's default interest.
+    ' Without a text column the row is a claim with the head's default interest. An empty interest
+    ' cell, as the text driver gives it, still leaves the text.
     <Fact>
     Public Sub CsvImportdefinition_SpaltenUndZinsErkannt()
         Dim doc = NewDoc()
@@ -302,12 +309,31 @@ Public Class DocServerTests
         Assert.Equal("Rechnung 7", rec.Text)
         Assert.Equal({300D, 8D}, {rec.Amount, rec.InterestRateValue})
         Assert.Equal(Mode.EZB, rec.InterestType)
+        Dim config = importConfiguration.TryAutoDiscoverColumns(dt)
+        dt.Rows(0)("Zins") = DBNull.Value
+        Assert.Equal("Rechnung 7", New importRecordStandard(dt.Rows(0), doc, config).Text)
 
         dt.Columns.Remove("Zins") : dt.Columns.Remove("Text")
         rec = New importRecordStandard(dt.Rows(0), doc, importConfiguration.TryAutoDiscoverColumns(dt))
         Assert.Equal(PT.Forderungsänderung, rec.Buchungstyp)
         Assert.Equal(5D, rec.InterestRateValue)
         Assert.Equal(Mode.EZB, rec.InterestType)
+    End Sub
+
+    ' A file that is no claim statement, opened or merged, is reported and leaves the open statement.
+    <Fact>
+    Public Sub KeineForderungsaufstellung_OeffnenUndZusammenfuehren_BehaltenDieOffene()
+        Dim f = TempFile(".xml", "<?xml version=""1.0""?><Liste><Eintrag/></Liste>")
+        Dim doc = NewDoc(), meldungen As Integer
+        UiTestHarness.OnSta(Sub()
+                                Assert.Null(_session.Open(f))
+                                _session.Merge(f)
+                            End Sub, Sub(box)
+                                         meldungen += 1
+                                         box.Close()
+                                     End Sub)
+        Assert.Equal(2, meldungen)
+        Assert.Same(doc, _session.ActiveDocument)
     End Sub
 
     ' The open statement (1.000 EUR at 10 % from 01.03.2024) takes in a saved one with 50 EUR costs

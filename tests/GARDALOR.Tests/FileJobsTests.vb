@@ -338,21 +338,28 @@ Public Class FileJobsTests
     End Sub
 
     ' The case folder chosen in Daten > Akten-Verzeichnis (the dialog starts in the statement's folder) is kept in
-    ' the statement and shown as the link.
+    ' the statement and shown as the link; the documents view lists its PDF.
     <Fact>
     Public Sub AktePfad_WirdInDerForderungsaufstellungGespeichert()
         Dim f = Statement("a.367")
-        Dim link As String = "", gespeichert As String = ""
+        File.WriteAllText(Path.Combine(_dir, "Brief.pdf"), "%PDF")
+        Dim link As String = "", gespeichert As String = "", akte As List(Of String) = Nothing
         OnMain(Sub(main)
                    App.FaApplication.OpenFile(f, FaApplication.openMergeEnum.Open)
                    main.AktePfadToolStripMenuItem.PerformClick()
                    link = main.LinkAktePfad.Text
+                   main.MenuAnsichtDokumenteToolStripMenuItem.PerformClick()
+                   With main.UcViewDocuments1
+                       .TabControlDokumente.SelectedTabPage = .TabPageAktePfad
+                       akte = CType(.GridControlAktePfad.DataSource, IEnumerable).Cast(Of GARDALOR.EVVONEX.DocServer.DocumentLink).Select(Function(l) l.Dateiname).ToList
+                   End With
                    App.FaApplication.FileSave()
                    gespeichert = Server.NewSession(False).Open(f, "", True, True).Head.AktePfad
                End Sub,
-               Sub(dlg) Click(dlg, "OK"))
+               Sub(dlg) Click(dlg, "OK"), shown:=True)
         Assert.Equal(_dir, link.TrimEnd("/"c))
         Assert.Equal(link, gespeichert)
+        Assert.Equal({"Brief.pdf"}, akte)
     End Sub
 
     ' The command line: the named statement, one -posting line split as a shell passes it, -saveas

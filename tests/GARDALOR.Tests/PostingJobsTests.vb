@@ -114,19 +114,22 @@ Public Class PostingJobsTests
 
     ' A payment of 100 EUR allocated in its editor to the chosen claim (the claim ticked in the
     ' allocation grid, clicked as a mouse click raises it, then OK) settles that claim instead of
-    ' the costs; Info on the claim lists the payment, and its button removes the allocation.
+    ' the costs; Info on the claim lists the payment, and its button removes the allocation. The
+    ' grid shows the claim's date of the claim (F-Datum).
     <Fact>
     Public Sub Zahlung_AufGewaehlteForderung_InfoListetSie()
-        Dim z As JournalPosting = Nothing, hf As Decimal, gelistet As New List(Of String), danach As Integer = -1
+        Dim z As JournalPosting = Nothing, hf As Decimal, gelistet As New List(Of String), danach As Integer = -1, fDatum As Object = Nothing
         OnMain(Sub(main)
                    Dim doc = NewStatement()
                    Dim claim = doc.Journal.GetAllListEntries.First
+                   claim.DateDebit = #2/20/2024#
                    main.ZahlungToolStripMenuItem.PerformClick()
                    Dim ed = JournalEditor(main)
                    ed.dtpDatum.Value = #3/31/2024#
                    ed.txtBetrag.Text = "100"
                    Dim ref = ed.UcEditReferences1.UcEditReference1
                    ref.cboAccountGroup.SelectedValue = CInt(Grp.MainDebit)
+                   fDatum = ref.DataGridView1.Rows(0).Cells("ForderungsDatum").Value
                    ref.DataGridView1.Focus()
                    For Each klick In {"OnCellClick", "OnCellContentClick"}
                        GetType(DataGridView).GetMethod(klick, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ref.DataGridView1, {New DataGridViewCellEventArgs(0, 0)})
@@ -148,6 +151,7 @@ Public Class PostingJobsTests
                    End If
                End Sub, shown:=True)
         Assert.Equal(100D, hf)
+        Assert.Equal(#2/20/2024#, fDatum)
         Assert.Equal({z.Text}, gelistet)
         Assert.Equal(0, danach)
     End Sub
@@ -446,6 +450,59 @@ Public Class PostingJobsTests
         Assert.Equal({CDec(anwalt), CDec(gericht)}, kosten.Select(Function(p) p.Amount))
         Assert.Equal({datum, datum}, kosten.Select(Function(p) p.Date))
         Assert.Equal({"unverzinslicheKosten", "unverzinslicheKosten"}, kosten.Select(Function(p) p.PostingType.ToString))
+    End Sub
+
+    ' A court amount that can't be read keeps the dialog from booking: the lawyer fee checked before
+    ' it is taken out of the journal again.
+    <Fact>
+    Public Sub Prozesskosten_GerichtskostenUnlesbar_NichtsGebucht()
+        Dim kosten As Integer = -1, meldung As String = ""
+        OnMain(Sub(main)
+                   Dim doc = NewStatement()
+                   main.ProzesskostenErfassenAnwaltsUGerichtsgebührenToolStripMenuItem.PerformClick()
+                   kosten = doc.Journal.GetAllListEntries.Where(Function(p) p.Text <> "Hauptforderung" AndAlso p.Text <> "Mahnkosten" AndAlso Not p.IsTemporary).Count
+               End Sub,
+               Sub(f)
+                   Dim g = TryCast(f, frmGebuehrenErfassen)
+                   If g Is Nothing Then
+                       meldung = MessageText(f)
+                       f.Close()
+                   Else
+                       g.txtStreitwert.Text = "10000"
+                       g.txtGerichtsGebuehr.Text = "abc"
+                       g.btnOK.PerformClick()
+                   End If
+               End Sub, shown:=True)
+        Assert.Contains("Gerichtskosten", meldung)
+        Assert.Equal(0, kosten)
+    End Sub
+
+    ' The sheet copied for Word: the HTML clipboard format counts its offsets in UTF-8 bytes, so the
+    ' fragment, with its umlauts and euro signs, ends where the table ends.
+    <Fact>
+    Public Sub Prozesskosten_TabelleInDieZwischenablage()
+        Dim html As String = ""
+        OnMain(Sub(main)
+                   NewStatement()
+                   main.ProzesskostenErfassenAnwaltsUGerichtsgebührenToolStripMenuItem.PerformClick()
+               End Sub,
+               Sub(f)
+                   Dim g = TryCast(f, frmGebuehrenErfassen)
+                   If g Is Nothing Then
+                       f.Close()
+                   Else
+                       g.txtStreitwert.Text = "10000"
+                       ClickItem(g.btnCopySheet)
+                       html = CStr(Clipboard.GetData(DataFormats.Html))
+                       g.Close()
+                   End If
+               End Sub, shown:=True)
+        Dim bytes = System.Text.Encoding.UTF8.GetBytes(html)
+        Dim offset = Function(name As String) CInt(Text.RegularExpressions.Regex.Match(html, name & ":(\d+)").Groups(1).Value)
+        Dim fragment = System.Text.Encoding.UTF8.GetString(bytes, offset("StartFragment"), offset("EndFragment") - offset("StartFragment"))
+        Assert.StartsWith("<Table", fragment)
+        Assert.EndsWith("</table>" & vbNewLine, fragment)
+        Assert.Contains("Verfahrensgebühr", fragment)
     End Sub
 
     ' Automatisierte Änderungen im Journal: a claim changed without booking the journal again
